@@ -1,0 +1,54 @@
+Partial Class FrmEmployee
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TxtEmployeeNameE As System.Windows.Forms.TextBox
+    Friend WithEvents TxtEmployeeNameA As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents CmbQualification As System.Windows.Forms.ComboBox
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents CmbMaritalStatus As System.Windows.Forms.ComboBox
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents CmbGender As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbNationality As System.Windows.Forms.ComboBox
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents PCBLog As System.Windows.Forms.PictureBox
+    Friend WithEvents Label106 As System.Windows.Forms.Label
+    Friend WithEvents TxtEmail As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TxtMobile As System.Windows.Forms.TextBox
+    Friend WithEvents TxtPhone As System.Windows.Forms.TextBox
+    Friend WithEvents TxtAddressE As System.Windows.Forms.TextBox
+    Friend WithEvents TxtAddressA As System.Windows.Forms.TextBox
+    Friend WithEvents BtnPrint As System.Windows.Forms.Button
+    Friend WithEvents BtnUndo As System.Windows.Forms.Button
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents BtnDelete As System.Windows.Forms.Button
+    Friend WithEvents BtnEdit As System.Windows.Forms.Button
+    Friend WithEvents BtnSave As System.Windows.Forms.Button
+    Friend WithEvents BtnAddImage As System.Windows.Forms.Button
+    Friend WithEvents BtnClear As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents TxtImageLog As System.Windows.Forms.TextBox
+    Friend WithEvents BtnFind As System.Windows.Forms.Button
+    Friend WithEvents miniToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents CmbBranchName As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbProfessions As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents TxtPassportNo As System.Windows.Forms.TextBox
+    Friend WithEvents TxtResidenceNo As System.Windows.Forms.TextBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+End Class

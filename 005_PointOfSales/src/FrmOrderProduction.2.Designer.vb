@@ -1,0 +1,52 @@
+Partial Class FrmOrderProduction
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents DGVINVOICER As System.Windows.Forms.DataGridView
+    Friend WithEvents DGVINVOICEE As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents DGVINVOICEC As System.Windows.Forms.DataGridView
+    Friend WithEvents BtnAddCostPrice As System.Windows.Forms.Button
+    Friend WithEvents CmbTypeInvoice As System.Windows.Forms.ComboBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents CmbNameCustomers As System.Windows.Forms.ComboBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents BtnPrintDe As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents CmbWarehoseNameMr As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelCostCenter As System.Windows.Forms.Label
+    Friend WithEvents CmbCostCenter As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TxtTimeProd As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TxtPatch As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents CmbBranchName As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TxtBooking As System.Windows.Forms.TextBox
+    Friend WithEvents CmbMainAcc As System.Windows.Forms.ComboBox
+    Friend WithEvents TxtDetails As System.Windows.Forms.TextBox
+    Friend WithEvents TxtAmount As System.Windows.Forms.TextBox
+    Friend WithEvents TxtCode As System.Windows.Forms.TextBox
+    Friend WithEvents TxtPer As System.Windows.Forms.TextBox
+    Friend WithEvents CmbSubAcc As System.Windows.Forms.ComboBox
+    Friend WithEvents BtnAddAcc As System.Windows.Forms.Button
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents BtnAddMt As System.Windows.Forms.Button
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents TxtQtymr As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents TxtQtyAct As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+End Class
