@@ -27,10 +27,11 @@ Partial Public Class ClsClasses
     End Function
 
     ''' <summary>
-    ''' Gives the first column of the first row as text; no row or any error gives 0.
+    ''' Gives the first column of the first row as text; no row or any error gives Nothing, which
+    ''' callers read as "" or 0.
     ''' </summary>
     Private Function GetScalar(ByVal Sql As String, ByVal ParamArray Values() As Object)
-        Dim MyRet As Object = 0
+        Dim MyRet As Object = Nothing
         Try
             Using MySQLCmd As SqlCommand = NewCommand(Sql, Values)
                 Using RecSet As SqlDataReader = MySQLCmd.ExecuteReader
@@ -104,10 +105,8 @@ Partial Public Class ClsClasses
         Return GetScalar("SELECT " & FIELD & " FROM " & TABLE & WhereText(FIELD1, FIELD2, FIELD3), VALUE1, VALUE2, VALUE3)
     End Function
     Public Function GetEnter10(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal VALUE1 As Object, ByVal FIELD2 As String, ByVal VALUE2 As Object, ByVal FIELD3 As String, ByVal VALUE3 As Object, ByVal FIELD4 As String, ByVal VALUE4 As Object)
-        Dim MyRet As Object = GetScalar("SELECT " & FIELD & " FROM " & TABLE & WhereText(FIELD1, FIELD2, FIELD3, FIELD4), VALUE1, VALUE2, VALUE3, VALUE4)
-        ' Callers test for "" when no row matches.
-        If MyRet.ToString = "0" AndAlso GetCount9(TABLE, FIELD1, VALUE1, FIELD2, VALUE2, FIELD3, VALUE3, FIELD4, VALUE4) = 0 Then Return ""
-        Return MyRet
+        ' Callers test the text for "" when no row matches.
+        Return If(CStr(GetScalar("SELECT " & FIELD & " FROM " & TABLE & WhereText(FIELD1, FIELD2, FIELD3, FIELD4), VALUE1, VALUE2, VALUE3, VALUE4)), "")
     End Function
 
     ''' <summary>
@@ -354,14 +353,14 @@ Partial Public Class ClsClasses
     ''' The account set for a posting setting in MainAccCompany, "0" when none is set.
     ''' </summary>
     Public Function GetAccountPost(ByVal AccountValue As Integer) As String
-        Dim AccID As String = GetEnter4("MainAccCompany", "AccountID", "AccountValue", AccountValue).ToString
+        Dim AccID As String = CStr(GetEnter4("MainAccCompany", "AccountID", "AccountValue", AccountValue))
         Return If(AccID = "", "0", AccID)
     End Function
     ''' <summary>
     ''' Whether documents are posted to the journal when they are saved.
     ''' </summary>
     Public Function GetPostDoc(ByVal FrmValue As String) As Boolean
-        Return GetEnter2("SettingSystem", "PostType").ToString = "True"
+        Return CStr(GetEnter2("SettingSystem", "PostType")) = "True"
     End Function
     ''' <summary>
     ''' True when the journal entry of the document carries the document's amount.
@@ -399,7 +398,7 @@ Partial Public Class ClsClasses
     ''' The type of the item (TypeItems), which tells whether it is made of other items.
     ''' </summary>
     Public Function GetItemJoin(ByVal ItemID As String) As String
-        Return GetEnter4("Items", "TypeItems", "ItemID", ItemID).ToString
+        Return CStr(GetEnter4("Items", "TypeItems", "ItemID", ItemID))
     End Function
     ''' <summary>
     ''' The base-unit quantity of an item on an invoice, which is what may be returned of it.
@@ -413,7 +412,7 @@ Partial Public Class ClsClasses
     ''' A user's discount limit in percent, from the user's DiscountCash.
     ''' </summary>
     Public Function DiscountUser(ByVal UserID As String, ByVal FIELD As String, ByVal DefaultValue As Object)
-        Dim Discount As String = GetEnter4("UsersData", "DiscountCash", "UserID", UserID).ToString
+        Dim Discount As String = CStr(GetEnter4("UsersData", "DiscountCash", "UserID", UserID))
         Return If(Discount = "", DefaultValue, Val(Discount))
     End Function
     Public Function UpdateCopayInNo(ByVal InvoiceID As String, ByVal BraID As String, ByVal FrmValue As String)
@@ -432,8 +431,8 @@ Partial Public Class ClsClasses
     ''' An amount as text with the decimals set in SettingSystem.PriceDeci ("0.00").
     ''' </summary>
     Public Function GetDis(ByVal Amount As Object) As String
-        Dim Mask As String = GetEnter2("SettingSystem", "PriceDeci").ToString
-        If Mask = "" OrElse Mask = "0" Then Mask = "0.00"
+        Dim Mask As String = CStr(GetEnter2("SettingSystem", "PriceDeci"))
+        If Mask = "" Then Mask = "0.00"
         Return Format(Val(Amount), Mask)
     End Function
     ''' <summary>

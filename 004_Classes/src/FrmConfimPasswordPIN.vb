@@ -48,7 +48,7 @@ Public Class FrmConfimPasswordPIN
         End Try
         For Each Row As DataRow In Users.Rows
             If Encr_Descr_Class.Decrypt(Row("UserPassword").ToString) = Password AndAlso
-               ClsPer.HasPermission(Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", Row("UserID"), "BranchID", Val(BranchID)).ToString, ClsPermissions.Permissions.OperationPIN) Then
+               ClsPer.HasPermission(CStr(Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", Row("UserID"), "BranchID", Val(BranchID))), ClsPermissions.Permissions.OperationPIN) Then
                 Return CInt(Row("UserID"))
             End If
         Next
