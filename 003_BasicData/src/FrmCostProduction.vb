@@ -1,4 +1,4 @@
-Imports BasicData.ModBaiscData
+Imports BasicData.ModBasicData
 Imports System.Security.Permissions
 Imports System.Net.Mail
 Imports System.Net.NetworkInformation
@@ -543,11 +543,13 @@ Public Class FrmCostProduction
                 TxtCostValue.Text = reader("CostValue").ToString
                 TxtUnitArb.Text = reader("CostName").ToString
                 TxtUnitEng.Text = reader("CostNameEng").ToString
-                TxtValue.Text = Val(reader("CostPercent").ToString)
                 ' CostStats and CostType are stored as combo indexes, so the item order of
                 ' CmbActive and CmbTypePay must stay matched to the stored values.
                 CmbActive.SelectedIndex = reader("CostStats").ToString
                 CmbTypePay.SelectedIndex = reader("CostType").ToString
+                ' Set after CmbTypePay: while it still shows the percentage type, TxtValue_TextChanged
+                ' would cut a fixed amount above 100 down to 100.
+                TxtValue.Text = Val(reader("CostPercent").ToString)
             End If
             reader.Close()
             connection.Close()
@@ -708,7 +710,10 @@ Public Class FrmCostProduction
             Ad = New SqlClient.SqlDataAdapter("SELECT CostNo,AccID as AccountID FROM CostProduction where CostValue=@CostValue", SqlConstring)
             Ad.SelectCommand.Parameters.AddWithValue("@CostValue", VaID)
             cmd = New SqlClient.SqlCommandBuilder(Ad)
-            ' Clears the previous cost type's rows so that Fill does not add to them.
+            ' Clears the previous cost type's rows so that Fill does not add to them. The grid lets
+            ' go of the table meanwhile: Mono's grid loses the rows of a bound table that is
+            ' cleared and refilled.
+            DataGridView2.DataSource = Nothing
             Tb.Clear()
             Ad.Fill(Tb, "MainAcc")
             DataGridView2.DataSource = Tb.Tables("MainAcc")

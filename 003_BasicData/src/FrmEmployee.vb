@@ -6,12 +6,12 @@ Partial Public Class FrmEmployee
 
     ''Start Code Permissions 
     Private Sub SetThisFormPermissions()
-        ' Each button stays enabled only if PermissionString grants its number.
+        ' Each button stays enabled only if the HR permission string grants its number.
         Dim clsPermissions As New ClsPermissions
-        BtnNew.Enabled = clsPermissions.HasPermission(PermissionString, 332)
-        BtnEdit.Enabled = clsPermissions.HasPermission(PermissionString, 329)
-        BtnDelete.Enabled = clsPermissions.HasPermission(PermissionString, 330)
-        BtnPrint.Enabled = clsPermissions.HasPermission(PermissionString, 331)
+        BtnNew.Enabled = clsPermissions.HasPermission(PermissionStringHr, 332)
+        BtnEdit.Enabled = clsPermissions.HasPermission(PermissionStringHr, 329)
+        BtnDelete.Enabled = clsPermissions.HasPermission(PermissionStringHr, 330)
+        BtnPrint.Enabled = clsPermissions.HasPermission(PermissionStringHr, 331)
     End Sub
     ''End Code Permissions 
 
@@ -93,7 +93,9 @@ Partial Public Class FrmEmployee
             End If
             cmd = New SqlCommandBuilder(Ad)
             ' Fill appends rows, so the table is emptied first or the previous employee's days
-            ' would stay in the grid.
+            ' would stay in the grid. The grid lets go of it meanwhile and takes it again after the
+            ' fill: Mono's grid loses the rows of a bound table that is cleared and refilled.
+            DataGridView2.DataSource = Nothing
             Tb.Clear()
             Ad.Fill(Tb)
             DataGridView2.DataSource = Tb
@@ -454,5 +456,382 @@ Partial Public Class FrmEmployee
 
     End Sub
 
+#Region "Load, save and show"
+    ''' <summary>
+    ''' The MainData lists (MFrmValue) that the employee combos read; each list also offers 0,
+    ''' "none", which BTNADDRECORD selects.
+    ''' </summary>
+    Private Const QualificationList As Integer = 20, MaritalStatusList As Integer = 21, NationalityList As Integer = 22,
+        ProfessionList As Integer = 23, JobList As Integer = 24, DepartmentList As Integer = 14, BankList As Integer = 25, CostCenterList As Integer = 26
+    Dim DsCombo As New DataSet
 
+    Private Sub FrmEmployee_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Clsmain = New Classes.ClsClasses
+        Tb = New DataTable
+        Tb1 = New DataTable
+        Clsmain.FILLCOMBOBOX6("BranchsAndWarehouse", If(currentLanguage = "en-Us", "BWBrWaNameEng", "BWBrWaName"), "BWCode", "BWType", 0, CmbBranchName)
+        For Each L In {New With {.Cmb = CmbQualification, .No = QualificationList}, New With {.Cmb = CmbMaritalStatus, .No = MaritalStatusList},
+                       New With {.Cmb = CmbNationality, .No = NationalityList}, New With {.Cmb = CmbProfessions, .No = ProfessionList},
+                       New With {.Cmb = CmbJobID, .No = JobList}, New With {.Cmb = CmbJobDepartment, .No = DepartmentList},
+                       New With {.Cmb = CmbBank, .No = BankList}, New With {.Cmb = CmbCostCenter, .No = CostCenterList}}
+            Clsmain.filldataset(L.Cmb, DsCombo, "Select MDCode,MName,MNameEng from MainData where MFrmValue=" & L.No, "0")
+        Next
+        Clsmain.filldataset(CmbJobManager, DsCombo, "Select EmployeeCode,EmployeeNameA,EmployeeNameE from EmployeesDetails", "0")
+        ' The employee buttons are HR rights, held in the user's HR permission string.
+        PermissionStringHr = Clsmain.GetEnter6("UserDataPermissionHR", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
+        ' The fixed lists start on their first item: male, on duty (Active 0), paid in cash.
+        CmbGender.SelectedIndex = 0 : CmbStatus.SelectedIndex = 0 : CmbEmpPayment.SelectedIndex = 0
+        ShowEmployee("")
+        BTNENABLEDTRUE()
+    End Sub
+
+    ''' <summary>
+    ''' The EmployeesDetails columns and the controls that hold them; SAVERECORD, UPDATERECORD and
+    ''' ShowEmployee all go through this list.
+    ''' </summary>
+    Private Function EmployeeFields() As Dictionary(Of String, Control)
+        Return New Dictionary(Of String, Control) From {
+            {"EmployeeCode", TxtEmployeeCode}, {"EmployeeNameA", TxtEmployeeNameA}, {"EmployeeNameE", TxtEmployeeNameE},
+            {"BranchID", CmbBranchName}, {"Gender", CmbGender}, {"DOB", DtpDOB}, {"MaritalStatus", CmbMaritalStatus},
+            {"Nationality", CmbNationality}, {"Qualification", CmbQualification}, {"Major", TxtMajor}, {"Professions", CmbProfessions},
+            {"PassportNo", TxtPassportNo}, {"ResidenceNo", TxtResidenceNo}, {"Mobile", TxtMobile}, {"Phone", TxtPhone},
+            {"Email", TxtEmail}, {"AddressA", TxtAddressA}, {"AddressE", TxtAddressE}, {"EmpPassword", TxtPassword},
+            {"ImageLog", TxtImageLog}, {"EmpType", CmbType}, {"Active", CmbStatus}, {"JobID", CmbJobID},
+            {"JobDepartment", CmbJobDepartment}, {"JobManager", CmbJobManager}, {"CostCenter", CmbCostCenter},
+            {"DateWork", DTWork}, {"DateWorkJob", DTWorkJob}, {"Bank", CmbBank}, {"AccNo", TxtAccNo},
+            {"AccIDDe", TxtAccountNo}, {"AccIDSD", TxtAccountNoSD}, {"AccIDOh", TxtAccountNoOh}, {"AccIDLoans", TxtAccountNoLoans}}
+    End Function
+
+    ''' <summary>
+    ''' The value a control holds: a list's code, a fixed list's index, otherwise its text (the
+    ''' password encrypted).
+    ''' </summary>
+    Private Function FieldValue(ByVal Ctl As Control) As Object
+        If TypeOf Ctl Is ComboBox Then
+            Dim Cmb As ComboBox = Ctl
+            If Cmb.DataSource Is Nothing Then Return Cmb.SelectedIndex
+            Return Val(Cmb.SelectedValue & "")
+        End If
+        If Ctl Is TxtPassword AndAlso Ctl.Text <> "" Then Return Encr_Descr_Class.Encrypt(Ctl.Text)
+        Return Ctl.Text
+    End Function
+
+    Private Sub SetField(ByVal Ctl As Control, ByVal Value As Object)
+        Try
+            If TypeOf Ctl Is ComboBox Then
+                Dim Cmb As ComboBox = Ctl
+                If Cmb.DataSource Is Nothing Then
+                    Cmb.SelectedIndex = Val(Value & "")
+                Else
+                    ' The list's codes may be text (employee codes) while the stored code is a number.
+                    Cmb.SelectedValue = Convert.ChangeType(Value, CType(Cmb.DataSource, DataTable).Columns(Cmb.ValueMember).DataType)
+                End If
+            ElseIf TypeOf Ctl Is DateTimePicker Then
+                If IsDate(Value) Then CType(Ctl, DateTimePicker).Value = CDate(Value)
+            ElseIf Ctl Is TxtPassword Then
+                Ctl.Text = If(Value & "" = "", "", Encr_Descr_Class.Decrypt(Value))
+            Else
+                Ctl.Text = Value & ""
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs one statement with a parameter @Column for each field; gives the rows affected, 0 on
+    ''' any error.
+    ''' </summary>
+    Private Function RunEmployeeSql(ByVal Sql As String, ByVal Fields As Dictionary(Of String, Control)) As Integer
+        Try
+            Using SqlConn As New SqlConnection(SqlConstring), cmd As New SqlCommand(Sql, SqlConn)
+                For Each F In Fields
+                    cmd.Parameters.AddWithValue("@" & F.Key, FieldValue(F.Value))
+                Next
+                SqlConn.Open()
+                Return cmd.ExecuteNonQuery()
+            End Using
+        Catch ex As Exception
+            Return 0
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' A name and a branch are required; a name left blank in one language takes the other's.
+    ''' </summary>
+    Function Validations() As Boolean
+        If TxtEmployeeNameE.Text.Trim = "" Then TxtEmployeeNameE.Text = TxtEmployeeNameA.Text
+        If TxtEmployeeNameA.Text.Trim = "" Then TxtEmployeeNameA.Text = TxtEmployeeNameE.Text
+        If TxtEmployeeNameA.Text.Trim = "" Then
+            MessageBox.Show(Clsmain.GetMsg("SelectNameN"), Clsmain.GetMsg("HeaderRepN"))
+            TabControl1.SelectedIndex = 0
+            TxtEmployeeNameA.Focus()
+            Return False
+        End If
+        If CmbBranchName.SelectedIndex < 0 Then
+            MessageBox.Show(Clsmain.GetMsg("SelectBranchN"), Clsmain.GetMsg("HeaderRepN"))
+            TabControl1.SelectedIndex = 0
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Adds the employee, opens the proposed account in the tree when it is new (under the parent
+    ''' of the employees' accounts that BTNADDRECORD used), then saves his contract and schedule.
+    ''' </summary>
+    Sub SAVERECORD()
+        Dim MainAcc As String = Clsmain.MaxAccount("Select MainAccountNo from TreeAccount where AccID=(select TOP 1 AccIDDe as Max from EmployeesDetails)")
+        Dim F As Dictionary(Of String, Control) = EmployeeFields()
+        If RunEmployeeSql("Insert into EmployeesDetails (" & String.Join(",", F.Keys) & ") Values (@" & String.Join(",@", F.Keys) & ")", F) = 0 Then Exit Sub
+        If MainAcc <> "0" AndAlso Val(TxtAccountNo.Text) <> 0 AndAlso Clsmain.GetCount3("TreeAccount", "AccID", TxtAccountNo.Text) = 0 Then
+            Clsmain.SaveAcc(TxtAccountNo.Text, TxtEmployeeNameA.Text, MainAcc, 0, "", TxtEmployeeNameE.Text, 0, 0)
+        End If
+        SAVERECORDCON()
+        SAVEREOCORDPERIODATTANDANCE()
+        Clsmain.SaveAllTransfer("إضافة موظف", 104, 0, TxtEmployeeCode.Text, 0)
+        x = -1
+        BTNENABLEDTRUE()
+    End Sub
+
+    Sub UPDATERECORD()
+        Dim F As Dictionary(Of String, Control) = EmployeeFields()
+        If RunEmployeeSql("Update EmployeesDetails set " & String.Join(",", F.Keys.Select(Function(K) K & "=@" & K)) & " where EmployeeCode=@EmployeeCode", F) = 0 Then Exit Sub
+        SAVERECORDCON()
+        SAVEREOCORDPERIODATTANDANCE()
+        Clsmain.SaveAllTransfer("تعديل موظف", 104, 1, TxtEmployeeCode.Text, 0)
+        BTNENABLEDTRUE()
+    End Sub
+
+    ''' <summary>
+    ''' Hours between two "HH:mm" times; a period that ends past midnight counts into the next day.
+    ''' </summary>
+    Private Function PeriodHours(ByVal FromTime As String, ByVal ToTime As String) As Double
+        Dim F, T As TimeSpan
+        If Not TimeSpan.TryParse(FromTime, F) OrElse Not TimeSpan.TryParse(ToTime, T) Then Return 0
+        If T < F Then T = T.Add(TimeSpan.FromDays(1))
+        Return Math.Round((T - F).TotalHours, 2)
+    End Function
+
+    ''' <summary>
+    ''' Writes the weekly schedule of DataGridView2 to EmployessPeriod, replacing the old one: a row
+    ''' for each day (DayID is the day's DayValue) and period that has both times, with its hours and
+    ''' the four rates. "O" writes it for this employee, "A" for every other employee.
+    ''' </summary>
+    Sub SAVERECORDPERIOD(ByVal Ty As String)
+        Try
+            Using SqlConn As New SqlConnection(SqlConstring), cmd As New SqlCommand("", SqlConn)
+                SqlConn.Open()
+                Dim Codes As New List(Of String)
+                If Ty = "A" Then
+                    cmd.CommandText = "Select EmployeeCode from EmployeesDetails where EmployeeCode<>@EmployeeCode"
+                    cmd.Parameters.AddWithValue("@EmployeeCode", TxtEmployeeCode.Text)
+                    Using dr As SqlDataReader = cmd.ExecuteReader
+                        While dr.Read
+                            Codes.Add(dr(0).ToString)
+                        End While
+                    End Using
+                Else
+                    Codes.Add(TxtEmployeeCode.Text)
+                End If
+                For Each Code As String In Codes
+                    cmd.Parameters.Clear()
+                    cmd.CommandText = "Delete from EmployessPeriod where EmployeeCode=@EmployeeCode"
+                    cmd.Parameters.AddWithValue("@EmployeeCode", Code)
+                    cmd.ExecuteNonQuery()
+                    cmd.CommandText = "Insert into EmployessPeriod (EmployeeCode,DayID,PeriodNo,FromTime,ToTime,HourseAll,AveBouns,AveAbsen,AveLeat,MuLeat) " &
+                        "Values (@EmployeeCode,@DayID,@PeriodNo,@FromTime,@ToTime,@HourseAll,@AveBouns,@AveAbsen,@AveLeat,@MuLeat)"
+                    For Each row As DataGridViewRow In DataGridView2.Rows
+                        For PeriodNo As Integer = 1 To 2
+                            Dim FromTime As String = Convert.ToString(row.Cells("FromTime" & PeriodNo).Value)
+                            Dim ToTime As String = Convert.ToString(row.Cells("ToTime" & PeriodNo).Value)
+                            If FromTime.Trim = "" Or ToTime.Trim = "" Then Continue For
+                            cmd.Parameters.Clear()
+                            cmd.Parameters.AddWithValue("@EmployeeCode", Code)
+                            cmd.Parameters.AddWithValue("@DayID", Val(Convert.ToString(row.Cells("DayValue").Value)))
+                            cmd.Parameters.AddWithValue("@PeriodNo", PeriodNo)
+                            cmd.Parameters.AddWithValue("@FromTime", FromTime)
+                            cmd.Parameters.AddWithValue("@ToTime", ToTime)
+                            cmd.Parameters.AddWithValue("@HourseAll", PeriodHours(FromTime, ToTime))
+                            cmd.Parameters.AddWithValue("@AveBouns", Val(TxtBounsNo.Text))
+                            cmd.Parameters.AddWithValue("@AveAbsen", Val(TxtAbsenNo.Text))
+                            cmd.Parameters.AddWithValue("@AveLeat", Val(TxtLeatNo.Text))
+                            cmd.Parameters.AddWithValue("@MuLeat", Val(TxtLeatMNo.Text))
+                            cmd.ExecuteNonQuery()
+                        Next
+                    Next
+                Next
+            End Using
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows one employee: his EmployeesDetails row, his last contract and his weekly schedule. An
+    ''' unknown or empty code leaves the form empty.
+    ''' </summary>
+    Private Sub ShowEmployee(ByVal Code As String)
+        CLEARDATA()
+        Try
+            Using SqlConn As New SqlConnection(SqlConstring), cmd As New SqlCommand("Select * from EmployeesDetails where EmployeeCode=@EmployeeCode", SqlConn)
+                cmd.Parameters.AddWithValue("@EmployeeCode", Code)
+                SqlConn.Open()
+                Using dr As SqlDataReader = cmd.ExecuteReader
+                    If dr.Read Then
+                        For Each F In EmployeeFields()
+                            SetField(F.Value, dr(F.Key))
+                        Next
+                    End If
+                End Using
+                cmd.CommandText = "Select * from Contracts where EmployeeCode=@EmployeeCode Order By ContractID Desc"
+                Using dr As SqlDataReader = cmd.ExecuteReader
+                    If dr.Read Then
+                        For Each F In New Dictionary(Of String, Control) From {
+                                {"ContractID", TxtConNo}, {"PayType", CmbEmpPayment}, {"WorkingHours", TxtHouersNo}, {"BasicSalary", TxtBasicSalary},
+                                {"HousingAllow", TxtHousAllow}, {"TransAllow", TxtTransAllow}, {"HealthInsurance", TxtHostP},
+                                {"OtherAllow", TxtOtherAllow}, {"SocialnsuranceAmount", TxtSocialInsurance}, {"Net", TxtNet}}
+                            SetField(F.Value, dr(F.Key))
+                        Next
+                    End If
+                End Using
+            End Using
+        Catch ex As Exception
+        End Try
+        LoadAttandance()
+    End Sub
+#End Region
+
+#Region "Buttons"
+    Private Sub BtnNew_Click(sender As Object, e As EventArgs) Handles BtnNew.Click
+        BTNADDRECORD()
+    End Sub
+
+    Private Sub BtnSave_Click(sender As Object, e As EventArgs) Handles BtnSave.Click
+        BTNSAVEANDUPDATERECORD()
+    End Sub
+
+    Private Sub BtnEdit_Click(sender As Object, e As EventArgs) Handles BtnEdit.Click
+        If TxtEmployeeCode.Text.Trim = "" Then
+            MessageBox.Show(Clsmain.GetMsg("SelectEditN"), Clsmain.GetMsg("HeaderRepN"))
+            Exit Sub
+        End If
+        ' -1 makes BTNSAVEANDUPDATERECORD update; the code is the key the update matches.
+        x = -1
+        BtnEnableFalse()
+        TxtEmployeeCode.ReadOnly = True
+    End Sub
+
+    Private Sub BtnUndo_Click(sender As Object, e As EventArgs) Handles BtnUndo.Click
+        BTNENABLEDTRUE()
+        ShowEmployee(TxtEmployeeCode.Text)
+    End Sub
+
+    ''' <summary>Lists the employees that LoadEmployees reads; a double-click or Enter shows one.</summary>
+    Private Sub BtnFind_Click(sender As Object, e As EventArgs) Handles BtnFind.Click
+        LoadEmployees()
+        Dim Frm As New Form With {.Text = Text, .StartPosition = FormStartPosition.CenterParent, .ClientSize = New Size(640, 420),
+            .RightToLeft = RightToLeft, .MinimizeBox = False, .MaximizeBox = False, .ShowInTaskbar = False}
+        Dim Gv As New DataGridView With {.Dock = DockStyle.Fill, .DataSource = Tb1, .ReadOnly = True, .AllowUserToAddRows = False,
+            .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False, .RowHeadersVisible = False}
+        AddHandler Gv.CellDoubleClick, Sub(s, ev) If ev.RowIndex >= 0 Then Frm.DialogResult = DialogResult.OK
+        AddHandler Gv.KeyDown, Sub(s, ev) If ev.KeyCode = Keys.Enter Then Frm.DialogResult = DialogResult.OK
+        Frm.Controls.Add(Gv)
+        If Frm.ShowDialog(Me) = DialogResult.OK AndAlso Gv.CurrentRow IsNot Nothing Then
+            ShowEmployee(Gv.CurrentRow.Cells("EmployeeCode").Value.ToString)
+        End If
+        Frm.Dispose()
+    End Sub
+
+    Private Sub BtnDelete_Click(sender As Object, e As EventArgs) Handles BtnDelete.Click
+        If TxtEmployeeCode.Text.Trim = "" Then
+            MessageBox.Show(Clsmain.GetMsg("SelectDeleteN"), Clsmain.GetMsg("HeaderRepN"))
+            Exit Sub
+        End If
+        If MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Exit Sub
+        Try
+            ' The schedule and the contracts go with the employee.
+            Using SqlConn As New SqlConnection(SqlConstring)
+                SqlConn.Open()
+                For Each Table As String In {"EmployessPeriod", "Contracts", "EmployeesDetails"}
+                    Using cmd As New SqlCommand("Delete from " & Table & " where EmployeeCode=@EmployeeCode", SqlConn)
+                        cmd.Parameters.AddWithValue("@EmployeeCode", TxtEmployeeCode.Text)
+                        cmd.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+            Clsmain.SaveAllTransfer("حذف موظف", 104, 3, TxtEmployeeCode.Text, 0)
+            ShowEmployee("")
+        Catch ex As Exception
+            MessageBox.Show(Clsmain.GetMsg("NotDeleteN"), Clsmain.GetMsg("HeaderRepN"))
+        End Try
+    End Sub
+
+    Private Sub BtnPrint_Click(sender As Object, e As EventArgs) Handles BtnPrint.Click
+        PrintEmployees("", "Employees")
+    End Sub
+
+    Private Sub BtnPrintCard_Click(sender As Object, e As EventArgs) Handles BtnPrintCard.Click
+        If TxtEmployeeCode.Text.Trim <> "" Then PrintEmployees(TxtEmployeeCode.Text, "EmployeeCard")
+    End Sub
+
+    ''' <summary>
+    ''' Prints ViewEmployees, every employee or only Code, through the report file
+    ''' StartupPath\RptName.rpt (RptNameEng.rpt in English).
+    ''' </summary>
+    Private Sub PrintEmployees(ByVal Code As String, ByVal RptName As String)
+        Try
+            Dim DT As New Reports.DSReport
+            Using Ad As New SqlDataAdapter("Select * from ViewEmployees where @EmployeeCode='' or EmployeeCode=@EmployeeCode Order By Convert(int,EmployeeCode)", SqlConstring)
+                Ad.SelectCommand.Parameters.AddWithValue("@EmployeeCode", Code)
+                Ad.Fill(DT, "ViewEmployees")
+            End Using
+            Dim R As New Reports.ClsReport
+            R.SetvaluesForReport("", DT, Application.StartupPath & "\" & RptName & If(currentLanguage = "en-Us", "Eng", "") & ".rpt", "ViewEmployees")
+            Dim frmReports As New Reports.FrmMainReport
+            frmReports.Show()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub BtnExit_Click(sender As Object, e As EventArgs) Handles BtnExit.Click
+        Me.Close()
+    End Sub
+
+    Private Sub BtnAddImage_Click(sender As Object, e As EventArgs) Handles BtnAddImage.Click
+        If OpenFileDialog1.ShowDialog(Me) = DialogResult.OK Then TxtImageLog.Text = OpenFileDialog1.FileName
+    End Sub
+
+    Private Sub BtnClear_Click(sender As Object, e As EventArgs) Handles BtnClear.Click
+        TxtImageLog.Text = ""
+    End Sub
+
+    ''' <summary>The photo follows its path, so clearing or showing the form clears or shows it.</summary>
+    Private Sub TxtImageLog_TextChanged(sender As Object, e As EventArgs) Handles TxtImageLog.TextChanged
+        PCBLog.ImageLocation = TxtImageLog.Text
+    End Sub
+
+    ''' <summary>Copies the selected day's two periods and hours to every day.</summary>
+    Private Sub BtnAllDays_Click(sender As Object, e As EventArgs) Handles BtnAllDays.Click
+        If DataGridView2.ReadOnly OrElse DataGridView2.CurrentRow Is Nothing Then Exit Sub
+        DataGridView2.EndEdit()
+        Dim Source As DataGridViewRow = DataGridView2.CurrentRow
+        For Each row As DataGridViewRow In DataGridView2.Rows
+            For Each Col As String In {"FromTime1", "ToTime1", "FromTime2", "ToTime2", "Hourse"}
+                row.Cells(Col).Value = Source.Cells(Col).Value
+            Next
+        Next
+    End Sub
+
+    ''' <summary>A day's hours are the sum of its two periods.</summary>
+    Private Sub DataGridView2_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView2.CellEndEdit
+        Dim row As DataGridViewRow = DataGridView2.Rows(e.RowIndex)
+        Dim Cell = Function(Col As String) Convert.ToString(row.Cells(Col).Value)
+        row.Cells("Hourse").Value = Math.Round(PeriodHours(Cell("FromTime1"), Cell("ToTime1")) + PeriodHours(Cell("FromTime2"), Cell("ToTime2")), 1)
+    End Sub
+
+    ''' <summary>Net salary: the basic salary and the allowances, less social insurance.</summary>
+    Private Sub Salary_TextChanged(sender As Object, e As EventArgs) Handles TxtBasicSalary.TextChanged, TxtHousAllow.TextChanged,
+            TxtTransAllow.TextChanged, TxtOtherAllow.TextChanged, TxtSocialInsurance.TextChanged
+        TxtNet.Text = Val(TxtBasicSalary.Text) + Val(TxtHousAllow.Text) + Val(TxtTransAllow.Text) + Val(TxtOtherAllow.Text) - Val(TxtSocialInsurance.Text)
+    End Sub
+#End Region
 End Class

@@ -1,6 +1,7 @@
 ''' <summary>
-''' The values that ClsBasicData.Setvalues receives from the login and main windows, and the
-''' user's permission string that each window loads, shared by every class of this part.
+''' The values that ClsBasicData.Setvalues receives from the login and main windows, the user's
+''' permission strings that each window loads, and the account that FrmTreeAccount last picked,
+''' shared by every class of this part.
 ''' </summary>
 Friend Module ModBasicData
     Public SqlConstring As String = ""
@@ -12,4 +13,19 @@ Friend Module ModBasicData
     Public WarehousePosID As String = ""
     Public Demo As String = ""
     Public PermissionString As String = ""
+    ''' <summary>The user's HR permission string (UserDataPermissionHR), read by the employee window.</summary>
+    Public PermissionStringHr As String = ""
+    ''' <summary>The AccID last chosen in FrmTreeAccount; "0" when none was chosen.</summary>
+    Public AccNoR As String = "0"
+
+    ''' <summary>
+    ''' Switches the keyboard to the input language of Culture ("ar-SA", "en") when one is installed.
+    ''' </summary>
+    Public Sub SetKeyboardLanguage(ByVal Culture As String)
+        Try
+            Dim Lang As InputLanguage = InputLanguage.FromCulture(New Globalization.CultureInfo(Culture))
+            If Lang IsNot Nothing Then InputLanguage.CurrentInputLanguage = Lang
+        Catch ex As Exception
+        End Try
+    End Sub
 End Module
