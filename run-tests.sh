@@ -13,4 +13,6 @@ trap 'kill $SERVER 2>/dev/null; rm -rf "$DATA"' EXIT
 for i in $(seq 50); do grep -q listening "$DATA/server.log" 2>/dev/null && break; sleep 0.2; done
 export SQLSERVER_PORT=$PORT
 RUNNER="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-MONO_IOMAP=all xvfb-run -a mono "$RUNNER" tests/bin/Debug/net48/Tests.dll "$@"
+# The program's registry and settings go to a fresh home, so a test run starts as a new install.
+mkdir -p "$DATA/home"
+HOME="$DATA/home" MONO_IOMAP=all xvfb-run -a mono "$RUNNER" tests/bin/Debug/net48/Tests.dll "$@"

@@ -1149,7 +1149,7 @@ Public Class FrmLogin
             End Select
         End If
     End Sub
-    Private Sub SendMessage1(ByVal state As Action, ByVal payload As Integer)
+    Private Sub SendMessage1(ByVal state As Action, ByVal payload As Object)
         On Error Resume Next
         CmbUserName.SelectedValue = payload
         If Me.txtIdentify.InvokeRequired Then

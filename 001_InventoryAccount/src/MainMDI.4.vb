@@ -191,7 +191,7 @@ Partial Public Class MainMDI
                 Me.WindowState = FormWindowState.Maximized
                 FrmBarcode.Show()
             Else
-                ISMDIChiled("FrmEmployees")
+                ISMDIChiled("FrmEmployee")
             End If
             FrmBarcode.BringToFront()
         Catch ex As Exception

@@ -491,7 +491,7 @@ Partial Public Class MainMDI
                 Me.WindowState = FormWindowState.Maximized
                 f.Show()
             Else
-                ISMDIChiled("FrmOeningBalance")
+                ISMDIChiled("FrmOpeningBalance")
             End If
             f.BringToFront()
         Catch ex As Exception

@@ -317,9 +317,8 @@ Partial Public Class ClsClasses
         Return Dt.ToString("yyyy/MM/dd", CultureInfo.InvariantCulture)
     End Function
     Public Function ConvertDateCalendarH(ByVal Dt As Date) As String
-        Dim Hijri As New CultureInfo("ar-SA")
-        Hijri.DateTimeFormat.Calendar = New HijriCalendar
-        Return Dt.ToString("yyyy/MM/dd", Hijri)
+        Dim Hijri As New HijriCalendar
+        Return Hijri.GetYear(Dt).ToString("0000") & "/" & Hijri.GetMonth(Dt).ToString("00") & "/" & Hijri.GetDayOfMonth(Dt).ToString("00")
     End Function
 #End Region
 

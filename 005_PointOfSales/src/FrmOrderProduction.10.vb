@@ -8,7 +8,7 @@ Partial Public Class FrmOrderProduction
     ''' Refreshes the receipt lookup first, so the delete button and the label reflect the current
     ''' invoice number before anything opens.
     ''' </summary>
-    Private Sub LblReturnInNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LblReturnInNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblReturnInNo.Click
 
         Call GetReturnNo()
         If LblReturnInNo.Text <> "0" Then
@@ -49,21 +49,21 @@ Partial Public Class FrmOrderProduction
 
         End If
     End Function
-    Private Sub CmbBatchNo_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CmbBatchNo_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbBatchNo.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
                 TxtQty.Focus()
         End Select
     End Sub
-    Private Sub CmbBatchNoR_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CmbBatchNoR_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbBatchNoR.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
                 TxtQtymr.Focus()
         End Select
     End Sub
-    Private Sub CmbWarehoseName_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CmbWarehoseName_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbWarehoseName.SelectionChangeCommitted
 
         ' The batch list depends on the item already chosen, so pick the item before the
         ' warehouse.
@@ -73,7 +73,7 @@ Partial Public Class FrmOrderProduction
 
         Clsmain.GetBatchNo(CmbItemNoMr.Text, BranchID, CmbWarehoseNameMr.SelectedValue, CmbBatchNoR)
     End Sub
-    Private Sub BtnBrowseGaid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnBrowseGaid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBrowseGaid.Click
         LblGaidNo_Click(sender, e)
     End Sub
 
@@ -84,7 +84,7 @@ Partial Public Class FrmOrderProduction
             ex.ToString()
         End Try
     End Sub
-    Private Sub BtbJobOrderNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtbJobOrderNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtbJobOrderNo.Click
         Dim FrmReport As FrmReportOfBookingCustomerBranchs
         FrmReport = New FrmReportOfBookingCustomerBranchs
         FrmReport.ShowDialog()

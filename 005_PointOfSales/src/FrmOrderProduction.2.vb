@@ -62,15 +62,15 @@ Partial Public Class FrmOrderProduction
         If BtnSave.Enabled = False Then Call ADDTotalEx()
     End Sub
 
-    Private Sub BtnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrevious.Click
         Call BTNPREVIETRECORD()
     End Sub
 
-    Private Sub BtnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNext.Click
         Call BTNNEXTRECORD()
     End Sub
 
-    Private Sub BtnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnLast.Click
         Call BTNLASTRECORD()
     End Sub
 
@@ -127,7 +127,7 @@ Partial Public Class FrmOrderProduction
         End Try
     End Sub
 
-    Private Sub BtnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFirst.Click
         Call BTNFIRSTRECORD()
     End Sub
 
@@ -158,14 +158,14 @@ Partial Public Class FrmOrderProduction
         End If
     End Sub
 
-    Private Sub CmbUnitName_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CmbUnitName_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbUnitName.SelectionChangeCommitted
         ' Val gives 0 for text that does not start with a number.
         TxtQtyFill.Text = Val(GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
 
         TxtPriceCost.Text = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, BranchID, 2)), 3)
     End Sub
 
-    Private Sub DGVINVOICE_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGVINVOICE_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellClick
         Dim A As String
         Try
             ' Clicks do something only while editing, that is, while Save is enabled.
@@ -208,7 +208,7 @@ Partial Public Class FrmOrderProduction
     End Sub
 
 
-    Private Sub DGVINVOICE_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+    Private Sub DGVINVOICE_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DGVINVOICE.DataError
         Try
         Catch ex As Exception
             ex.ToString()
@@ -372,7 +372,7 @@ Partial Public Class FrmOrderProduction
         Next
     End Sub
 
-    Private Sub BtnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNew.Click
         Call NEWRECORD()
     End Sub
 

@@ -30,7 +30,7 @@ Partial Public Class FrmOrderProduction
     End Sub
 
 #End Region
-    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         BTNSAVEANDUPDATERECORD()
     End Sub
 
@@ -68,7 +68,7 @@ Partial Public Class FrmOrderProduction
             End If
         End If
     End Sub
-    Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
         DELETERECORDmESSGE()
     End Sub
     Private Sub DeleteRecord()

@@ -361,7 +361,7 @@ L1:
     ''' Opens the linked journal entry only when one is shown, meaning the label is not "0", and
     ''' only with permission 44.
     ''' </summary>
-    Private Sub LblGaidNo_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub LblGaidNo_Click(sender As System.Object, e As System.EventArgs) Handles LblGaidNo.Click
         If LblGaidNo.Text <> "0" Then
             If ClsPer.HasPermission(PermissionString, 44) Then
                 Dim FrmJobs As New FrmMovementsEntry
@@ -375,7 +375,7 @@ L1:
     ''' Opens the activity report filtered to form type 92 and this order number, with permission
     ''' 477.
     ''' </summary>
-    Private Sub LblUserNo_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub LblUserNo_Click(sender As System.Object, e As System.EventArgs) Handles LblUserNo.Click
         If LblUserNo.Text <> "0" Then
             If ClsPer.HasPermission(PermissionString, 477) Then
                 Dim FrmJobs As New FrmReportOfAllTransUser

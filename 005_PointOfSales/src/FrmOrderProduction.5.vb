@@ -83,7 +83,7 @@ Partial Public Class FrmOrderProduction
         Else
         End If
     End Function
-    Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         BTNEDITRECORD()
     End Sub
     Private Sub BTNUNDORECORD()
@@ -102,11 +102,11 @@ Partial Public Class FrmOrderProduction
         End If
     End Sub
 
-    Private Sub BtnUndo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnUndo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUndo.Click
         BTNUNDORECORD()
     End Sub
 
-    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
         Me.Close()
     End Sub
     Function EditInvoiceMr(ByVal ROW As Integer)

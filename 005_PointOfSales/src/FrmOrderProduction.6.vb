@@ -40,7 +40,7 @@ Partial Public Class FrmOrderProduction
 
     End Function
 
-    Private Sub BtnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddItem.Click
         BtnAddItems()
     End Sub
 
@@ -197,7 +197,7 @@ Partial Public Class FrmOrderProduction
         End Try
 
     End Sub
-    Private Sub DGVINVOICE_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs)
+    Private Sub DGVINVOICE_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DGVINVOICE.RowsAdded
         Try
             Dim Index As Integer = 1
             ' The whole grid is renumbered from 1, skipping the new-row placeholder, because an
@@ -220,11 +220,11 @@ Partial Public Class FrmOrderProduction
         Frm.Show()
     End Sub
 
-    Private Sub BtnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFind.Click
         BTNFINDRECORD()
     End Sub
 
-    Private Sub BtnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrint.Click
         BTNPRINTED()
     End Sub
 
@@ -364,7 +364,7 @@ Partial Public Class FrmOrderProduction
 
         End Try
     End Function
-    Private Sub TxtInvoiceNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtInvoiceNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtInvoiceNo.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Stops the Enter key from reaching the text box.
             e.SuppressKeyPress = True
@@ -439,7 +439,7 @@ Partial Public Class FrmOrderProduction
 
     End Function
 
-    Private Sub CmbItemNo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CmbItemNo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbItemNo.GotFocus
         Try
             ' Item numbers and barcodes are typed with an English keyboard layout.
             SetKeyboardLanguage("en")

@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Partial Class FrmOrderProduction
     Inherits System.Windows.Forms.Form
 
-    Private Sub CmbItemNo_Leave(sender As Object, e As EventArgs)
+    Private Sub CmbItemNo_Leave(sender As Object, e As EventArgs) Handles CmbItemNo.Leave
         Dim ItemNameValue As String
         Dim FrmSearch As BasicData.FrmSearchItemsAll
         Try
@@ -75,7 +75,7 @@ Partial Class FrmOrderProduction
         End Try
     End Sub
 
-    Private Sub CmbItemName_GotFocus(sender As Object, e As EventArgs)
+    Private Sub CmbItemName_GotFocus(sender As Object, e As EventArgs) Handles CmbItemName.GotFocus
         ' Switches the keyboard layout to match the display language, so item names can be typed
         ' in that script.
         If ModPointOfSales.currentLanguage = "ar-Sa" Then
@@ -85,7 +85,7 @@ Partial Class FrmOrderProduction
         End If
     End Sub
 
-    Private Sub CmbItemName_Leave(sender As Object, e As EventArgs)
+    Private Sub CmbItemName_Leave(sender As Object, e As EventArgs) Handles CmbItemName.Leave
         Dim ItemNoValue As String
         Dim FrmSearch As BasicData.FrmSearchItemsAll
         Try
@@ -134,7 +134,7 @@ Partial Class FrmOrderProduction
         End Try
     End Sub
 
-    Private Sub TxtInvoiceNo_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub TxtInvoiceNo_KeyUp(sender As Object, e As KeyEventArgs) Handles TxtInvoiceNo.KeyUp
         ' When the date picker is disabled, Enter skips it and goes to the invoice type.
         If Not DTInvoice.Enabled Then
             On Error Resume Next
@@ -151,7 +151,7 @@ Partial Class FrmOrderProduction
         End If
     End Sub
 
-    Private Sub CmbWarehoseName_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub CmbWarehoseName_KeyUp(sender As Object, e As KeyEventArgs) Handles CmbWarehoseName.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
@@ -179,7 +179,7 @@ Partial Class FrmOrderProduction
         End Select
     End Sub
 
-    Private Sub BtnNew_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub BtnNew_KeyUp(sender As Object, e As KeyEventArgs) Handles BtnNew.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
@@ -195,7 +195,7 @@ Partial Class FrmOrderProduction
         End Select
     End Sub
 
-    Private Sub CmbItemName_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub CmbItemName_KeyUp(sender As Object, e As KeyEventArgs) Handles CmbItemName.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
@@ -222,7 +222,7 @@ Partial Class FrmOrderProduction
         End Select
     End Sub
 
-    Private Sub TxtQty_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub TxtQty_KeyUp(sender As Object, e As KeyEventArgs) Handles TxtQty.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
@@ -236,7 +236,7 @@ Partial Class FrmOrderProduction
         End Select
     End Sub
 
-    Private Sub CmbItemNo_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub CmbItemNo_KeyUp(sender As Object, e As KeyEventArgs) Handles CmbItemNo.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
@@ -266,7 +266,7 @@ Partial Class FrmOrderProduction
         End Select
     End Sub
 
-    Private Sub CmbUnitName_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub CmbUnitName_KeyUp(sender As Object, e As KeyEventArgs) Handles CmbUnitName.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
@@ -286,7 +286,7 @@ Partial Class FrmOrderProduction
         ModPointOfSales.ItemsNo = ItemNoR
     End Function
 
-    Private Sub BtnBrowse_Click(sender As Object, e As EventArgs)
+    Private Sub BtnBrowse_Click(sender As Object, e As EventArgs) Handles BtnBrowse.Click
         Dim FrmSearch As New BasicData.FrmSearchItems()
         FrmSearch.GETITEMSNO("SIn", CmbItemNo.Text)
         FrmSearch.ShowDialog()
@@ -300,7 +300,7 @@ Partial Class FrmOrderProduction
         End If
     End Sub
 
-    Private Sub BtnBrowse_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub BtnBrowse_KeyUp(sender As Object, e As KeyEventArgs) Handles BtnBrowse.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
@@ -308,7 +308,7 @@ Partial Class FrmOrderProduction
         End Select
     End Sub
 
-    Private Sub RepetInvoice_Click(sender As Object, e As EventArgs)
+    Private Sub RepetInvoice_Click(sender As Object, e As EventArgs) Handles BtnRepetInvoice.Click
         ' A repeat needs an invoice number to copy from.
         If TxtInvoiceNo.Text.Trim() = "" Then
             MessageBox.Show(Clsmain.GetMsg("SelectRepInvoiceN"), Clsmain.GetMsg("HeaderRepN"))
@@ -317,7 +317,7 @@ Partial Class FrmOrderProduction
         End If
     End Sub
 
-    Private Sub TSDeliveryReport_Click(sender As Object, e As EventArgs)
+    Private Sub TSDeliveryReport_Click(sender As Object, e As EventArgs) Handles TSDeliveryReport.Click
         Dim FrmReport As New FrmReportOfReciveProduction()
         ' Opens the report as a child of the same MDI parent, prefilled with this invoice number
         ' as its starting production number.
@@ -326,7 +326,7 @@ Partial Class FrmOrderProduction
         FrmReport.Show()
     End Sub
 
-    Private Sub CmbStats_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CmbStats_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbStats.SelectedIndexChanged
         Dim ColorCode As String
         Dim Converter As ColorConverter
         Try
@@ -345,7 +345,7 @@ Partial Class FrmOrderProduction
         End Try
     End Sub
 
-    Private Sub TxtNote_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub TxtNote_KeyUp(sender As Object, e As KeyEventArgs) Handles TxtNote.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
@@ -353,7 +353,7 @@ Partial Class FrmOrderProduction
         End Select
     End Sub
 
-    Private Sub DGVINVOICE_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DGVINVOICE_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGVINVOICE.CellContentClick
     End Sub
 
     ''' <summary>

@@ -277,7 +277,7 @@ Partial Public Class FrmOrderProduction
         End Try
     End Sub
 
-    Private Sub TxtInvoiceNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtInvoiceNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtInvoiceNo.TextChanged
 
     End Sub
 

@@ -246,7 +246,7 @@ Partial Public Class FrmOrderProduction
         If TabControl1.SelectedIndex = 2 Then CmbMainAcc.Focus()
     End Sub
 
-    Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGVINVOICE_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         ' The item card opens only for saved, read-only orders and only with permission 22.
         If BtnSave.Enabled = False Then
             If ClsPer.HasPermission(PermissionString, 22) Then
@@ -259,7 +259,7 @@ Partial Public Class FrmOrderProduction
     End Sub
 
 #Region "AddMatrial"
-    Private Sub CmbItemNoMr_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CmbItemNoMr_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbItemNoMr.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
@@ -287,7 +287,7 @@ Partial Public Class FrmOrderProduction
         End Select
     End Sub
 
-    Private Sub CmbItemNoMr_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CmbItemNoMr_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbItemNoMr.Leave
         Try
             If CmbItemNoMr.Text.Trim <> "" Then
                 Dim pID As String = ""
@@ -344,7 +344,7 @@ Partial Public Class FrmOrderProduction
         End Try
     End Sub
 
-    Private Sub CmbItemNameMr_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CmbItemNameMr_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbItemNameMr.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
@@ -371,7 +371,7 @@ Partial Public Class FrmOrderProduction
         End Select
     End Sub
 
-    Private Sub CmbItemNameMr_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CmbItemNameMr_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbItemNameMr.Leave
         Try
             If CmbItemNameMr.Text.Trim <> "" Then
                 Dim pID As String = ""
@@ -422,7 +422,7 @@ Partial Public Class FrmOrderProduction
 
         End Try
     End Sub
-    Private Sub CmbUnitNameMr_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CmbUnitNameMr_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbUnitNameMr.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
@@ -464,13 +464,13 @@ Partial Public Class FrmOrderProduction
     Private Sub BtnAddMt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddMt.Click
         BtnAddItemsMr()
     End Sub
-    Private Sub CmbUnitNameMr_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CmbUnitNameMr_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbUnitNameMr.SelectionChangeCommitted
         ' This gives the same quantity-per-unit and cost price, rounded to 3 places, as the
         ' product entry gets.
         TxtQtyFillMr.Text = Val(Clsmain.GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNoMr.Text, "UnitID", CmbUnitNameMr.SelectedValue, "BranchID", BranchID))
         TxtPriceMr.Text = Math.Round(Val(Clsmain.PricsItems(CmbItemNoMr.Text, CmbUnitNameMr.SelectedValue, BranchID, 2)), 3)
     End Sub
-    Private Sub BtnAddCostPriceMr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnAddCostPriceMr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddCostPriceMr.Click
         ' Material cost prices are refilled only while the form is editable.
         If BtnSave.Enabled = True Then
             FillPriceMatrila()

@@ -191,12 +191,8 @@ Partial Public Class FrmOrderProduction
 
 #Region "Class Variables"
 
-    ''' <summary>
-    ''' Both references stay Nothing until they are assigned. Any member call on them before that
-    ''' throws a NullReferenceException.
-    ''' </summary>
-    Private Clsmain As Classes.ClsClasses
-    Private ClsPer As Classes.ClsPermissions
+    Private Clsmain As New Classes.ClsClasses
+    Private ClsPer As New Classes.ClsPermissions
     Private X As Boolean
     Private Ad As SqlDataAdapter
     ''' <summary>
@@ -211,10 +207,10 @@ Partial Public Class FrmOrderProduction
     ''' called. A data adapter's Update sends only rows still in those states, so calling
     ''' AcceptChanges before Update leaves nothing to save.
     ''' </summary>
-    Private TbD As DataTable
-    Private TbE As DataTable
-    Private TbR As DataTable
-    Private TbC As DataTable
+    Private TbD As New DataTable
+    Private TbE As New DataTable
+    Private TbR As New DataTable
+    Private TbC As New DataTable
     Private mRecreating As Boolean
     ''' <summary>
     ''' Dim at class level makes these fields Private. As Strings they start as Nothing rather than

@@ -7,7 +7,7 @@ Partial Public Class FrmOrderProductionSort
     ''' Closing is only questioned while Save is enabled, which means an edit is still pending.
     ''' Answering No cancels the close and keeps the form open.
     ''' </summary>
-    Private Sub FrmOrderProductionSort_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FrmOrderProductionSort_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Result As String
         If BtnSave.Enabled = True Then
             Result = MessageBox.Show(GetMsg("CloseFormN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
@@ -19,7 +19,7 @@ Partial Public Class FrmOrderProductionSort
         End If
     End Sub
 
-    Private Sub FrmOrderProductionSort_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmOrderProductionSort_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         ' The permission string is read once per showing, for the current user and branch. The
         ' combo fill, the button rights and PostDone all test against it, so it must be loaded

@@ -47,15 +47,15 @@ Partial Public Class FrmOrderProductionSort
     End Sub
 
 
-    Private Sub BtnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrevious.Click
         BTNPREVIETRECORD()
     End Sub
 
-    Private Sub BtnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNext.Click
         BTNNEXTRECORD()
     End Sub
 
-    Private Sub BtnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnLast.Click
         BTNLASTRECORD()
     End Sub
     Private Sub BTNFIRSTRECORD()
@@ -109,7 +109,7 @@ Partial Public Class FrmOrderProductionSort
         End Try
     End Sub
 
-    Private Sub BtnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFirst.Click
         BTNFIRSTRECORD()
     End Sub
 
@@ -141,9 +141,9 @@ Partial Public Class FrmOrderProductionSort
     End Sub
 
 
-    Private Sub CmbUnitName_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CmbUnitName_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbUnitName.SelectionChangeCommitted
         ' Val turns a missing or non-numeric result into 0.
-        TxtQtyFill.Text = Val(GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", ModPointOfSales.BranchID))
+        TxtQtyFill.Text = Val(Clsmain.GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", ModPointOfSales.BranchID))
 
         ' Price and cost price come from the same PricsItems call, so they start equal, rounded to
         ' 3 places.
@@ -151,7 +151,7 @@ Partial Public Class FrmOrderProductionSort
 
         TxtPriceCost.Text = Math.Round(Val(PricsItems(CmbItemNo.Text, CmbUnitName.SelectedValue, ModPointOfSales.BranchID, 2)), 3)
     End Sub
-    Private Sub DGVINVOICE_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGVINVOICE_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellClick
         Dim Result As String
         Try
             ' Grid clicks do nothing in view mode. The Delete column removes the row, and any
@@ -199,7 +199,7 @@ Partial Public Class FrmOrderProductionSort
     End Sub
 
 
-    Private Sub DGVINVOICE_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+    Private Sub DGVINVOICE_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DGVINVOICE.DataError
         Try
 
         Catch ex As Exception
@@ -293,7 +293,7 @@ Partial Public Class FrmOrderProductionSort
         End If
     End Sub
 
-    Private Sub CmbUpdatePrice_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CmbUpdatePrice_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbUpdatePrice.SelectedIndexChanged
         If CmbUpdatePrice.SelectedIndex = 0 Then
             BtnEditPrice.Enabled = True
         Else
@@ -388,7 +388,7 @@ Partial Public Class FrmOrderProductionSort
                 End If
             Next
     End Sub
-    Private Sub BtnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNew.Click
         NEWRECORD()
     End Sub
     Private Sub NEWRECORD()

@@ -44,7 +44,7 @@ Partial Public Class FrmOrderProductionSort
 
         End Try
     End Sub
-    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         BTNSAVEANDUPDATERECORD()
     End Sub
     Private Sub BTNSAVEANDUPDATERECORD()
@@ -81,7 +81,7 @@ Partial Public Class FrmOrderProductionSort
             End If
         End If
     End Sub
-    Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
         DELETERECORDmESSGE()
     End Sub
     Private Sub DeleteRecord()

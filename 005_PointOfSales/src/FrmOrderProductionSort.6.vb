@@ -53,7 +53,7 @@ Partial Public Class FrmOrderProductionSort
         End If
     End Function
 
-    Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         BTNEDITRECORD()
     End Sub
     Private Sub BTNUNDORECORD()
@@ -70,11 +70,11 @@ Partial Public Class FrmOrderProductionSort
         End If
 
     End Sub
-    Private Sub BtnUndo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnUndo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUndo.Click
         BTNUNDORECORD()
     End Sub
 
-    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
         Me.Close()
     End Sub
     Public Function EditInvoice(ByVal ROW As Integer)
@@ -236,7 +236,7 @@ Partial Public Class FrmOrderProductionSort
         End If
     End Sub
 
-    Private Sub BtnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddItem.Click
         Dim C As Integer = 0
 
         ' An empty item number returns silently, before any validation message.
@@ -334,7 +334,7 @@ Partial Public Class FrmOrderProductionSort
         End Try
     End Sub
 
-    Private Sub DGVINVOICE_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs)
+    Private Sub DGVINVOICE_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DGVINVOICE.RowsAdded
         Try
             ' The whole grid is renumbered from 1 on every add, so numbers stay contiguous. The
             ' placeholder row gets no number.
@@ -358,12 +358,12 @@ Partial Public Class FrmOrderProductionSort
         Me.Close()
         F.Show()
     End Sub
-    Private Sub BtnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFind.Click
         BTNFINDRECORD()
 
     End Sub
 
-    Private Sub BtnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrint.Click
         BTNPRINTED()
 
     End Sub

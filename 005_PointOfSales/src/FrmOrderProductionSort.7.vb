@@ -113,7 +113,7 @@ Partial Public Class FrmOrderProductionSort
         ' Try swallows, so no report opens.
         Return Decimal.Parse(TxtID.Text, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
     End Function
-    Private Sub TxtInvoiceNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtInvoiceNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtInvoiceNo.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Stops the Enter key press, while KeyUp at 325 still moves focus.
             e.SuppressKeyPress = True
@@ -178,7 +178,7 @@ Partial Public Class FrmOrderProductionSort
         Catch ex As Exception
         End Try
     End Function
-    Private Sub CmbItemNo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CmbItemNo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbItemNo.GotFocus
         Try
             ' Item codes and barcodes are typed with the English layout. The name field at 254
             ' follows the UI language instead.
@@ -189,7 +189,7 @@ Partial Public Class FrmOrderProductionSort
 
     End Sub
 
-    Private Sub CmbItemNo_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CmbItemNo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbItemNo.Leave
         Try
             If CmbItemNo.Text.Trim <> "" Then
                 Dim Itemsearch As String = ""
@@ -264,7 +264,7 @@ Partial Public Class FrmOrderProductionSort
 
     End Sub
 
-    Private Sub CmbItemName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CmbItemName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbItemName.GotFocus
 
         If currentLanguage = "ar-Sa" Then
             SetKeyboardLanguage("ar-SA")
@@ -277,7 +277,7 @@ Partial Public Class FrmOrderProductionSort
 
     End Sub
 
-    Private Sub CmbItemName_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CmbItemName_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbItemName.Leave
         Try
             If CmbItemName.Text.Trim <> "" Then
 
@@ -337,7 +337,7 @@ Partial Public Class FrmOrderProductionSort
 
         End Try
     End Sub
-    Private Sub TxtInvoiceNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtInvoiceNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtInvoiceNo.KeyUp
         ' When the date picker is disabled, Enter skips it and goes straight to the cost center.
         If DTInvoice.Enabled = False Then
             ' Focus errors are ignored so a key press never raises an error.
@@ -355,14 +355,14 @@ Partial Public Class FrmOrderProductionSort
 
         End If
     End Sub
-    Private Sub BtnNew_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub BtnNew_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BtnNew.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
                 TxtInvoiceNo.Focus()
         End Select
     End Sub
-    Private Sub CmbItemName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CmbItemName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbItemName.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
@@ -391,7 +391,7 @@ Partial Public Class FrmOrderProductionSort
                 End If
         End Select
     End Sub
-    Private Sub TxtQty_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtQty_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtQty.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter

@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 Partial Public Class FrmOrderProductionSort
     Inherits System.Windows.Forms.Form
 
-    Private Sub CmbItemNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CmbItemNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbItemNo.KeyUp
         On Error Resume Next
 
         Select Case e.KeyCode
@@ -41,7 +41,7 @@ Partial Public Class FrmOrderProductionSort
                 End If
         End Select
     End Sub
-    Private Sub CmbUnitName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CmbUnitName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbUnitName.KeyUp
         On Error Resume Next
 
         Select Case e.KeyCode
@@ -59,7 +59,7 @@ Partial Public Class FrmOrderProductionSort
 
         ItemsNo = ItemNoR
     End Function
-    Private Sub BtnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBrowse.Click
         Dim frm As New FrmSearchItems
         frm.GETITEMSNO("SIn", CmbItemNo.Text)
         frm.ShowDialog()
@@ -72,7 +72,7 @@ Partial Public Class FrmOrderProductionSort
             CmbUnitName.Focus()
         End If
     End Sub
-    Private Sub BtnBrowse_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub BtnBrowse_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BtnBrowse.KeyUp
         On Error Resume Next
 
         Select Case e.KeyCode
@@ -109,7 +109,7 @@ Partial Public Class FrmOrderProductionSort
         End Try
 
     End Function
-    Private Sub TxtNote_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtNote_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtNote.KeyUp
         On Error Resume Next
 
         Select Case e.KeyCode
@@ -314,7 +314,7 @@ Partial Public Class FrmOrderProductionSort
         Next
 
     End Function
-    Private Sub DGVINVOICER_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs)
+    Private Sub DGVINVOICER_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGVINVOICER.CellFormatting
         Try
             If TxtPrice.PasswordChar = "*" Then
                 If DGVINVOICER.Columns(e.ColumnIndex).Name.Equals("PriceR") Or DGVINVOICER.Columns(e.ColumnIndex).Name.Equals("TotalDetailsR") Or DGVINVOICER.Columns(e.ColumnIndex).Name.Equals("OtherPriceR") Then
@@ -327,7 +327,7 @@ Partial Public Class FrmOrderProductionSort
         End Try
 
     End Sub
-    Private Sub DGVINVOICER_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGVINVOICER_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICER.CellValueChanged
         Try
             If BtnSave.Enabled = True Then
                 ' Only QuantityR and PriceR edits trigger the recalculation, so the cells
@@ -339,13 +339,13 @@ Partial Public Class FrmOrderProductionSort
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub DGVINVOICER_DataError(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+    Private Sub DGVINVOICER_DataError(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DGVINVOICER.DataError
         Try
         Catch ex As Exception
             ex.ToString()
         End Try
     End Sub
-    Private Sub DGVINVOICER_RowsAdded(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs)
+    Private Sub DGVINVOICER_RowsAdded(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DGVINVOICER.RowsAdded
         Try
             Dim i As Integer = 1
             For Each row As DataGridViewRow In DGVINVOICER.Rows

@@ -190,8 +190,8 @@ Partial Public Class FrmOrderProductionSort
     Friend WithEvents OfferItemR As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents LblBrCode As System.Windows.Forms.Label
 
-    Dim Clsmain As Classes.ClsClasses
-    Dim ClsPer As Classes.ClsPermissions
+    Dim Clsmain As New Classes.ClsClasses
+    Dim ClsPer As New Classes.ClsPermissions
     Dim X As Boolean
     Dim Ad As SqlDataAdapter
     ''' <summary>
@@ -200,15 +200,11 @@ Partial Public Class FrmOrderProductionSort
     ''' or unique column, updates through the adapter throw.
     ''' </summary>
     Dim cmd As SqlCommandBuilder
-    ''' <summary>
-    ''' Each of these tables is Nothing until something assigns it. A handler that touches one
-    ''' earlier throws a NullReferenceException.
-    ''' </summary>
-    Dim TbD As DataTable
-    Dim TbE As DataTable
-    Dim TbR As DataTable
-    Dim TbC As DataTable
-    Dim TbU As DataTable
+    Dim TbD As New DataTable
+    Dim TbE As New DataTable
+    Dim TbR As New DataTable
+    Dim TbC As New DataTable
+    Dim TbU As New DataTable
     ''' <summary>
     ''' This adapter and the builder below are separate instances from the pair above, so each pair
     ''' keeps its own generated commands.

@@ -86,7 +86,7 @@ Partial Public Class FrmOrderProductionSort
 
     End Sub
 
-    Private Sub DGVINVOICE_CellFormatting(sender As Object, e As System.Windows.Forms.DataGridViewCellFormattingEventArgs)
+    Private Sub DGVINVOICE_CellFormatting(sender As Object, e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGVINVOICE.CellFormatting
 
 
         Try
@@ -105,7 +105,7 @@ Partial Public Class FrmOrderProductionSort
 
     End Sub
 
-    Private Sub DGVINVOICE_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGVINVOICE_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICE.CellDoubleClick
         ' Opening the item card is blocked while BtnSave is enabled. It also needs permission 22.
         If BtnSave.Enabled = True Then
             Exit Sub
@@ -119,12 +119,12 @@ Partial Public Class FrmOrderProductionSort
         End If
     End Sub
 
-    Private Sub CmbWarehoseName_SelectionChangeCommitted(sender As Object, e As System.EventArgs)
+    Private Sub CmbWarehoseName_SelectionChangeCommitted(sender As Object, e As System.EventArgs) Handles CmbWarehoseName.SelectionChangeCommitted
         Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
 
     End Sub
 
-    Private Sub CmbWarehoseName_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CmbWarehoseName_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles CmbWarehoseName.KeyUp
 
         On Error Resume Next
         Select Case e.KeyCode
@@ -165,11 +165,11 @@ Partial Public Class FrmOrderProductionSort
 
     End Sub
 
-    Private Sub BtnBrowseGaid_Click(sender As Object, e As System.EventArgs)
+    Private Sub BtnBrowseGaid_Click(sender As Object, e As System.EventArgs) Handles BtnBrowseGaid.Click
         LblGaidNo_Click(sender, e)
     End Sub
 
-    Private Sub BtnEditPrice_Click(sender As Object, e As System.EventArgs)
+    Private Sub BtnEditPrice_Click(sender As Object, e As System.EventArgs) Handles BtnEditPrice.Click
         UpdatePriceItems()
     End Sub
     ''' <summary>
@@ -443,7 +443,7 @@ Partial Public Class FrmOrderProductionSort
         Return ResultStr
     End Function
 
-    Private Sub DGVINVOICER_CellContentClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGVINVOICER_CellContentClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICER.CellContentClick
 
     End Sub
 

@@ -174,7 +174,7 @@ Partial Public Class FrmProductionExpenses
 
             ' BETWEEN includes both the from and to dates. The date range and FrmValue match the
             ' item query, so the invoices listed line up with the item rows.
-            Ad = New SqlDataAdapter("Select InvoiceCode as InvoiceCodeR,InvoiceIDR,DateGr as DateGrR,TotalInv as TotalInvR,BonusPercent as BonusPercentR,ProvInvNo as ProvInvNoR,DiscountInv as DiscountInvR,NetInv as NetInvR" & _
+            Ad = New SqlDataAdapter("Select InvoiceCode as InvoiceCodeR,InvoiceID as InvoiceIDR,DateGr as DateGrR,TotalInv as TotalInvR,BonusPercent as BonusPercentR,ProvInvNo as ProvInvNoR,DiscountInv as DiscountInvR,NetInv as NetInvR" & _
            " from AllInvoices where BranchID =@BranchID And FinancialID= @FinancialID And DateGr  BETWEEN @FromDate AND @ToDate" & _
            "  And FrmValue=23 ", SqlConstring)
             Ad.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID)

@@ -116,7 +116,7 @@ Partial Public Class FrmProductionExpenses
             For Each ROWS As DataGridViewRow In DGVINVOICM.Rows
 
                 If Not ROWS.IsNewRow Then
-                    If Not Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", ROWS.Cells("TotalInvR").Value, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 23).ToString = "" Then
+                    If Not Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", ROWS.Cells("InvoiceIDR").Value, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 23).ToString = "" Then
                         Clsmain.ValdationPostDoc(23, ROWS.Cells("InvoiceCodeR").Value, Math.Round(Val(ROWS.Cells("TotalInvR").Value), 2))
                     End If
                 End If
@@ -152,19 +152,19 @@ Partial Public Class FrmProductionExpenses
         con.Close()
     End Sub
 
-    Private Sub BtnPrevious_Click(sender As Object, e As EventArgs)
+    Private Sub BtnPrevious_Click(sender As Object, e As EventArgs) Handles BtnPrevious.Click
 
         BTNPREVIETRECORD()
 
     End Sub
 
-    Private Sub BtnNext_Click(sender As Object, e As EventArgs)
+    Private Sub BtnNext_Click(sender As Object, e As EventArgs) Handles BtnNext.Click
 
         BTNNEXTRECORD()
 
     End Sub
 
-    Private Sub BtnLast_Click(sender As Object, e As EventArgs)
+    Private Sub BtnLast_Click(sender As Object, e As EventArgs) Handles BtnLast.Click
 
         BTNLASTRECORD()
 
@@ -227,7 +227,7 @@ Partial Public Class FrmProductionExpenses
         End Try
     End Sub
 
-    Private Sub BtnFirst_Click(sender As Object, e As EventArgs)
+    Private Sub BtnFirst_Click(sender As Object, e As EventArgs) Handles BtnFirst.Click
 
         BTNFIRSTRECORD()
 
@@ -403,7 +403,7 @@ Partial Public Class FrmProductionExpenses
     End Sub
 
 
-    Private Sub BtnNew_Click(sender As Object, e As EventArgs)
+    Private Sub BtnNew_Click(sender As Object, e As EventArgs) Handles BtnNew.Click
         NEWRECORD()
     End Sub
 
@@ -496,7 +496,7 @@ Partial Public Class FrmProductionExpenses
 
         End Try
     End Sub
-    Private Sub BtnSave_Click(sender As Object, e As EventArgs)
+    Private Sub BtnSave_Click(sender As Object, e As EventArgs) Handles BtnSave.Click
         BTNSAVEANDUPDATERECORD()
     End Sub
     Private Sub BTNSAVEANDUPDATERECORD()
@@ -522,7 +522,7 @@ Partial Public Class FrmProductionExpenses
             End If
         End If
     End Sub
-    Private Sub BtnDelete_Click(sender As Object, e As EventArgs)
+    Private Sub BtnDelete_Click(sender As Object, e As EventArgs) Handles BtnDelete.Click
         DELETERECORDmESSGE()
     End Sub
     Sub ListNoShow()

@@ -55,7 +55,7 @@ Partial Public Class FrmProductionExpenses
     End Function
 #End Region
 
-    Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         BTNEDITRECORD()
     End Sub
 
@@ -71,10 +71,10 @@ Partial Public Class FrmProductionExpenses
         Else
         End If
     End Sub
-    Private Sub BtnUndo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnUndo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUndo.Click
         BTNUNDORECORD()
     End Sub
-    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
         Me.Close()
     End Sub
 #End Region
@@ -87,12 +87,12 @@ Partial Public Class FrmProductionExpenses
         Me.Close()
         frm.Show()
     End Sub
-    Private Sub BtnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFind.Click
         BTNFINDRECORD()
     End Sub
 #End Region
 #Region "Printed..."
-    Private Sub BtnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrint.Click
         BTNPRINTED()
     End Sub
 
@@ -136,7 +136,7 @@ Partial Public Class FrmProductionExpenses
         End Try
     End Function
 #End Region
-    Private Sub TxtInvoiceNo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtInvoiceNo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtInvoiceNo.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Suppressing Enter here stops the key press. KeyUp then moves the focus.
             e.SuppressKeyPress = True
@@ -150,7 +150,7 @@ Partial Public Class FrmProductionExpenses
         End If
     End Sub
 
-    Private Sub TxtInvoiceNo_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtInvoiceNo_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtInvoiceNo.KeyUp
         ' When the date picker is disabled, Enter skips past it to the note.
         If DTInvoice.Enabled = False Then
             On Error Resume Next
@@ -167,7 +167,7 @@ Partial Public Class FrmProductionExpenses
         End If
     End Sub
 
-    Private Sub BtnNew_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub BtnNew_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BtnNew.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
             Case Keys.Enter
@@ -319,7 +319,7 @@ Partial Public Class FrmProductionExpenses
         con.Close()
     End Sub
 
-    Private Sub DGVINVOICEE_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGVINVOICEE_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICEE.CellClick
         Try
             If e.ColumnIndex = Me.DGVINVOICEE.Columns("DelE").Index Then
 
@@ -335,11 +335,11 @@ Partial Public Class FrmProductionExpenses
         End Try
     End Sub
 
-    Private Sub DGVINVOICEE_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGVINVOICEE_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICEE.CellContentClick
 
     End Sub
 
-    Private Sub DGVINVOICEE_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+    Private Sub DGVINVOICEE_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DGVINVOICEE.DataError
         Try
 
         Catch ex As Exception
@@ -351,7 +351,7 @@ Partial Public Class FrmProductionExpenses
     ''' Renumbers SE from 1 over the whole grid each time rows are added. Numbering stops at the
     ''' separator row, and rows after it keep their old numbers.
     ''' </summary>
-    Private Sub DGVINVOICEE_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs)
+    Private Sub DGVINVOICEE_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DGVINVOICEE.RowsAdded
         Try
             Dim i As Integer = 1
             For Each R As DataGridViewRow In Me.DGVINVOICEE.Rows
@@ -367,7 +367,7 @@ Partial Public Class FrmProductionExpenses
         End Try
     End Sub
 
-    Private Sub BtnAddCostPrice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnAddCostPrice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddCostPrice.Click
         FillGridEx("N")
         RefreshAllData()
     End Sub

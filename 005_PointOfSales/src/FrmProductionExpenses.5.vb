@@ -18,7 +18,7 @@ Partial Public Class FrmProductionExpenses
         Next
     End Function
 
-    Private Sub DGVINVOICM_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs)
+    Private Sub DGVINVOICM_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles DGVINVOICM.RowsAdded
         Try
             ' Renumbers every row from 1 on each add so SR stays sequential; the new-row
             ' placeholder is skipped and left blank.
@@ -37,7 +37,7 @@ Partial Public Class FrmProductionExpenses
     End Sub
 
 
-    Private Sub DGVINVOICEC_RowsAdded1(sender As Object, e As DataGridViewRowsAddedEventArgs)
+    Private Sub DGVINVOICEC_RowsAdded1(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles DGVINVOICEC.RowsAdded
 
         Try
             Dim rowNumber = 1
@@ -59,7 +59,7 @@ Partial Public Class FrmProductionExpenses
         End Try
     End Sub
 
-    Private Sub DGVINVOICM_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGVINVOICM_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVINVOICM.CellContentClick
 
     End Sub
 End Class

@@ -68,4 +68,79 @@ Friend Module ModPointOfSales
     Public RecordBefer As Integer = 0
     Public AmountBefer As String = ""
     Public UserOldNo As String = ""
+
+    ' The Classes helpers that this part's windows call by their bare names, as Clsmain and
+    ' ClsPer would answer them.
+    Private ReadOnly Cls As New Classes.ClsClasses
+    Private ReadOnly Per As New Classes.ClsPermissions
+
+    Public Function GetMsg(ByVal Key As String) As String
+        Return Cls.GetMsg(Key)
+    End Function
+    Public Function GetEnter2(ByVal TABLE As String, ByVal FIELD As String)
+        Return Cls.GetEnter2(TABLE, FIELD)
+    End Function
+    Public Function GetEnter4(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal VALUE1 As Object)
+        Return Cls.GetEnter4(TABLE, FIELD, FIELD1, VALUE1)
+    End Function
+    Public Function GetEnter6(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal VALUE1 As Object, ByVal FIELD2 As String, ByVal VALUE2 As Object)
+        Return Cls.GetEnter6(TABLE, FIELD, FIELD1, VALUE1, FIELD2, VALUE2)
+    End Function
+    Public Function GetEnter8(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal VALUE1 As Object, ByVal FIELD2 As String, ByVal VALUE2 As Object, ByVal FIELD3 As String, ByVal VALUE3 As Object)
+        Return Cls.GetEnter8(TABLE, FIELD, FIELD1, VALUE1, FIELD2, VALUE2, FIELD3, VALUE3)
+    End Function
+    Public Function GetCount9(ByVal TABLE As String, ByVal FIELD1 As String, ByVal VALUE1 As Object, ByVal FIELD2 As String, ByVal VALUE2 As Object, ByVal FIELD3 As String, ByVal VALUE3 As Object, ByVal FIELD4 As String, ByVal VALUE4 As Object)
+        Return Cls.GetCount9(TABLE, FIELD1, VALUE1, FIELD2, VALUE2, FIELD3, VALUE3, FIELD4, VALUE4)
+    End Function
+    Public Function MaxRecord2(ByVal TABLE As String, ByVal FIELD As String)
+        Return Cls.MaxRecord2(TABLE, FIELD)
+    End Function
+    Public Function MaxRecord8(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal VALUE1 As Object, ByVal FIELD2 As String, ByVal VALUE2 As Object, ByVal FIELD3 As String, ByVal VALUE3 As Object)
+        Return Cls.MaxRecord8(TABLE, FIELD, FIELD1, VALUE1, FIELD2, VALUE2, FIELD3, VALUE3)
+    End Function
+    Public Function HasPermission(ByVal PerStr As String, ByVal PerNo As Integer) As Boolean
+        Return Per.HasPermission(PerStr, PerNo)
+    End Function
+    Public Function PricsItems(ByVal ItemID As String, ByVal UnitID As Object, ByVal BraID As Object, ByVal Level As Object)
+        Return Cls.PricsItems(ItemID, UnitID, BraID, Level)
+    End Function
+    Public Sub GetBatchNo(ByVal ItemID As String, ByVal BraID As String, ByVal WareID As Object, ByVal COMBO As Object)
+        Cls.GetBatchNo(ItemID, BraID, WareID, COMBO)
+    End Sub
+    Public Function GetDis(ByVal Amount As Object) As String
+        Return Cls.GetDis(Amount)
+    End Function
+    Public Function GetUnitBarcode(ByVal Code As String)
+        Return Cls.GetUnitBarcode(Code)
+    End Function
+    Public Sub FILLCOMBOBOXUSER8(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal VALUE2 As Object, ByVal FIELD3 As String, ByVal VALUE3 As Object, ByVal LIST As Object, ByVal CurrentNo As String, ByVal PerString As String)
+        Cls.FILLCOMBOBOXUSER8(TABLE, FIELD, FIELD1, FIELD2, VALUE2, FIELD3, VALUE3, LIST, CurrentNo, PerString)
+    End Sub
+    Public Function GetRegValue(ByVal AppName As String, ByVal Key As String)
+        Return Cls.GetRegValue(AppName, Key)
+    End Function
+    Public Function GetApplicationName() As String
+        Return Cls.GetApplicationName()
+    End Function
+
+    ''' <summary>
+    ''' The journal entry (MoveID) that posts document DocNo of type FrmValue in the branch and
+    ''' year, 0 while the document is not posted.
+    ''' </summary>
+    Public Function DocmentPost(ByVal BraID As String, ByVal FinID As String, ByVal DocNo As String, ByVal FrmValue As String)
+        Return Val(Cls.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", DocNo, "BranchID", BraID, "FinancialID", FinID, "GaneralType", FrmValue))
+    End Function
+
+    ''' <summary>
+    ''' Switches the keyboard to the first installed input language whose culture starts with the
+    ''' name given ("ar-SA", "en"); the layout stays as it is when none does.
+    ''' </summary>
+    Public Sub SetKeyboardLanguage(ByVal Culture As String)
+        For Each Lang As InputLanguage In InputLanguage.InstalledInputLanguages
+            If Lang.Culture.Name.StartsWith(Culture, StringComparison.OrdinalIgnoreCase) Then
+                InputLanguage.CurrentInputLanguage = Lang
+                Exit Sub
+            End If
+        Next
+    End Sub
 End Module
