@@ -426,7 +426,7 @@ Partial Public Class MainMDI
 #End Region
 
 #Region "Information System"
-    Private Sub BtnInformation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnInformation.Click
+    Private Sub BtnInformation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnInformation.Click, FrmInfoSystem.Click
         Try
             Dim MyChildForm As New FrmInformationSystem
             MyChildForm.MdiParent = Me

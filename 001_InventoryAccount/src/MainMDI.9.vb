@@ -219,7 +219,7 @@ Partial Public Class MainMDI
         BTNEXITSYSTEM()
     End Sub
 
-    Private Sub TColuc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TColuc.Click
+    Private Sub TColuc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TColuc.Click, FrnCal.Click
         Dim i As Int32
         ' Shell returns the process ID of the started program. The calculator window opens at
         ' normal size and takes the focus.

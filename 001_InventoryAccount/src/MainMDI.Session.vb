@@ -74,6 +74,44 @@ Partial Public Class MainMDI
         End If
     End Sub
 
+    ' The menu items that run the same members as the toolbar and the keys.
+    Private Sub FrmExitSystem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmExitSystem.Click
+        BTNEXITSYSTEM()
+    End Sub
+    Private Sub FrmLogoutUser_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmLogoutUser.Click
+        ExitCurrentUser()
+    End Sub
+    Private Sub FrmCloseForm_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmCloseForm.Click
+        CloseAllForms()
+    End Sub
+    Private Sub FrmEngLang_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmEngLang.Click
+        ChangeLanguageRun()
+    End Sub
+    Private Sub FrmIconsForm_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmIconsForm.Click
+        HideIcos()
+    End Sub
+    Private Sub FrmSytemArams_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmSytemArams.Click
+        AramsData()
+    End Sub
+    Private Sub FrmUserPerm_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmUserPerm.Click
+        UserLogin()
+    End Sub
+    Private Sub FrmSystemOp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmSystemOp.Click
+        SystemOptions()
+    End Sub
+    Private Sub FrmRecordMove_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmRecordMove.Click, FrmSysRecord.Click, FrmStatRecord.Click
+        RecordUser()
+    End Sub
+    Private Sub FrmTransferFinger_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmTransferFinger.Click
+        TransferDivece()
+    End Sub
+    Private Sub FrmRotatAccount_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmRotatAccount.Click
+        OpenChild(New FrmTransferBalance)
+    End Sub
+    Private Sub FrmActiveSystem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmActiveSystem.Click
+        OpenChild(New SettingSystem.FrmRegisteration)
+    End Sub
+
     Public Sub AramsData()
         OpenChild(New FrmArams)
     End Sub
