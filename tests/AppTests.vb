@@ -39,11 +39,7 @@ Public Class AppTests
     ''' </summary>
     Private Function NewCompanyFile() As String
         Dim Name As String = "App" & Guid.NewGuid.ToString("N").Substring(0, 8)
-        Dim Files As New ClsFiles
-        Files.Setvalues("", "", "", "", "False", "ar-Sa", "", ServerAddress, "1", "sa", "sa")
-        Using Pr As New FrmProgressBackup With {.TR = "N", .PathBackup = Name}
-            Pr.ShowDialog()
-        End Using
+        Dim ConString As String = NewCompanyDatabase(Name)
         Dim App As String = Cls.GetApplicationName
         Cls.SetCommCurrentUserVar(App, "DataPath", ServerAddress)
         Cls.SetCommCurrentUserVar(App, "AppTyp", "1")
@@ -52,7 +48,7 @@ Public Class AppTests
         Cls.SetCommCurrentUserVar(App, "NameDB", Name)
         FClos = "0"
         ModInventory_Account.FYear = False
-        Return ConnectionString(Name)
+        Return ConString
     End Function
 
     ''' <summary>

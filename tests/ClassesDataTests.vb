@@ -114,6 +114,18 @@ Public Class ClassesDataTests
     End Sub
 
     <Fact>
+    Public Sub SaveAccAddsTheAccountUnderItsParentWithItsBalances()
+        Dim Company As String = NewCompanyDatabase("Acc" & Guid.NewGuid.ToString("N").Substring(0, 8))
+        Cls.Setvalues(Company, "1", "1", "1", "False", "ar-Sa", "2026/01/01", "2026/12/31")
+        Cls.SaveAcc("1", "الأصول", "0", 0, "", "Assets", 0, 0)
+        Cls.SaveAcc("11", "النقدية", "1", 0, "", "Cash", 0, 0)
+        Assert.Equal("2", Cls.GetEnter4("TreeAccount", "LevelAccount", "AccID", "11"))
+        Assert.Equal("1", Cls.GetEnter4("TreeAccount", "MainAccountNo", "AccID", "11"))
+        Assert.Equal(2, Cls.GetCount3("AccountBalance", "BranchID", 1))
+        Assert.Equal(2, Cls.GetCount3("AllTransfer", "FrmValue", 9))
+    End Sub
+
+    <Fact>
     Public Sub AmountsFollowThePriceDecimals()
         Assert.Equal("1234.500", Cls.GetDis(1234.5))
         Assert.Equal(1234.5, Cls.GetDisNo("1,234.500"))

@@ -26,6 +26,18 @@ Public Module TestServer
         Return ConnectionString(Name)
     End Function
 
+    ''' <summary>
+    ''' A new company file made by FrmProgressBackup, as the login window makes one.
+    ''' </summary>
+    Public Function NewCompanyDatabase(ByVal Name As String) As String
+        Dim Files As New FilesManager.ClsFiles
+        Files.Setvalues("", "", "", "", "False", "ar-Sa", "", ServerAddress, "1", "sa", "sa")
+        Using Pr As New FilesManager.FrmProgressBackup With {.TR = "N", .PathBackup = Name}
+            Pr.ShowDialog()
+        End Using
+        Return ConnectionString(Name)
+    End Function
+
     Public Sub Execute(ByVal ConString As String, ByVal Sql As String)
         Using Con As New SqlConnection(ConString)
             Con.Open()

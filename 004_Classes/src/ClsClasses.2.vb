@@ -422,7 +422,7 @@ Partial Public Class ClsClasses
                 MySQLCmd.Parameters.Add("@TypeCash", SqlDbType.Int).Direction = ParameterDirection.Input
 
                 ' Values are set by position. Index 8 is the @JoinCostCenter bit, which receives
-                ' DeOrCr.
+                ' DeOrCr as a bit (the client library refuses text such as "0" for a bit).
                 MySQLCmd.Parameters(0).Value = AccNo
                 MySQLCmd.Parameters(1).Value = AccName
                 MySQLCmd.Parameters(2).Value = GetEnter4("TreeAccount", "MainFinalAccount", "AccID", MainAcc)
@@ -432,7 +432,7 @@ Partial Public Class ClsClasses
                 MySQLCmd.Parameters(6).Value = 1
                 ' A root parent at level 1 makes the new account level 2.
                 MySQLCmd.Parameters(7).Value = GetEnter4("TreeAccount", "LevelAccount", "AccID", MainAcc) + 1
-                MySQLCmd.Parameters(8).Value = DeOrCr
+                MySQLCmd.Parameters(8).Value = Val(DeOrCr) <> 0
                 MySQLCmd.Parameters(9).Value = AccNameEng
                 MySQLCmd.Parameters(10).Value = TaxNo
                 MySQLCmd.Parameters(11).Value = 0
