@@ -1,60 +1,9 @@
-Imports System.Data.SqlClient
-Imports System.Runtime.CompilerServices
+Imports Classes
 
 ''' <summary>
-''' What the search windows below share: a search box over a list that is filled again as the
-''' text changes; a double click or Enter picks the current row, Escape closes with nothing.
+''' The search windows below show the names in the current language.
 ''' </summary>
 Friend Module SearchWindows
-    Function NewSearchList(ByVal Frm As Form, ByVal Search As TextBox) As DataGridView
-        Dim Grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
-            .AllowUserToDeleteRows = False, .MultiSelect = False, .RowHeadersVisible = False,
-            .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .BackgroundColor = Color.WhiteSmoke,
-            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
-        Search.Dock = DockStyle.Top
-        Frm.Controls.Add(Grid)
-        Frm.Controls.Add(Search)
-        Frm.Font = New Font("Tahoma", 9.0!)
-        Frm.Size = New Size(640, 420)
-        Frm.StartPosition = FormStartPosition.CenterParent
-        Frm.RightToLeft = If(currentLanguage = "en-Us", RightToLeft.No, RightToLeft.Yes)
-        Frm.MinimizeBox = False
-        Frm.MaximizeBox = False
-        Frm.ShowInTaskbar = False
-        Frm.KeyPreview = True
-        AddHandler Frm.KeyDown, Sub(s, e) If e.KeyCode = Keys.Escape Then Frm.Close()
-        Return Grid
-    End Function
-
-    ''' <summary>
-    ''' The rows of the SQL, its values given as @V0, @V1 …; the grid shows the columns named in
-    ''' Headers ("Column|Arabic|English"), in that order, and hides the others.
-    ''' </summary>
-    Sub FillList(ByVal Grid As DataGridView, ByVal Headers() As String, ByVal Sql As String, ByVal ParamArray Values() As Object)
-        Dim Tb As New DataTable
-        Try
-            Using Ad As New SqlDataAdapter(Sql, SqlConstring)
-                For i As Integer = 0 To Values.Length - 1
-                    Ad.SelectCommand.Parameters.AddWithValue("@V" & i, Values(i))
-                Next
-                Ad.Fill(Tb)
-            End Using
-        Catch ex As Exception
-        End Try
-        Grid.DataSource = Tb
-        For Each Col As DataGridViewColumn In Grid.Columns
-            Col.Visible = False
-        Next
-        For i As Integer = 0 To Headers.Length - 1
-            Dim P() As String = Headers(i).Split("|"c)
-            If Grid.Columns.Contains(P(0)) Then
-                Grid.Columns(P(0)).Visible = True
-                Grid.Columns(P(0)).HeaderText = If(currentLanguage = "en-Us", P(2), P(1))
-                Grid.Columns(P(0)).DisplayIndex = i
-            End If
-        Next
-    End Sub
-
     Function LangField(ByVal Field As String) As String
         Return If(currentLanguage = "en-Us", Field & "Eng", Field)
     End Function
@@ -75,7 +24,7 @@ Public Class FrmSearchItemsAll
 
     Public Sub New()
         Name = "FrmSearchItemsAll" : Text = "البحث عن الأصناف - Item Search"
-        Grid = NewSearchList(Me, TxtSearch)
+        Grid = ClsListWindows.NewListGrid(Me, TxtSearch)
     End Sub
 
     ''' <summary>
@@ -90,7 +39,7 @@ Public Class FrmSearchItemsAll
     End Sub
 
     Private Sub TxtSearch_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TxtSearch.TextChanged
-        FillList(Grid, {"ItemID|رقم الصنف|Item No.", "ItemName|اسم الصنف|Item Name", "Warehouse|المستودع|Warehouse", "BatchNo|رقم التشغيلة|Batch No.", "QuantityAv|الكمية المتوفرة|Quantity"},
+        ClsListWindows.FillList(Grid, {"ItemID|رقم الصنف|Item No.", "ItemName|اسم الصنف|Item Name", "Warehouse|المستودع|Warehouse", "BatchNo|رقم التشغيلة|Batch No.", "QuantityAv|الكمية المتوفرة|Quantity"},
                  "SELECT Items.ItemID,Items." & LangField("ItemName") & " AS ItemName,Quantity.WareHouseID,BranchsAndWarehouse." & LangField("BWBrWaName") & " AS Warehouse,Quantity.BatchNo,Quantity.QuantityAv FROM Items" &
                  " LEFT JOIN Quantity ON Quantity.ItemID=Items.ItemID AND Quantity.BranchID=@V0 LEFT JOIN BranchsAndWarehouse ON BranchsAndWarehouse.BWCode=Quantity.WareHouseID" &
                  " WHERE Items.ItemID LIKE @V1 OR Items.ItemName LIKE @V2 OR Items.ItemNameEng LIKE @V2 ORDER BY Items.ItemID", BranchID, TxtSearch.Text & "%", "%" & TxtSearch.Text & "%")
@@ -127,7 +76,7 @@ Public Class FrmSearchItems
 
     Public Sub New()
         Name = "FrmSearchItems" : Text = "قائمة الأصناف - Items List"
-        Grid = NewSearchList(Me, TxtSearch)
+        Grid = ClsListWindows.NewListGrid(Me, TxtSearch)
     End Sub
 
     ''' <summary>
@@ -144,7 +93,7 @@ Public Class FrmSearchItems
     End Sub
 
     Private Sub TxtSearch_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TxtSearch.TextChanged
-        FillList(Grid, {"ItemID|رقم الصنف|Item No.", "ItemName|اسم الصنف|Item Name"},
+        ClsListWindows.FillList(Grid, {"ItemID|رقم الصنف|Item No.", "ItemName|اسم الصنف|Item Name"},
                  "SELECT ItemID," & LangField("ItemName") & " AS ItemName FROM Items WHERE ItemID LIKE @V0 OR ItemName LIKE @V1 OR ItemNameEng LIKE @V1 ORDER BY ItemID",
                  TxtSearch.Text & "%", "%" & TxtSearch.Text & "%")
     End Sub
@@ -177,7 +126,7 @@ Public Class FrmSearchData
 
     Public Sub New()
         Name = "FrmSearchData" : Text = "بحث - Search"
-        Grid = NewSearchList(Me, TxtSearch)
+        Grid = ClsListWindows.NewListGrid(Me, TxtSearch)
     End Sub
 
     Private Sub FrmSearchData_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
@@ -197,7 +146,7 @@ Public Class FrmSearchData
             Case "20" : Sql = "SELECT ProviderCustomerID AS Code," & LangField("PCName") & " AS Name FROM ProviderCustomers WHERE FrmValueCust=0"
             Case Else : Exit Sub
         End Select
-        FillList(Grid, {"Code|الرقم|No.", "Name|الاسم|Name"}, "SELECT * FROM (" & Sql & ") AS L WHERE Name LIKE @V0 ORDER BY Code", "%" & TxtSearch.Text & "%")
+        ClsListWindows.FillList(Grid, {"Code|الرقم|No.", "Name|الاسم|Name"}, "SELECT * FROM (" & Sql & ") AS L WHERE Name LIKE @V0 ORDER BY Code", "%" & TxtSearch.Text & "%")
     End Sub
 
     Private Sub Grid_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles Grid.CellDoubleClick

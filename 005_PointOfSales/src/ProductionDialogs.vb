@@ -1,4 +1,4 @@
-Imports System.Data.SqlClient
+Imports Classes
 
 ''' <summary>
 ''' The customers' bookings (FrmValue 30) of every branch in the current year. A double click
@@ -12,13 +12,13 @@ Public Class FrmReportOfBookingCustomerBranchs
 
     Public Sub New()
         Name = "FrmReportOfBookingCustomerBranchs" : Text = "حجوزات العملاء في الفروع - Customer Bookings by Branch"
-        Grid = NewReportGrid(Me)
+        Grid = ClsListWindows.NewListGrid(Me)
         KeyPreview = True
     End Sub
 
     Private Sub FrmReportOfBookingCustomerBranchs_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim Eng As String = If(currentLanguage = "en-Us", "Eng", "")
-        FillReport(Grid, {"Branch|الفرع|Branch", "InvoiceID|رقم الحجز|Booking No.", "DateGr|التاريخ|Date", "Customer|العميل|Customer", "NetInv|الصافي|Net"},
+        ClsListWindows.FillList(Grid, {"Branch|الفرع|Branch", "InvoiceID|رقم الحجز|Booking No.", "DateGr|التاريخ|Date", "Customer|العميل|Customer", "NetInv|الصافي|Net"},
                    "SELECT AllInvoices.BranchID,BranchsAndWarehouse.BWBrWaName" & Eng & " AS Branch,AllInvoices.InvoiceID,AllInvoices.DateGr," &
                    "Case When AllInvoices.PrCuID=0 Then AllInvoices.CustomerName Else ProviderCustomers.PCName" & Eng & " End AS Customer,AllInvoices.NetInv FROM AllInvoices" &
                    " LEFT JOIN BranchsAndWarehouse ON BranchsAndWarehouse.BWCode=AllInvoices.BranchID LEFT JOIN ProviderCustomers ON ProviderCustomers.ProviderCustomerID=AllInvoices.PrCuID" &
@@ -54,62 +54,15 @@ Public Class FrmReportOfAllTransUser
 
     Public Sub New()
         Name = "FrmReportOfAllTransUser" : Text = "سجل عمليات المستخدمين - User Activity Log"
-        Grid = NewReportGrid(Me)
+        Grid = ClsListWindows.NewListGrid(Me)
         Size = New Size(900, 420)
     End Sub
 
     Private Sub FrmReportOfAllTransUser_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        FillReport(Grid, {"TransferDesc|العملية|Operation", "UserName|المستخدم|User", "PCName|الجهاز|Computer", "TransferDate|التاريخ|Date", "TransferTime|الوقت|Time",
+        ClsListWindows.FillList(Grid, {"TransferDesc|العملية|Operation", "UserName|المستخدم|User", "PCName|الجهاز|Computer", "TransferDate|التاريخ|Date", "TransferTime|الوقت|Time",
                           "AmountBefore|المبلغ قبل|Amount Before", "AmountAfter|المبلغ بعد|Amount After", "RecordsBefore|السطور قبل|Lines Before", "RecordsAfter|السطور بعد|Lines After",
                           "DateBefore|التاريخ قبل|Date Before", "DateAfter|التاريخ بعد|Date After"},
                    "SELECT AllTransfer.*,UsersData.UserName FROM AllTransfer LEFT JOIN UsersData ON UsersData.UserID=AllTransfer.UserID" &
                    " WHERE AllTransfer.FrmValue=@V0 AND AllTransfer.DocNo=@V1 AND AllTransfer.BranchID=@V2 ORDER BY AllTransfer.TransferDate,AllTransfer.TransferTime", FrmTypeID, FrmInINo, BranchID)
     End Sub
 End Class
-
-''' <summary>
-''' The list the two windows above show: read-only, a row at a time, right to left in Arabic.
-''' </summary>
-Friend Module ReportWindows
-    Function NewReportGrid(ByVal Frm As Form) As DataGridView
-        Dim Grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
-            .AllowUserToDeleteRows = False, .MultiSelect = False, .RowHeadersVisible = False,
-            .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .BackgroundColor = Color.WhiteSmoke,
-            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
-        Frm.Controls.Add(Grid)
-        Frm.Font = New Font("Tahoma", 9.0!)
-        Frm.Size = New Size(640, 420)
-        Frm.StartPosition = FormStartPosition.CenterParent
-        Frm.RightToLeft = If(currentLanguage = "en-Us", RightToLeft.No, RightToLeft.Yes)
-        Return Grid
-    End Function
-
-    ''' <summary>
-    ''' The rows of the SQL, its values given as @V0, @V1 …; the grid shows the columns named in
-    ''' Headers ("Column|Arabic|English"), in that order, and hides the others.
-    ''' </summary>
-    Sub FillReport(ByVal Grid As DataGridView, ByVal Headers() As String, ByVal Sql As String, ByVal ParamArray Values() As Object)
-        Dim Tb As New DataTable
-        Try
-            Using Ad As New SqlDataAdapter(Sql, SqlConstring)
-                For i As Integer = 0 To Values.Length - 1
-                    Ad.SelectCommand.Parameters.AddWithValue("@V" & i, Values(i))
-                Next
-                Ad.Fill(Tb)
-            End Using
-        Catch ex As Exception
-        End Try
-        Grid.DataSource = Tb
-        For Each Col As DataGridViewColumn In Grid.Columns
-            Col.Visible = False
-        Next
-        For i As Integer = 0 To Headers.Length - 1
-            Dim P() As String = Headers(i).Split("|"c)
-            If Grid.Columns.Contains(P(0)) Then
-                Grid.Columns(P(0)).Visible = True
-                Grid.Columns(P(0)).HeaderText = If(currentLanguage = "en-Us", P(2), P(1))
-                Grid.Columns(P(0)).DisplayIndex = i
-            End If
-        Next
-    End Sub
-End Module

@@ -1,4 +1,4 @@
-Imports System.Data.SqlClient
+Imports Classes
 
 ''' <summary>
 ''' Finds a customer (GETTypeNO 0) or a supplier (1) by number or name; the choice comes back in
@@ -9,24 +9,13 @@ Public Class FrmSearchProviderAll
     Public CustSearchNo As String = ""
     Public CustSearchName As String = ""
     Private TypeNo As Integer
-    Private WithEvents TxtSearch As New TextBox With {.Dock = DockStyle.Top}
-    Private WithEvents Grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
-        .AllowUserToDeleteRows = False, .MultiSelect = False, .RowHeadersVisible = False,
-        .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .BackgroundColor = Color.WhiteSmoke,
-        .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+    Private WithEvents TxtSearch As New TextBox
+    Private WithEvents Grid As DataGridView
 
     Public Sub New()
         Name = "FrmSearchProviderAll" : Text = "البحث عن العملاء والموردين - Customer and Supplier Search"
-        Controls.Add(Grid)
-        Controls.Add(TxtSearch)
-        Font = New Font("Tahoma", 9.0!)
+        Grid = ClsListWindows.NewListGrid(Me, TxtSearch)
         Size = New Size(560, 400)
-        StartPosition = FormStartPosition.CenterParent
-        RightToLeft = If(currentLanguage = "en-Us", RightToLeft.No, RightToLeft.Yes)
-        MinimizeBox = False
-        MaximizeBox = False
-        ShowInTaskbar = False
-        KeyPreview = True
     End Sub
 
     ''' <summary>
@@ -41,22 +30,10 @@ Public Class FrmSearchProviderAll
     End Sub
 
     Private Sub TxtSearch_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TxtSearch.TextChanged
-        Dim Tb As New DataTable
         Dim NameField As String = If(currentLanguage = "en-Us", "PCNameEng", "PCName")
-        Try
-            Using Ad As New SqlDataAdapter("SELECT ProviderCustomerID," & NameField & " AS PCName FROM ProviderCustomers WHERE FrmValueCust=@Type AND (CAST(ProviderCustomerID AS nvarchar(50)) LIKE @No OR PCName LIKE @Name OR PCNameEng LIKE @Name) ORDER BY ProviderCustomerID", SqlConstring)
-                Ad.SelectCommand.Parameters.AddWithValue("@Type", TypeNo)
-                Ad.SelectCommand.Parameters.AddWithValue("@No", TxtSearch.Text & "%")
-                Ad.SelectCommand.Parameters.AddWithValue("@Name", "%" & TxtSearch.Text & "%")
-                Ad.Fill(Tb)
-            End Using
-        Catch ex As Exception
-        End Try
-        Grid.DataSource = Tb
-        If Grid.Columns.Contains("PCName") Then
-            Grid.Columns("ProviderCustomerID").HeaderText = If(currentLanguage = "en-Us", "No.", "الرقم")
-            Grid.Columns("PCName").HeaderText = If(currentLanguage = "en-Us", "Name", "الاسم")
-        End If
+        ClsListWindows.FillList(Grid, {"ProviderCustomerID|الرقم|No.", "PCName|الاسم|Name"},
+                                "SELECT ProviderCustomerID," & NameField & " AS PCName FROM ProviderCustomers WHERE FrmValueCust=@V0 AND (CAST(ProviderCustomerID AS nvarchar(50)) LIKE @V1 OR PCName LIKE @V2 OR PCNameEng LIKE @V2) ORDER BY ProviderCustomerID",
+                                TypeNo, TxtSearch.Text & "%", "%" & TxtSearch.Text & "%")
     End Sub
 
     Private Sub Grid_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles Grid.CellDoubleClick
@@ -64,7 +41,6 @@ Public Class FrmSearchProviderAll
     End Sub
 
     Private Sub FrmSearchProviderAll_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Escape Then Close()
         If e.KeyCode = Keys.Enter AndAlso Grid.CurrentRow IsNot Nothing Then Choose()
     End Sub
 
