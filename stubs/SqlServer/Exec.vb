@@ -250,16 +250,9 @@ Partial Public Class Session
     Private Sub Exec(ts As List(Of Tok), vars As Dictionary(Of String, Object))
         Dim head = ts(0).Name
         If FmtOnly AndAlso head <> "SELECT" Then Return
-        Dim used As New HashSet(Of String), usesSys = False
-        Dim sql = TSql.Translate(ts, vars.Keys, used, usesSys)
-        If usesSys Then RefreshSysDbs()
-        Using cmd = Db.CreateCommand()
-            cmd.CommandText = sql
-            For Each n In used
-                cmd.Parameters.AddWithValue(n, If(vars(n), DBNull.Value))
-            Next
+        Using cmd = NewCommand(ts, vars)
             Dim affected As Integer
-            If Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE") IsNot Nothing Then Console.Error.WriteLine(DateTime.Now.ToString("HH:mm:ss.fff ") & sql & " | " & String.Join(", ", used.Select(Function(x) x & "=" & Left(TdsOut.ToStr(vars(x)), 40))))
+            If Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE") IsNot Nothing Then Console.Error.WriteLine(DateTime.Now.ToString("HH:mm:ss.fff ") & cmd.CommandText & " | " & String.Join(", ", cmd.Parameters.Cast(Of SqliteParameter).Select(Function(p) p.ParameterName & "=" & Left(TdsOut.ToStr(p.Value), 40))))
             Using r = cmd.ExecuteReader()
                 If r.FieldCount > 0 Then SendResult(r)
                 While r.NextResult() : End While
@@ -271,16 +264,22 @@ Partial Public Class Session
     End Sub
 
     Private Function Scalar(ts As List(Of Tok), vars As Dictionary(Of String, Object)) As Object
+        Using cmd = NewCommand(ts, vars)
+            Return If(cmd.ExecuteScalar(), DBNull.Value)
+        End Using
+    End Function
+
+    ' The statement translated for SQLite, with the variables that it uses bound.
+    Private Function NewCommand(ts As List(Of Tok), vars As Dictionary(Of String, Object)) As SqliteCommand
         Dim used As New HashSet(Of String), usesSys = False
         Dim sql = TSql.Translate(ts, vars.Keys, used, usesSys)
         If usesSys Then RefreshSysDbs()
-        Using cmd = Db.CreateCommand()
-            cmd.CommandText = sql
-            For Each n In used
-                cmd.Parameters.AddWithValue(n, If(vars(n), DBNull.Value))
-            Next
-            Return If(cmd.ExecuteScalar(), DBNull.Value)
-        End Using
+        Dim cmd = Db.CreateCommand()
+        cmd.CommandText = sql
+        For Each n In used
+            cmd.Parameters.AddWithValue(n, If(vars(n), DBNull.Value))
+        Next
+        Return cmd
     End Function
 
     ' Buffers a result set, types its columns (declared types of base columns, values for expressions), sends it.
