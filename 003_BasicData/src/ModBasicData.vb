@@ -22,10 +22,6 @@ Friend Module ModBasicData
     ''' Switches the keyboard to the input language of Culture ("ar-SA", "en") when one is installed.
     ''' </summary>
     Public Sub SetKeyboardLanguage(ByVal Culture As String)
-        Try
-            Dim Lang As InputLanguage = InputLanguage.FromCulture(New Globalization.CultureInfo(Culture))
-            If Lang IsNot Nothing Then InputLanguage.CurrentInputLanguage = Lang
-        Catch ex As Exception
-        End Try
+        Call New Classes.ClsClasses().SetKeyboardLanguage(Culture)
     End Sub
 End Module

@@ -533,6 +533,21 @@ Partial Public Class ClsClasses
     End Function
 #End Region
 
+#Region "Keyboard"
+    ''' <summary>
+    ''' Switches the keyboard to the first installed input language whose culture starts with the
+    ''' name given ("ar-SA", "en"); the layout stays as it is when none does.
+    ''' </summary>
+    Public Sub SetKeyboardLanguage(ByVal Culture As String)
+        For Each Lang As InputLanguage In InputLanguage.InstalledInputLanguages
+            If Lang.Culture.Name.StartsWith(Culture, StringComparison.OrdinalIgnoreCase) Then
+                InputLanguage.CurrentInputLanguage = Lang
+                Exit Sub
+            End If
+        Next
+    End Sub
+#End Region
+
 #Region "Network"
     ''' <summary>
     ''' Whether the machine has a network connection.

@@ -131,16 +131,7 @@ Friend Module ModPointOfSales
         Return Val(Cls.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", DocNo, "BranchID", BraID, "FinancialID", FinID, "GaneralType", FrmValue))
     End Function
 
-    ''' <summary>
-    ''' Switches the keyboard to the first installed input language whose culture starts with the
-    ''' name given ("ar-SA", "en"); the layout stays as it is when none does.
-    ''' </summary>
     Public Sub SetKeyboardLanguage(ByVal Culture As String)
-        For Each Lang As InputLanguage In InputLanguage.InstalledInputLanguages
-            If Lang.Culture.Name.StartsWith(Culture, StringComparison.OrdinalIgnoreCase) Then
-                InputLanguage.CurrentInputLanguage = Lang
-                Exit Sub
-            End If
-        Next
+        Cls.SetKeyboardLanguage(Culture)
     End Sub
 End Module
