@@ -68,4 +68,34 @@ Partial Class FrmSalesInvoicesPos
     Friend WithEvents DataGridViewTextBoxColumn38 As DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn39 As DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn40 As DataGridViewTextBoxColumn
+    Friend WithEvents BtnBrowse As Button
+    Friend WithEvents BtnBrowseOrder As Button
+    Friend WithEvents C0 As Button
+    Friend WithEvents C1 As Button
+    Friend WithEvents C2 As Button
+    Friend WithEvents C3 As Button
+    Friend WithEvents C4 As Button
+    Friend WithEvents C5 As Button
+    Friend WithEvents C6 As Button
+    Friend WithEvents C9 As Button
+    Friend WithEvents CC As Button
+    Friend WithEvents DataGridViewImageColumn1 As DataGridViewImageColumn
+    Friend WithEvents DataGridViewImageColumn2 As DataGridViewImageColumn
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Label32 As Label
+    Friend WithEvents Label33 As Label
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents TxtIDDe As TextBox
 End Class

@@ -204,10 +204,10 @@ Partial Public Class FrmSalesInvoicesPos
 
                         ' The card percentage objDis(0) is applied only when objDis(2) is 0 and
                         ' the total reaches objDis(1).
-                        If Val(objDis.Item(2)) = 0 Then
-                            If Val(GetDisNo(TxtTotals.Text)) >= Val(objDis.Item(1)) Then
+                        If Val(objDis(2)) = 0 Then
+                            If Val(GetDisNo(TxtTotals.Text)) >= Val(objDis(1)) Then
 
-                                TxtDiscountPer.Text = Val(objDis.Item(0))
+                                TxtDiscountPer.Text = Val(objDis(0))
                                 GetDiscountPer()
                             End If
                         End If
@@ -225,8 +225,8 @@ Partial Public Class FrmSalesInvoicesPos
                     ' removing any earlier card discount.
                     TxtCardNo.Text = ""
                     EmailCust = ""
-                    If Val(GetDisNo(TxtTotals.Text)) >= Val(objDis.Item(1)) Then
-                        If Val(objDis.Item(2)) = 0 Then
+                    If Val(GetDisNo(TxtTotals.Text)) >= Val(objDis(1)) Then
+                        If Val(objDis(2)) = 0 Then
                             TxtDiscountPer.Text = 0
                             GetDiscountPer()
 
@@ -239,9 +239,9 @@ Partial Public Class FrmSalesInvoicesPos
                 ConnAl.Close()
             Else
                 ' An empty card number resets the discount the same way.
-                If Val(GetDisNo(TxtTotals.Text)) >= Val(objDis.Item(1)) Then
+                If Val(GetDisNo(TxtTotals.Text)) >= Val(objDis(1)) Then
 
-                    If Val(objDis.Item(2)) = 0 Then
+                    If Val(objDis(2)) = 0 Then
                         TxtDiscountPer.Text = 0
                         GetDiscountPer()
                     End If

@@ -42,6 +42,20 @@ Partial Public Class FrmSalesInvoicesPos
     Dim RUG As Integer = 0
     Dim RWI As Integer = 0
     Dim RUI As Integer = 0
+    ' The data adapters and command builders of the groups, items, units and lines grids; cmd is
+    ' also the command of the settings reads.
+    Dim Ad, AdG, AdI, AdU As SqlClient.SqlDataAdapter
+    Dim cmd As Object
+    Dim cmdG, cmdI, cmdU As SqlClient.SqlCommandBuilder
+    ' The customer display's serial settings and the scale label's layout, from the registry.
+    Dim MSGWelcome, PortNo, Speed, ParityNo, DataBit, StopBit, HandShaking As String
+    Dim ParitySelected As IO.Ports.Parity
+    Dim DataSelected As Integer
+    Dim StopSelected As IO.Ports.StopBits
+    Dim LineData() As Byte
+    Dim POSFlag, PosCode, TotalPriceCategory, Weight, CheckDigit, WeightTax As String
+    Dim PosCodeValue, TotalPriceCategoryValue, WeightValue, CheckDigitValue As String
+    Dim paramFields As CrystalDecisions.CrystalReports.Engine.ParameterFieldDefinitions
 
     Public Sub New()
         InitializeComponent()

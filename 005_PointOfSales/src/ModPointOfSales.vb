@@ -134,4 +134,32 @@ Friend Module ModPointOfSales
     Public Sub SetKeyboardLanguage(ByVal Culture As String)
         Cls.SetKeyboardLanguage(Culture)
     End Sub
+
+    ' The POS invoice window: the count of running offers, the recalled order's booking, the
+    ' loyalty customer's mail.
+    Public OfferItems As Integer = 0
+    Public BookID As String = ""
+    Public BooKDate As String = ""
+    Public BookTime As String = ""
+    Public EmailCust As String = ""
+
+    Public Function GetDisNo(ByVal Amount As Object) As Double
+        Return Cls.GetDisNo(Amount)
+    End Function
+    Public Sub FILLCOMBOBOX8(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal VALUE2 As Object, ByVal FIELD3 As String, ByVal VALUE3 As Object, ByVal COMBO As Object)
+        Cls.FILLCOMBOBOX8(TABLE, FIELD, FIELD1, FIELD2, VALUE2, FIELD3, VALUE3, COMBO)
+    End Sub
+    Public Sub FILLCOMBOBOXUNIT8(ByVal TABLE As String, ByVal FIELD As String, ByVal FIELD1 As String, ByVal FIELD2 As String, ByVal VALUE2 As Object, ByVal FIELD3 As String, ByVal VALUE3 As Object, ByVal FIELD4 As String, ByVal COMBO As Object)
+        Cls.FILLCOMBOBOXUNIT8(TABLE, FIELD, FIELD1, FIELD2, VALUE2, FIELD3, VALUE3, FIELD4, COMBO)
+    End Sub
+    Public Function ConnectToInternet() As Boolean
+        Return Cls.ConnectToInternet()
+    End Function
+    Public Function SendMobile(ByVal Mobile As String, ByVal Text As String, ByVal Title As String) As Boolean
+        Return Cls.SendMobile(Mobile, Text, Title)
+    End Function
+    ''' <summary>The customer's mobile number as a message is sent to it: its digits only.</summary>
+    Public Function CheckMobileCustomer(ByVal Mobile As String) As String
+        Return New String(If(Mobile, "").Where(AddressOf Char.IsDigit).ToArray())
+    End Function
 End Module

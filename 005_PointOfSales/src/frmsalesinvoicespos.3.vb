@@ -309,7 +309,7 @@ Partial Public Class FrmSalesInvoicesPos
     ''' Puts the image bytes onto the Image property of control f. An empty array or an unreadable
     ''' image leaves the control unchanged.
     ''' </summary>
-    Function SHOWPHOTO(ByVal ID As Array, ByVal f) As Object
+    Function SHOWPHOTO(ByVal ID As Array, ByVal f As Object) As Object
         Try
 
             Dim Data() As Byte

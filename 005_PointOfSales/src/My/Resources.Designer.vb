@@ -190,5 +190,71 @@ Namespace My.Resources
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+
+        Friend ReadOnly Property payment_card_icon() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("payment_card_icon", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Gift_icon() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Gift_icon", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property cash_icon() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("cash_icon", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Badge_tick() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Badge_tick", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property plus_16() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("plus_16", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property key() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("key", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property personal_information_icon() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("personal_information_icon", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property arrow_up_icon() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("arrow_up_icon", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property arrow_down_icon() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("arrow_down_icon", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property _0006_Cross_icon() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("_0006_Cross_icon", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property _0008_Minus_icon() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("_0008_Minus_icon", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
     End Module
 End Namespace
