@@ -18,8 +18,15 @@ Public Class PointOfSaleTests
     Protected Overrides Function AnswerDialog(ByVal Frm As Form) As Boolean
         If TypeOf Frm Is FrmPaymentInvoicePosSub Then
             Dim Pay As FrmPaymentInvoicePosSub = Frm
+            ' A payment that its checks refuse stays open: it is then cancelled.
+            If Pay.Tag IsNot Nothing Then
+                Pay.BtnUndo.PerformClick()
+                Return True
+            End If
+            Pay.Tag = "answered"
             If PayBy = "cash" Then
                 Pay.TxtAmountCash.Text = Pay.NetInv
+                Pay.TxtPayment.Text = Pay.NetInv
                 Pay.BtnOk.PerformClick()
             Else
                 Pay.BtnUndo.PerformClick()
@@ -40,7 +47,9 @@ Public Class PointOfSaleTests
                                    "INSERT INTO GroupOrder (MDCodeGroup,BranchID,Active,GroupIndex) VALUES (10,1,1,1)",
                                    "INSERT INTO Items (ItemID,ItemName,ItemNameEng,TypeItems,StatsItems,MDCodeGroup,MDCodeUnit,AmountVan) VALUES ('A1',N'عصير','Juice',0,0,10,20,15)",
                                    "INSERT INTO UnitsItems (ItemID,UnitID,BranchID,Qty,UnitBarcode,UnitSalesPrice,UnitPriceAverage,UnitPriceCost) VALUES ('A1',20,1,1,'6281',10,6,6)",
-                                   "INSERT INTO Quantity (ItemID,BranchID,WareHouseID,BatchNo,ExpireDate,QuantityAv,QuantityIn) VALUES ('A1',1,2,'','',100,100)"}.Concat(Seed)
+                                   "INSERT INTO Quantity (ItemID,BranchID,WareHouseID,BatchNo,ExpireDate,QuantityAv,QuantityIn) VALUES ('A1',1,2,'','',100,100)",
+                                   "INSERT INTO MainData (MDCode,MName,MNameEng,MFrmValue,MBranchID,MNotes,MAccID) VALUES (30,N'صندوق الكاشير','Cashier Fund',0,1,'1','1101')",
+                                   "UPDATE UserDataPermission SET CashierID=30", "UPDATE MainAccCompany SET AccountID='4101' WHERE AccountValue IN (17,19)"}.Concat(Seed)
             Execute(ConString, Sql)
         Next
         Main = LogInAs(FrmProgressBackup.SeedPassword)
@@ -58,6 +67,50 @@ Public Class PointOfSaleTests
         For i As Integer = 1 To 10
             Application.DoEvents()
         Next
+    End Sub
+
+    ''' <summary>Touches the first group, then its first item: the line the item gives.</summary>
+    Private Function PickByTouch(ByVal Pos As FrmSalesInvoicesPos) As DataGridViewRow
+        CType(Pos.PanelGroup.Controls(0), Button).PerformClick() : Pump()
+        CType(Pos.PanelItem.Controls(0), Button).PerformClick() : Pump()
+        Return Pos.DGVINVOICE.Rows(Pos.DGVINVOICE.Rows.Count - 1)
+    End Function
+
+    <Fact>
+    Public Sub PicksAnItemByTouch()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen()
+        Try
+            Dim Line As DataGridViewRow = PickByTouch(Pos)
+            Assert.Equal("A1", Line.Cells("ItemID").Value.ToString)
+            Assert.Equal(10.0, Val(Line.Cells("Price").Value))
+            Assert.Equal(11.5, Val(Line.Cells("NetDetails").Value))
+            PickByTouch(Pos)
+            Assert.Equal(1, Pos.DGVINVOICE.Rows.Count)
+            Assert.Equal(2.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Quantity").Value))
+            Assert.Equal("23.00", Pos.TxtNet.Text)
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavesAndPaysByCash()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen()
+        Try
+            PickByTouch(Pos)
+            Pos.BtnSave.PerformClick() : Pump()
+            Assert.Equal(11.5, CDbl(Scalar(ConString, "SELECT NetInv FROM AllInvoices WHERE FrmValue=9 AND InvoiceID=1")))
+            Assert.Equal(1.5, CDbl(Scalar(ConString, "SELECT TaxAmount FROM AllInvoices WHERE FrmValue=9 AND InvoiceID=1")))
+            Assert.Equal("A1", Scalar(ConString, "SELECT ItemID FROM AllInvoicesDetails WHERE InvoiceCode=1"))
+            Assert.Equal(11.5, CDbl(Scalar(ConString, "SELECT AmountCash FROM AllInvoicesDetailsPayment WHERE InvoiceCode=1 AND FrmValue=1")))
+            Assert.Equal("30", Scalar(ConString, "SELECT AccCashID FROM AllInvoicesDetailsPayment WHERE InvoiceCode=1").ToString)
+            Assert.Equal(1, CInt(Scalar(ConString, "SELECT COUNT(*) FROM AllInvoices WHERE InvoiceCode=1 AND QrCode IS NOT NULL")))
+            ' A new invoice is ready.
+            Assert.Equal("2", Pos.TxtInvoiceNo.Text)
+            Assert.Equal(0, Pos.DGVINVOICE.Rows.Count)
+        Finally
+            CloseAll()
+        End Try
     End Sub
 
     <Fact>

@@ -18,7 +18,7 @@ Partial Public Class FrmSalesInvoicesPos
         Dim Points As Double = Val(GetPointCustomer("Po"))
         Dim Profit As Double = 0
         For Each R As DataGridViewRow In DGVINVOICE.Rows
-            Profit += Val(R.Cells("TotalDetails").Value) - Val(R.Cells("DiscountDetails").Value) - Val(R.Cells("CostPrice").Value) * Val(R.Cells("Quantity").Value)
+            Profit += Val(R.Cells("TotalDetails").Value.ToString) - Val(R.Cells("DiscountDetails").Value.ToString) - Val(R.Cells("CostPrice").Value.ToString) * Val(R.Cells("Quantity").Value.ToString)
         Next
         Using Conn As New SqlConnection(SqlConstring)
             Conn.Open()
@@ -55,14 +55,14 @@ Partial Public Class FrmSalesInvoicesPos
                 For Each R As DataGridViewRow In DGVINVOICE.Rows
                     If R.IsNewRow Then Continue For
                     Cmd.Parameters.Clear()
-                    AddValues(Cmd, "InvoiceCode", Val(TxtID.Text), "ItemID", R.Cells("ItemID").Value.ToString, "UnitID", Val(R.Cells("UnitID").Value), "WarehouseID", Val(R.Cells("WarehouseID").Value),
-                              "Quantity", Val(R.Cells("Quantity").Value), "QuantityBouns", Val(R.Cells("QuantityBouns").Value), "QuantityFull", Val(R.Cells("QuantityFull").Value),
-                              "Price", Val(R.Cells("Price").Value), "TotalDetails", Val(R.Cells("TotalDetails").Value), "DiscountDetails", Val(R.Cells("DiscountDetails").Value),
-                              "NetDetails", Val(R.Cells("NetDetails").Value), "CostPrice", Val(R.Cells("CostPrice").Value), "OtherPrice", Val(R.Cells("OtherPrice").Value),
+                    AddValues(Cmd, "InvoiceCode", Val(TxtID.Text), "ItemID", R.Cells("ItemID").Value.ToString, "UnitID", Val(R.Cells("UnitID").Value.ToString), "WarehouseID", Val(R.Cells("WarehouseID").Value.ToString),
+                              "Quantity", Val(R.Cells("Quantity").Value.ToString), "QuantityBouns", Val(R.Cells("QuantityBouns").Value.ToString), "QuantityFull", Val(R.Cells("QuantityFull").Value.ToString),
+                              "Price", Val(R.Cells("Price").Value.ToString), "TotalDetails", Val(R.Cells("TotalDetails").Value.ToString), "DiscountDetails", Val(R.Cells("DiscountDetails").Value.ToString),
+                              "NetDetails", Val(R.Cells("NetDetails").Value.ToString), "CostPrice", Val(R.Cells("CostPrice").Value.ToString), "OtherPrice", Val(R.Cells("OtherPrice").Value.ToString),
                               "OfferItem", R.Cells("OfferItem").Value.ToString, "ProductItem", R.Cells("ProductItem").Value.ToString, "SerialNo", "", "NotesItem", R.Cells("NotesItem").Value.ToString,
-                              "TaxDetails", Val(R.Cells("TaxDetails").Value), "TaxPerItem", Val(R.Cells("TaxPerItem").Value), "ItemSpID", R.Cells("ItemSpID").Value.ToString, "UnitSpID", 0,
-                              "QuantitySpFull", 0, "EmployeeID", R.Cells("EmployeeID").Value.ToString, "ComisEmp", Val(R.Cells("ComisEmp").Value), "BatchNo", R.Cells("BatchNo").Value.ToString,
-                              "SpecialNo", Val(R.Cells("SNo").Value), "SpeciaQty", Val(R.Cells("QuantityS").Value), "SpeciaPrice", Val(R.Cells("PriceS").Value), "SpeciaState", R.Cells("SGroNo").Value.ToString)
+                              "TaxDetails", Val(R.Cells("TaxDetails").Value.ToString), "TaxPerItem", Val(R.Cells("TaxPerItem").Value.ToString), "ItemSpID", R.Cells("ItemSpID").Value.ToString, "UnitSpID", 0,
+                              "QuantitySpFull", 0, "EmployeeID", R.Cells("EmployeeID").Value.ToString, "ComisEmp", Val(R.Cells("ComisEmp").Value.ToString), "BatchNo", R.Cells("BatchNo").Value.ToString,
+                              "SpecialNo", Val(R.Cells("SNo").Value.ToString), "SpeciaQty", Val(R.Cells("QuantityS").Value.ToString), "SpeciaPrice", Val(R.Cells("PriceS").Value.ToString), "SpeciaState", R.Cells("SGroNo").Value.ToString)
                     Cmd.ExecuteNonQuery()
                 Next
                 Tran.Commit()
@@ -129,7 +129,7 @@ Partial Public Class FrmSalesInvoicesPos
     Function GetOffer(ByVal ItemsID As String, ByVal UnitsID As String, ByVal Off As String, ByVal Pr As String) As Object
         If Off = "0" Then Return GetOffer(ItemsID, UnitsID)
         For Each R As DataGridViewRow In DGVINVOICE.Rows
-            If R.Cells("ItemID").Value.ToString = ItemsID AndAlso R.Cells("UnitID").Value.ToString = UnitsID AndAlso R.Cells("ItemSpID").Value.ToString = Pr AndAlso Val(R.Cells("SNo").Value) = 0 AndAlso Val(ObOffer(0)) <> 0 Then
+            If R.Cells("ItemID").Value.ToString = ItemsID AndAlso R.Cells("UnitID").Value.ToString = UnitsID AndAlso R.Cells("ItemSpID").Value.ToString = Pr AndAlso Val(R.Cells("SNo").Value.ToString) = 0 AndAlso Val(ObOffer(0)) <> 0 Then
                 R.Cells("SNo").Value = ObOffer(0) : R.Cells("QuantityS").Value = ObOffer(1) : R.Cells("PriceS").Value = ObOffer(2) : R.Cells("St").Value = "0"
             End If
         Next

@@ -237,7 +237,7 @@ Partial Public Class FrmSalesInvoicesPos
         DeriveNo = "0"
         TxtDiscountPer.Text = "0"
         SalemanPosID = "0"
-        AccFID = ""
+        AccFID = CashierPosID
 
     End Sub
     Private Sub SUMTotal()

@@ -303,7 +303,7 @@ Partial Public Class FrmSalesInvoicesPos
                 ' A WarehousePosID of "0" leaves the warehouse combo as filled; any other value
                 ' preselects that warehouse.
                 If WarehousePosID <> "0" Then
-                    CmbWarehoseName.SelectedValue = WarehousePosID
+                    CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                 End If
                 ' Setting the quantity fires TxtQty_TextChanged, so tax and net are worked out at
                 ' once for one unit.

@@ -163,7 +163,7 @@ Partial Public Class FrmSalesInvoicesPos
                     ' A POS default warehouse other than "0" overrides the warehouse list
                     ' selection.
                     If ModPointOfSales.WarehousePosID <> "0" Then
-                        CmbWarehoseName.SelectedValue = ModPointOfSales.WarehousePosID
+                        CmbWarehoseName.SelectedValue = CInt(ModPointOfSales.WarehousePosID)
                     End If
 
                     CmbUnitName_SelectionChangeCommitted(sender, e)
