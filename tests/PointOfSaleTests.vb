@@ -114,6 +114,52 @@ Public Class PointOfSaleTests
     End Sub
 
     <Fact>
+    Public Sub PrintsTheReceiptWhenTheSettingsAsk()
+        Dim Printer As String = "Cashier-" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen("UPDATE SettingSystem SET ChSelectPrint=1")
+        Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "printcashier", Printer)
+        Try
+            PickByTouch(Pos)
+            Pos.BtnSave.PerformClick() : Pump()
+            Dim Receipt As String = IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")).Select(Function(F) IO.File.ReadAllText(F)).Single(Function(T) T.Contains(Printer))
+            Assert.Contains("SalesInvoicesCash.rpt", Receipt)
+            Assert.Contains("عصير", Receipt)
+            Assert.Equal(1, CInt(Scalar(ConString, "SELECT CopyNo FROM AllInvoices WHERE InvoiceCode=1")))
+        Finally
+            Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "printcashier", "")
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RefusesADateOutsideTheYear()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen("UPDATE FinancialYear SET EndingFYGr='2026/01/31'")
+        Try
+            PickByTouch(Pos)
+            Pos.BtnSave.PerformClick() : Pump()
+            Assert.Equal(0, CInt(Scalar(ConString, "SELECT COUNT(*) FROM AllInvoices WHERE FrmValue=9")))
+            Assert.Equal(1, Pos.DGVINVOICE.Rows.Count)
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ADemoCopyStopsSavingPastAHundredInvoices()
+        Dim Seed As New List(Of String)
+        For I As Integer = 1 To 101
+            Seed.Add("INSERT INTO AllInvoices (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,DateGr) VALUES (" & I & "," & I & ",9,1,1,'2026/01/01')")
+        Next
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen(Seed.ToArray)
+        Try
+            Assert.False(Pos.BtnSave.Enabled)
+            Assert.Equal("102", Pos.TxtInvoiceNo.Text)
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OpensOnANewInvoice()
         Dim Pos As FrmSalesInvoicesPos = OpenScreen()
         Try
