@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports Classes
 Imports FilesManager
 Imports Inventory_Account
@@ -72,5 +73,34 @@ Public Class AppTests
         ' The expiry mark holds the counter at the end on the next start.
         StartProgram()
         Assert.True(Val(TrialStarts()) >= 100)
+    End Sub
+
+    <Fact>
+    Public Sub IdleMinutesTypedAtLoginLogTheUserOut()
+        StartProgram()
+        NewCompanyFile()
+        Dim IdleLock As PropertyInfo = GetType(MainMDI).GetProperty("IdleLock", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim Main As MainMDI = LogInAs(FrmProgressBackup.SeedPassword, "0")
+        Try
+            Assert.Null(IdleLock.GetValue(Main))
+        Finally
+            CloseAll()
+        End Try
+        Main = LogInAs(FrmProgressBackup.SeedPassword, "1")
+        Try
+            Dim Lock As Object = IdleLock.GetValue(Main)
+            Assert.NotNull(Lock)
+            ' A minute passes with no key or mouse input.
+            Lock.GetType.GetField("TargetDateTime", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Lock, Date.Now)
+            Dim Until As Date = Date.Now.AddSeconds(8)
+            While Not Main.IsDisposed AndAlso Date.Now < Until
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            End While
+            Assert.True(Main.IsDisposed)
+            Assert.Contains(Application.OpenForms.OfType(Of FrmLogin), Function(F) F.Visible)
+        Finally
+            CloseAll()
+        End Try
     End Sub
 End Class

@@ -80,13 +80,14 @@ Public MustInherit Class ProgramSession
         Return Encr_Descr_Class.Decrypt(CStr(Cls.GetRegValueDemo(ApplicationDemo, ApplicationDemo)))
     End Function
 
-    Protected Function LogInAs(ByVal Password As String) As MainMDI
+    Protected Function LogInAs(ByVal Password As String, Optional ByVal IdleMinutes As String = "") As MainMDI
         Dim Login As New FrmLogin
         Answer.Start()
         Login.Show()
         Login.CmbBranchName.SelectedValue = 1
         Login.CmbUserName.SelectedValue = 1
         Login.PasswordTextBox.Text = Password
+        Login.TxtMin.Text = IdleMinutes
         Login.BtnLogin.PerformClick()
         For i As Integer = 1 To 20
             Application.DoEvents()

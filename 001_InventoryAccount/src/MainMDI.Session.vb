@@ -13,7 +13,15 @@ Partial Public Class MainMDI
         LoadDispay()
         AppStatus()
         GetSetting()
-        ' The idle minutes typed at login lock the session when no key or mouse is used for that long.
+        ' The login window sets the idle minutes after Show(), and Mono raises Shown inside Show():
+        ' the lock starts once the login code has run.
+        BeginInvoke(New MethodInvoker(AddressOf StartIdleLock))
+    End Sub
+
+    ''' <summary>
+    ''' The idle minutes typed at login lock the session when no key or mouse is used for that long.
+    ''' </summary>
+    Private Sub StartIdleLock()
         If TimerClosePro > 0 Then
             IdleLock = New IdleTimeout(TimeSpan.FromMinutes(TimerClosePro))
             Application.AddMessageFilter(IdleLock)
