@@ -22,6 +22,8 @@ Partial Public Class MainMDI
             TsBranchNameR.Text = Clsmain.GetEnter6("BranchsAndWarehouse", "BWBrWaNameEng", "BWCode", BranchID, "BWType", 0)
         End If
         TsUserNameR.Text = Clsmain.GetEnter4("UsersData", "UserName", "UserID", UserLoginID)
+        BranchName = TsBranchNameR.Text : UserName = TsUserNameR.Text
+        SetLanguageTexts()
         SelectMsg()
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         PermissionStringHr = Clsmain.GetEnter6("UserDataPermissionHR", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
@@ -43,6 +45,7 @@ Partial Public Class MainMDI
         Next
         Dim TsBranch = TryCast(sender, System.Windows.Forms.ToolStripItem)
         TsBranchNameR.Text = TsBranch.Text
+        BranchName = TsBranch.Text
         ' The Tag holds BWCode from LoadDispay, which adds only rows with a non-null BWCode, so
         ' Tag is set here.
         BranchID = TsBranch.Tag.ToString
@@ -133,6 +136,7 @@ Partial Public Class MainMDI
         ' controls.
         Me.Controls.Clear()
         InitializeComponent()
+        SetLanguageTexts()
     End Sub
     Private Sub AppStatus()
         Try

@@ -170,7 +170,7 @@ Partial Public Class MainMDI
         End Try
     End Sub
 
-    Private Sub MinCurrentFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinCurrentFile.Click
+    Private Sub MinCurrentFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinCurrentFile.Click, FrmMantFile.Click
         Call ScriptUpdateFile()
     End Sub
     Private Sub MinUpdateFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinUpdateFile.Click
@@ -192,7 +192,7 @@ Partial Public Class MainMDI
 
     End Sub
 
-    Private Sub TSupport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSupport.Click
+    Private Sub TSupport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSupport.Click, FrmSupportTv.Click
         Try
             ' StartupPath has no trailing backslash, so the separator is written into the literal.
             ' The support program must sit in the same folder as the main executable.

@@ -8,7 +8,7 @@ Partial Class MainMDI
     ''' <summary>
     ''' Builds the main window from the fields declared in the MainMDI designer pieces: the menu
     ''' strip, the icon bar, the status strip, the unused panels and the two timers. The texts are
-    ''' Arabic; SelectMsg switches them to English. Reload calls this again after clearing Controls.
+    ''' Arabic; SetLanguageTexts switches them to English. Reload calls this again after clearing Controls.
     ''' </summary>
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
@@ -1522,10 +1522,13 @@ Partial Class MainMDI
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Visible = False
         '
-        'Timer1 refreshes the clock and, at midnight, the dates (Timer1_Tick); Timer2 has no handler
+        'Timer1 refreshes the clock and, at midnight, the dates (Timer1_Tick); Timer2 the unread
+        'messages count of the status bar each minute (Timer2_Tick)
         '
         Me.Timer1.Enabled = True
         Me.Timer1.Interval = 1000
+        Me.Timer2.Enabled = True
+        Me.Timer2.Interval = 60000
         '
         'MainMDI
         '
@@ -1570,7 +1573,7 @@ Partial Class MainMDI
     ''' icon and status caption its English text, looked up by Name. Any other language keeps the
     ''' Arabic texts of InitializeComponent. Items without a Name (the branch list) are left alone.
     ''' </summary>
-    Sub SelectMsg()
+    Sub SetLanguageTexts()
         If currentLanguage <> "en-Us" Then Exit Sub
         Dim En As New Dictionary(Of String, String) From {
             {"MuFile", "File"}, {"FrmChangePass", "Change Password"}, {"FrmLogoutUser", "Log Out"},

@@ -96,7 +96,7 @@ Partial Public Class MainMDI
         ChangeLanguageRun()
     End Sub
     Private Sub FrmIconsForm_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmIconsForm.Click
-        HideIcos()
+        OpenChild(New FrmMainIcons)
     End Sub
     Private Sub FrmSytemArams_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmSytemArams.Click
         AramsData()
@@ -120,6 +120,78 @@ Partial Public Class MainMDI
         OpenChild(New SettingSystem.FrmRegisteration)
     End Sub
 
+    ' The menu items that open the windows of their names.
+    Private Sub FrmChangePass_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmChangePass.Click
+        OpenChild(New FilesManager.FrmChangePass)
+    End Sub
+    Private Sub FrmBachground_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmBachground.Click
+        OpenChild(New FilesManager.FrmBachground)
+    End Sub
+    Private Sub FrmColorForm_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmColorForm.Click
+        OpenChild(New FilesManager.FrmColorForm)
+    End Sub
+    Private Sub FrmTask_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmTask.Click, TsMsg.Click
+        OpenChild(New FilesManager.FrmTask)
+    End Sub
+    Private Sub FrmCalnderEvenvt_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmCalnderEvenvt.Click
+        OpenChild(New FilesManager.FrmCalnderEvenvt)
+    End Sub
+    Private Sub FrmEmail_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmEmail.Click
+        OpenChild(New FilesManager.FrmEmail)
+    End Sub
+    Private Sub FrmSendSMS_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmSendSMS.Click
+        OpenChild(New FilesManager.FrmSendSMS)
+    End Sub
+    Private Sub FrmBranch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmBranch.Click
+        OpenChild(New BasicData.FrmBranch)
+    End Sub
+    Private Sub FrmWarehouse_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmWarehouse.Click
+        OpenChild(New BasicData.FrmWarehouse)
+    End Sub
+    Private Sub FrmBranchWare_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmBranchWare.Click
+        OpenChild(New BasicData.FrmBranchWare)
+    End Sub
+    Private Sub FrmCopyItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmCopyItem.Click
+        OpenChild(New BasicData.FrmCopyItem)
+    End Sub
+    Private Sub FrmAccountingSetting_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmAccountingSetting.Click
+        OpenChild(New Accounting.FrmAccountingSetting)
+    End Sub
+    Private Sub FrmCloseFini_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmCloseFini.Click
+        OpenChild(New Accounting.FrmCloseFini)
+    End Sub
+    Private Sub FrmCurrentSystem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmCurrentSystem.Click
+        OpenChild(New SettingSystem.FrmCurrentSystem)
+    End Sub
+    Private Sub FrmSettingSMS_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmSettingSMS.Click
+        OpenChild(New SettingSystem.FrmSettingSMS)
+    End Sub
+    Private Sub FrmSettingSyn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmSettingSyn.Click
+        OpenChild(New Data_Synchronization.FrmSettingSyn)
+    End Sub
+    Private Sub FrmDesgnReport_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmDesgnReport.Click
+        OpenChild(New Reports.FrmDesgnReport)
+    End Sub
+    Private Sub FrmDesignCheck_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmDesignCheck.Click
+        OpenChild(New SettingSystem.FrmDesignCheck)
+    End Sub
+    Private Sub FrmBackup_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmBackup.Click
+        OpenChild(New FilesManager.FrmBackup)
+    End Sub
+    Private Sub FrmArchive_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmArchive.Click
+        OpenChild(New FilesManager.FrmArchive)
+    End Sub
+
+    ''' <summary>
+    ''' Shows in the status bar how many of the user's tasks and messages are still unread.
+    ''' </summary>
+    Public Sub SelectMsg()
+        TsMsg.Text = Clsmain.GetMsg("UnreadMsgN") & " " & Clsmain.GetCount5("TasksMessages", "UserID", UserLoginID, "ReadTask", False)
+    End Sub
+    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer2.Tick
+        SelectMsg()
+    End Sub
+
     Public Sub AramsData()
         OpenChild(New FrmArams)
     End Sub
@@ -130,10 +202,10 @@ Partial Public Class MainMDI
         OpenChild(New SettingSystem.FrmRecordUsers)
     End Sub
     Public Sub SystemOptions()
-        OpenChild(New SettingSystem.FrmSystemOptions)
+        OpenChild(New SettingSystem.FrmOptionsSystem)
     End Sub
     Public Sub UserLogin()
-        OpenChild(New SettingSystem.FrmUserPermission)
+        OpenChild(New FilesManager.FrmPermissionsUsers)
     End Sub
 End Class
 End Namespace

@@ -127,6 +127,11 @@ Module ModInventory_Account
 
     End Sub
 
+    ''' <summary>
+    ''' The branch and the user that the main window's status bar shows, for the icons screen.
+    ''' </summary>
+    Public BranchName As String = ""
+    Public UserName As String = ""
 
 End Module
 End Namespace

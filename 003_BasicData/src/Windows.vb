@@ -25,6 +25,18 @@ Public Class FrmBounsOrder
         Name = "FrmBounsOrder" : Text = "المكافآت - Bonuses"
     End Sub
 End Class
+Public Class FrmBranch
+    Inherits Form
+    Public Sub New()
+        Name = "FrmBranch" : Text = "الفروع - Branches"
+    End Sub
+End Class
+Public Class FrmBranchWare
+    Inherits Form
+    Public Sub New()
+        Name = "FrmBranchWare" : Text = "ربط الفروع بالمستودعات - Branch Warehouses"
+    End Sub
+End Class
 Public Class FrmCarsData
     Inherits Form
     Public Sub New()
@@ -41,6 +53,12 @@ Public Class FrmCompanys
     Inherits Form
     Public Sub New()
         Name = "FrmCompanys" : Text = "بيانات الشركة - Company Data"
+    End Sub
+End Class
+Public Class FrmCopyItem
+    Inherits Form
+    Public Sub New()
+        Name = "FrmCopyItem" : Text = "نسخ الأصناف - Copy Items"
     End Sub
 End Class
 Public Class FrmCostCenters
@@ -65,6 +83,12 @@ Public Class FrmCustomersPoint
     Inherits Form
     Public Sub New()
         Name = "FrmCustomersPoint" : Text = "عملاء برنامج النقاط - Loyalty Points Customers"
+    End Sub
+End Class
+Public Class FrmDepartements
+    Inherits Form
+    Public Sub New()
+        Name = "FrmDepartements" : Text = "أقسام نقطة البيع - Point of Sale Departments"
     End Sub
 End Class
 Public Class FrmDepartment
@@ -101,6 +125,12 @@ Public Class FrmFormsLetters
     Inherits Form
     Public Sub New()
         Name = "FrmFormsLetters" : Text = "الخطابات - Letters"
+    End Sub
+End Class
+Public Class FrmGroupOrder
+    Inherits Form
+    Public Sub New()
+        Name = "FrmGroupOrder" : Text = "ترتيب المجموعات - Group Order"
     End Sub
 End Class
 Public Class FrmGroups
@@ -189,6 +219,12 @@ Public Class FrmJobsNoEmp
     Inherits Form
     Public Sub New()
         Name = "FrmJobsNoEmp" : Text = "الوظائف - Jobs"
+    End Sub
+End Class
+Public Class FrmJoinItems
+    Inherits Form
+    Public Sub New()
+        Name = "FrmJoinItems" : Text = "ملاحظات الأصناف - Item Notes"
     End Sub
 End Class
 Public Class FrmLeaveForms
@@ -293,6 +329,12 @@ Public Class FrmStatusLeaveMonths
         Name = "FrmStatusLeaveMonths" : Text = "حالة الإجازات الشهرية - Monthly Leave Status"
     End Sub
 End Class
+Public Class FrmTables
+    Inherits Form
+    Public Sub New()
+        Name = "FrmTables" : Text = "الطاولات - Tables"
+    End Sub
+End Class
 Public Class FrmTransferFinger
     Inherits Form
     Public Sub New()
@@ -309,5 +351,11 @@ Public Class FrmUnits
     Inherits Form
     Public Sub New()
         Name = "FrmUnits" : Text = "الوحدات - Units"
+    End Sub
+End Class
+Public Class FrmWarehouse
+    Inherits Form
+    Public Sub New()
+        Name = "FrmWarehouse" : Text = "المستودعات - Warehouses"
     End Sub
 End Class

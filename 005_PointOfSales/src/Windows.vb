@@ -157,6 +157,12 @@ Public Class FrmReportOfBookingReturnCustomer
         Name = "FrmReportOfBookingReturnCustomer" : Text = "مرتجع أوامر الحجز - Booking Order Returns"
     End Sub
 End Class
+Public Class FrmReportOfClosePOS
+    Inherits Form
+    Public Sub New()
+        Name = "FrmReportOfClosePOS" : Text = "تقرير الطلبات الخارجية - Outside Orders Report"
+    End Sub
+End Class
 Public Class FrmReportOfCustomerPoint
     Inherits Form
     Public Sub New()
@@ -346,10 +352,28 @@ Public Class FrmReportOfSpecailOffer
         Name = "FrmReportOfSpecailOffer" : Text = "العروض الخاصة - Special Offers"
     End Sub
 End Class
+Public Class FrmReportOfTransferSites
+    Inherits Form
+    Public Sub New()
+        Name = "FrmReportOfTransferSites" : Text = "تقرير نقل الطاولات - Table Transfers Report"
+    End Sub
+End Class
 Public Class FrmReportReservations
     Inherits Form
     Public Sub New()
         Name = "FrmReportReservations" : Text = "الحجوزات - Reservations"
+    End Sub
+End Class
+Public Class FrmReportReturnLocalOrder
+    Inherits Form
+    Public Sub New()
+        Name = "FrmReportReturnLocalOrder" : Text = "تقرير مرتجع الطلبات المحلية - Local Order Returns Report"
+    End Sub
+End Class
+Public Class FrmRequstedScreen
+    Inherits Form
+    Public Sub New()
+        Name = "FrmRequstedScreen" : Text = "شاشة الطلبات - Order Screen"
     End Sub
 End Class
 Public Class FrmReturnInvoiceJobOrder
@@ -376,6 +400,12 @@ Public Class FrmReturnSalesInvoicesCashier
         Name = "FrmReturnSalesInvoicesCashier" : Text = "مرتجع الكاشير - Cashier Return"
     End Sub
 End Class
+Public Class FrmRoomsMap
+    Inherits Form
+    Public Sub New()
+        Name = "FrmRoomsMap" : Text = "مخطط الطاولات - Tables Map"
+    End Sub
+End Class
 Public Class FrmSalesInvoices
     Inherits Form
     Public Sub New()
@@ -398,6 +428,15 @@ Public Class FrmSalesInvoicesCashierDisplay
         Name = "FrmSalesInvoicesCashierDisplay" : Text = "فاتورة الكاشير - شاشة العرض - Cashier Invoice - Display"
     End Sub
 End Class
+Public Class FrmSalesInvoicesLocalPos
+    Inherits Form
+    Public Sub New()
+        Name = "FrmSalesInvoicesLocalPos" : Text = "الطلبات المحلية - Local Orders"
+    End Sub
+    ''' <summary>The table number and the open order's number on it; set before Show.</summary>
+    Public SitNo As String = "0"
+    Public PerNo As String = "0"
+End Class
 Public Class FrmShowItemBarCode
     Inherits Form
     Public Sub New()
@@ -414,5 +453,11 @@ Public Class FrmSpecialOffers
     Inherits Form
     Public Sub New()
         Name = "FrmSpecialOffers" : Text = "العروض الخاصة - Special Offers"
+    End Sub
+End Class
+Public Class FrmTransferSiteLocalPos
+    Inherits Form
+    Public Sub New()
+        Name = "FrmTransferSiteLocalPos" : Text = "نقل الطاولات - Table Transfer"
     End Sub
 End Class

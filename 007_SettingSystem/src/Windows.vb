@@ -7,6 +7,18 @@ Public Class FrmAboutBox
         Name = "FrmAboutBox" : Text = "حول البرنامج - About"
     End Sub
 End Class
+Public Class FrmCurrentSystem
+    Inherits Form
+    Public Sub New()
+        Name = "FrmCurrentSystem" : Text = "المستخدمون الحاليون - Current Users"
+    End Sub
+End Class
+Public Class FrmDesignCheck
+    Inherits Form
+    Public Sub New()
+        Name = "FrmDesignCheck" : Text = "تصميم الشيكات - Cheque Designer"
+    End Sub
+End Class
 Public Class FrmDiscountCards
     Inherits Form
     Public Sub New()
@@ -29,6 +41,12 @@ Public Class FrmElectronicScales
     Inherits Form
     Public Sub New()
         Name = "FrmElectronicScales" : Text = "الموازين الإلكترونية - Electronic Scales"
+    End Sub
+End Class
+Public Class FrmOptionsSystem
+    Inherits Form
+    Public Sub New()
+        Name = "FrmOptionsSystem" : Text = "خيارات النظام - System Options"
     End Sub
 End Class
 Public Class FrmPrintes
@@ -55,15 +73,9 @@ Public Class FrmSettingEmail
         Name = "FrmSettingEmail" : Text = "إعدادات البريد الإلكتروني - E-mail Settings"
     End Sub
 End Class
-Public Class FrmSystemOptions
+Public Class FrmSettingSMS
     Inherits Form
     Public Sub New()
-        Name = "FrmSystemOptions" : Text = "خيارات النظام - System Options"
-    End Sub
-End Class
-Public Class FrmUserPermission
-    Inherits Form
-    Public Sub New()
-        Name = "FrmUserPermission" : Text = "المستخدمون - Users"
+        Name = "FrmSettingSMS" : Text = "إعدادات الرسائل النصية - SMS Settings"
     End Sub
 End Class

@@ -61,6 +61,12 @@ Public Class FrmAccountVirualBalanceBedget
         Name = "FrmAccountVirualBalanceBedget" : Text = "الميزانية التقديرية - Estimated Budget"
     End Sub
 End Class
+Public Class FrmAccountingSetting
+    Inherits Form
+    Public Sub New()
+        Name = "FrmAccountingSetting" : Text = "الحسابات الرئيسية للشركة - Company Main Accounts"
+    End Sub
+End Class
 Public Class FrmBankDeposits
     Inherits Form
     Public Sub New()
@@ -83,6 +89,12 @@ Public Class FrmChartAccount
     Inherits Form
     Public Sub New()
         Name = "FrmChartAccount" : Text = "بطاقات الحسابات - Account Cards"
+    End Sub
+End Class
+Public Class FrmCloseFini
+    Inherits Form
+    Public Sub New()
+        Name = "FrmCloseFini" : Text = "إقفال السنة المالية - Close Financial Year"
     End Sub
 End Class
 Public Class FrmDebitLimit

@@ -792,7 +792,7 @@ GO
 INSERT INTO SettingSystem (TypeCalendarNo, ShowSetup, StatsCardNo, TypeCardNo, TypePayPoint, WarningDays, BookingDay, DayNoInstallement,
     BarcodeInvoice, ChRoundSales, PostType, ShowIcons, ShowDetailsForm, SendSMSCusto, ChSelectPrint, TableInvoice, SelectDepPos,
     PriceDeci, TimeOrder, CashierUnder, DisPercent, MinAmount, DisPoint, PassWordUser)
-VALUES (0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, '0.00', '00:00', '', 0, 0, 0, '')
+VALUES (0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 1, 0, 0, 0, 0, 0, '0.00', '00:00', '', 0, 0, 0, '')
 GO
 INSERT INTO CompanyInformation (CompanyCode, CINameArb, CINameEng, CIVATNo, CIAddressArb, CIAddressEng, CountryID, CConNameArb, CConNameEng,
     CityID, CityNameArb, CityNameEng, Phone, Fax, Emails, PBox)

@@ -1,0 +1,13 @@
+Namespace Inventory_Account
+''' <summary>
+''' The icons screen's point-of-sale return button; out of the build until PointOfSales.FrmSalesInvoicesReturnPos builds (README).
+''' </summary>
+Partial Public Class FrmMainIcons
+    Private Sub FrmReturnSalesInvoicePos_Click(sender As Object, e As EventArgs) Handles FrmReturnSalesInvoicePos.Click
+        Dim c As New PointOfSales.FrmSalesInvoicesReturnPos
+        c.MdiParent = Me.MdiParent
+        c.Width = clsmain.GetSize()
+        c.Show()
+    End Sub
+End Class
+End Namespace
