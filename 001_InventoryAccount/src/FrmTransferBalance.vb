@@ -91,7 +91,7 @@ Public Class FrmTransferBalance
         ' Only BWType 0 rows are offered as branches.
         SQLstring = "SELECT BWCode,BWBrWaName,BWBrWaNameEng FROM BranchsAndWarehouse where BWType=0"
         Clsmain.filldataset(CmbBranchName, TbBra, SQLstring, "1")
-        CmbBranchName.SelectedValue = BranchID
+        CmbBranchName.SelectedValue = CInt(BranchID)
         ' Index 0 means nothing is chosen, which Validations rejects.
         ComboBox1.SelectedIndex = 0
     End Sub

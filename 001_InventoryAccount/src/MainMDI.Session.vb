@@ -13,6 +13,7 @@ Partial Public Class MainMDI
         LoadDispay()
         AppStatus()
         GetSetting()
+        Arams()
         ' The login window sets the idle minutes after Show(), and Mono raises Shown inside Show():
         ' the lock starts once the login code has run.
         BeginInvoke(New MethodInvoker(AddressOf StartIdleLock))
