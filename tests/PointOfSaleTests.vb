@@ -54,13 +54,10 @@ Public Class PointOfSaleTests
         Next
         Main = LogInAs(FrmProgressBackup.SeedPassword)
         Answer.Start()
-        Dim Pos As New FrmSalesInvoicesPos
-        Pos.MdiParent = Main
-        Pos.SitNo = "0"
-        Pos.PerNo = "0"
-        Pos.Show()
+        Main.FrmIconsForm.PerformClick()
+        Main.MdiChildren.OfType(Of FrmMainIcons).Single.FrmSalesInvoicePos.PerformClick()
         Pump()
-        Return Pos
+        Return Main.MdiChildren.OfType(Of FrmSalesInvoicesPos).Single
     End Function
 
     Private Shared Sub Pump()
