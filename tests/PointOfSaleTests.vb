@@ -16,8 +16,21 @@ Public Class PointOfSaleTests
     Protected PayBy As String = "cash"
 
     Protected Overrides Function AnswerDialog(ByVal Frm As Form) As Boolean
+        If TypeOf Frm Is FrmDetailCustomer Then
+            CType(Frm, FrmDetailCustomer).TxtCardNo.Text = "C100"
+            CType(Frm, FrmDetailCustomer).BtnOk.PerformClick()
+            Return True
+        End If
+        ' The one-time code of a points payment, read from the message the customer got.
+        If Frm.Controls.OfType(Of Label).Any(Function(L) L.Text.Contains("الرقم السري")) Then
+            Dim Message As String = IO.Directory.GetFiles(SmsGateway.Gateway.Outbox).OrderBy(Function(F) IO.File.GetLastWriteTime(F)).Last
+            Frm.Controls.OfType(Of TextBox).First.Text = IO.File.ReadAllLines(Message).Last.Trim
+            Frm.Controls.OfType(Of Button).First.PerformClick()
+            Return True
+        End If
         If TypeOf Frm Is FrmPaymentInvoicePosSub Then
             Dim Pay As FrmPaymentInvoicePosSub = Frm
+            If Pay.Tag Is "points" Then Return True
             ' A payment that its checks refuse stays open: it is then cancelled.
             If Pay.Tag IsNot Nothing Then
                 Pay.BtnUndo.PerformClick()
@@ -28,6 +41,19 @@ Public Class PointOfSaleTests
                 Pay.TxtAmountCash.Text = Pay.NetInv
                 Pay.TxtPayment.Text = Pay.NetInv
                 Pay.BtnOk.PerformClick()
+            ElseIf PayBy = "card" Then
+                Pay.TxtAmoutBank.Text = Pay.NetInv
+                Pay.BtnVis.PerformClick()
+            ElseIf PayBy = "points" Then
+                ' Leaving the points box asks for the code in a dialog of its own, answered on a
+                ' later tick.
+                Pay.Tag = "points"
+                Pay.TxtAmountPoint.Text = Pay.NetInv
+                Pay.BeginInvoke(Sub()
+                                    GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Pay.TxtAmountPoint, {EventArgs.Empty})
+                                    Pay.Tag = "answered"
+                                    Pay.BtnOk.PerformClick()
+                                End Sub)
             Else
                 Pay.BtnUndo.PerformClick()
             End If
@@ -86,7 +112,7 @@ Public Class PointOfSaleTests
             Assert.Equal(2.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Quantity").Value))
             Assert.Equal("23.00", Pos.TxtNet.Text)
         Finally
-            CloseAll()
+            Answer.Stop() : CloseAll()
         End Try
     End Sub
 
@@ -106,7 +132,7 @@ Public Class PointOfSaleTests
             Assert.Equal("2", Pos.TxtInvoiceNo.Text)
             Assert.Equal(0, Pos.DGVINVOICE.Rows.Count)
         Finally
-            CloseAll()
+            Answer.Stop() : CloseAll()
         End Try
     End Sub
 
@@ -124,7 +150,7 @@ Public Class PointOfSaleTests
             Assert.Equal(1, CInt(Scalar(ConString, "SELECT CopyNo FROM AllInvoices WHERE InvoiceCode=1")))
         Finally
             Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "printcashier", "")
-            CloseAll()
+            Answer.Stop() : CloseAll()
         End Try
     End Sub
 
@@ -137,7 +163,7 @@ Public Class PointOfSaleTests
             Assert.Equal(0, CInt(Scalar(ConString, "SELECT COUNT(*) FROM AllInvoices WHERE FrmValue=9")))
             Assert.Equal(1, Pos.DGVINVOICE.Rows.Count)
         Finally
-            CloseAll()
+            Answer.Stop() : CloseAll()
         End Try
     End Sub
 
@@ -152,7 +178,42 @@ Public Class PointOfSaleTests
             Assert.False(Pos.BtnSave.Enabled)
             Assert.Equal("102", Pos.TxtInvoiceNo.Text)
         Finally
-            CloseAll()
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ACardPaymentIsRefusedWithNoTerminal()
+        PayBy = "card"
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen()
+        Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "PortSpan", "COM9")
+        Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "TypeSpan", "1")
+        Try
+            PickByTouch(Pos)
+            Pos.BtnSave.PerformClick() : Pump()
+            Assert.Equal(0, CInt(Scalar(ConString, "SELECT COUNT(*) FROM AllInvoices WHERE FrmValue=9")))
+            Assert.Equal(1, Pos.DGVINVOICE.Rows.Count)
+        Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ALoyaltyCustomerPaysWithPointsByTheCodeSentToHisMobile()
+        PayBy = "points"
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen("UPDATE SettingSystem SET TypeCardNo=1,TypePayPoint=1,DisPercent=10,DisPoint=1",
+                                                    "INSERT INTO CustomersPoints (PoCustomerCardNo,PoCustomerType,PoCustomerName,PoCustomerMobile,PoCustomerAddress,PoOpenBalance,PoMoveBalance) VALUES ('C100',0,N'سالم','0555123456','',50,0)")
+        Try
+            PickByTouch(Pos)
+            Pos.BtnBrowseCustomer.PerformClick() : Pump()
+            Assert.Equal("سالم", Pos.TxtCustomerName.Text)
+            Pos.BtnSave.PerformClick() : Pump()
+            Assert.Equal(11.5, CDbl(Scalar(ConString, "SELECT PointAmount FROM AllInvoicesDetailsPayment WHERE InvoiceCode=1")))
+            Assert.Equal("C100", Scalar(ConString, "SELECT CardNoCustomer FROM AllInvoicesDetailsPayment WHERE InvoiceCode=1"))
+            ' 10% of the net before tax earned, the points paid taken off: 50 + 1 - 11.5.
+            Assert.Equal(39.5, CDbl(Scalar(ConString, "SELECT PoOpenBalance+PoMoveBalance FROM CustomersPoints WHERE PoCustomerCardNo='C100'")))
+        Finally
+            Answer.Stop() : CloseAll()
         End Try
     End Sub
 
@@ -165,7 +226,7 @@ Public Class PointOfSaleTests
             Assert.True(Pos.BtnSave.Enabled)
             Assert.Equal(1, Pos.PanelGroup.Controls.Count)
         Finally
-            CloseAll()
+            Answer.Stop() : CloseAll()
         End Try
     End Sub
 End Class

@@ -561,11 +561,10 @@ Partial Public Class ClsClasses
         End Try
     End Function
     ''' <summary>
-    ''' Sends a text message to a mobile number. No SMS gateway is set up for the program, so the
-    ''' message is not sent and the result is False.
+    ''' Sends a text message to a mobile number through the SMS gateway; True once it is sent.
     ''' </summary>
     Public Function SendMobile(ByVal Mobile As String, ByVal Text As String, ByVal Title As String) As Boolean
-        Return False
+        Return New SmsGateway.Gateway().Send(Mobile, Title, Text)
     End Function
 #End Region
 End Class
