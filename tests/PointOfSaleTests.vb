@@ -217,6 +217,32 @@ Public Class PointOfSaleTests
         End Try
     End Sub
 
+    Private Shared Sub Raise(ByVal Target As Object, ByVal Method As String, ByVal Args As Object)
+        Target.GetType.GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
+        Pump()
+    End Sub
+
+    <Fact>
+    Public Sub AddsByTheQuantityKeypadAndByBarcode()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen()
+        Try
+            ' Three by the keypad and a touch, then one more by the unit's barcode.
+            CType(Pos.PanelGroup.Controls(0), Button).PerformClick() : Pump()
+            Pos.C3.PerformClick()
+            CType(Pos.PanelItem.Controls(0), Button).PerformClick() : Pump()
+            Assert.Equal(3.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Quantity").Value))
+            Pos.CmbItemNo.Text = "6281"
+            Raise(Pos.CmbItemNo, "OnLeave", EventArgs.Empty)
+            Assert.Equal("A1", Pos.CmbItemNo.Text)
+            Pos.BtnAddItems.PerformClick() : Pump()
+            Assert.Equal(1, Pos.DGVINVOICE.Rows.Count)
+            Assert.Equal(4.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Quantity").Value))
+            Assert.Equal("46.00", Pos.TxtNet.Text)
+        Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub OpensOnANewInvoice()
         Dim Pos As FrmSalesInvoicesPos = OpenScreen()

@@ -84,7 +84,7 @@ Partial Public Class FrmSalesInvoicesPos
                 End If
                 ' A value of "0" means no fixed point-of-sale warehouse.
                 If WarehousePosID <> "0" Then
-                    CmbWarehoseName.SelectedValue = WarehousePosID
+                    CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                 End If
                 TxtQtyFill.Text = Val(GetEnter8("UnitsItems", "Qty", "ItemID", CmbItemNo.Text, "UnitID", CmbUnitName.SelectedValue, "BranchID", BranchID))
                 Dim TotalPrice As String = ""
@@ -227,7 +227,7 @@ Partial Public Class FrmSalesInvoicesPos
                     If WarehousePosID <> "0" Then
                         ' The warehouse is locked when a fixed point-of-sale warehouse is set.
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = WarehousePosID
+                        CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                     End If
                     ' The quantity is reset to 1 before the unit price is recalculated.
                     TxtQty.Text = 1
@@ -274,7 +274,7 @@ Partial Public Class FrmSalesInvoicesPos
                         FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                     End If
                     CmbWarehoseName.Enabled = False
-                    CmbWarehoseName.SelectedValue = WarehousePosID
+                    CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                     TxtQty.Text = 1
                     CmbUnitName_SelectionChangeCommitted(sender, e)
 
