@@ -28,6 +28,20 @@ Public Class PointOfSaleTests
             Frm.Controls.OfType(Of Button).First.PerformClick()
             Return True
         End If
+        ' A supervisor signs (and gives 5% where a discount is asked).
+        If TypeOf Frm Is FrmPosSupervisor Then
+            Dim Sup As FrmPosSupervisor = Frm
+            If Sup.Tag IsNot Nothing Then
+                Sup.Close()
+                Return True
+            End If
+            Sup.Tag = "answered"
+            Sup.TxtUserName.Text = "sup"
+            Sup.TxtPassword.Text = "9999"
+            If TypeOf Frm Is FrmDiscountCashier Then CType(Frm, FrmDiscountCashier).TxtDisPer.Text = "5"
+            Sup.BtnOk.PerformClick()
+            Return True
+        End If
         If TypeOf Frm Is FrmPaymentInvoicePosSub Then
             Dim Pay As FrmPaymentInvoicePosSub = Frm
             If Pay.Tag Is "points" Then Return True
@@ -238,6 +252,64 @@ Public Class PointOfSaleTests
             Assert.Equal(1, Pos.DGVINVOICE.Rows.Count)
             Assert.Equal(4.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Quantity").Value))
             Assert.Equal("46.00", Pos.TxtNet.Text)
+        Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A cashier without right PerNo, and a supervisor "sup" (password 9999, 10% discount limit)
+    ''' who holds every right.
+    ''' </summary>
+    Private Shared Function CashierWithout(ByVal PerNo As Integer) As String()
+        Dim All As String = New String("1"c, CInt(New Classes.ClsPermissions().PermissionStringLength))
+        Return {"UPDATE UserDataPermission SET PermssisonString='" & All.Substring(0, PerNo - 1) & "0" & All.Substring(PerNo) & "'",
+                "INSERT INTO UsersData (UserID,UserName,UserPassword,NoActive,TypeUser,MinuteWait,DiscountCash) VALUES (2,'sup','" & Classes.Encr_Descr_Class.Encrypt("9999") & "',0,0,0,10)",
+                "INSERT INTO UserDataPermission (UserID,BranchID,PermssisonString,WareHouseID,WarehouseFromID,BranchFromID,CashierID,SalesmanID,CostCenterID) VALUES (2,1,'" & All & "',2,2,1,30,0,0)"}
+    End Function
+
+    Private Sub ClickDelete(ByVal Pos As FrmSalesInvoicesPos)
+        Pos.DGVINVOICE.CurrentCell = Pos.DGVINVOICE.Rows(0).Cells("Delete")
+        Raise(Pos.DGVINVOICE, "OnCellClick", New DataGridViewCellEventArgs(Pos.DGVINVOICE.Columns("Delete").Index, 0))
+    End Sub
+
+    <Fact>
+    Public Sub DeletesALineWithTheRight()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen()
+        Try
+            PickByTouch(Pos)
+            ClickDelete(Pos)
+            Assert.Equal(0, Pos.DGVINVOICE.Rows.Count)
+            Assert.Equal("0.00", Pos.TxtNet.Text)
+        Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeletesALineWithoutTheRightOnceASupervisorSigns()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen(CashierWithout(346))
+        Try
+            PickByTouch(Pos)
+            ClickDelete(Pos)
+            Assert.Equal(0, Pos.DGVINVOICE.Rows.Count)
+        Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GivesAnInvoiceDiscountWithinTheSupervisorsLimit()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen(CashierWithout(413))
+        Try
+            PickByTouch(Pos)
+            Assert.False(Pos.TxtDiscountPer.Enabled)
+            Raise(Pos.Label5, "OnClick", EventArgs.Empty)
+            Assert.Equal("5", Pos.TxtDiscountPer.Text)
+            Assert.Equal("0.5", Pos.TxtDiscountAmount.Text)
+            Pos.BtnSave.PerformClick() : Pump()
+            Assert.Equal(0.5, CDbl(Scalar(ConString, "SELECT DiscountInv FROM AllInvoices WHERE InvoiceCode=1")))
+            Assert.Equal(10.92, CDbl(Scalar(ConString, "SELECT NetInv FROM AllInvoices WHERE InvoiceCode=1")))
         Finally
             Answer.Stop() : CloseAll()
         End Try
