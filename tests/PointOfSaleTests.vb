@@ -42,6 +42,13 @@ Public Class PointOfSaleTests
             Sup.BtnOk.PerformClick()
             Return True
         End If
+        ' The open orders: the first one is recalled.
+        If TypeOf Frm Is FrmReportOfSalesInvoicesPOS Then
+            Dim Orders As FrmReportOfSalesInvoicesPOS = Frm
+            Orders.DGVINVOICE.CurrentCell = Orders.DGVINVOICE.Rows(0).Cells("InvoiceID")
+            Orders.ShowInvoice()
+            Return True
+        End If
         If TypeOf Frm Is FrmPaymentInvoicePosSub Then
             Dim Pay As FrmPaymentInvoicePosSub = Frm
             If Pay.Tag Is "points" Then Return True
@@ -310,6 +317,31 @@ Public Class PointOfSaleTests
             Pos.BtnSave.PerformClick() : Pump()
             Assert.Equal(0.5, CDbl(Scalar(ConString, "SELECT DiscountInv FROM AllInvoices WHERE InvoiceCode=1")))
             Assert.Equal(10.92, CDbl(Scalar(ConString, "SELECT NetInv FROM AllInvoices WHERE InvoiceCode=1")))
+        Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RecallsAnOpenOrderAndClosesItTellingTheCustomer()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen("UPDATE SettingSystem SET TableInvoice=1,SendSMSCusto=1,CashierUnder=N'طلبك جاهز'",
+                                                    "INSERT INTO CustomersPoints (PoCustomerCardNo,PoCustomerType,PoCustomerName,PoCustomerMobile,PoCustomerAddress,PoOpenBalance,PoMoveBalance) VALUES ('C100',0,N'سالم','0555123456','',0,0)")
+        Try
+            PickByTouch(Pos)
+            Pos.BtnBrowseCustomer.PerformClick() : Pump()
+            Pos.BtnSave.PerformClick() : Pump()
+            Assert.True(CBool(Scalar(ConString, "SELECT BookMark FROM AllInvoices WHERE InvoiceCode=1")))
+            Pos.BtnBrowseOrder.PerformClick() : Pump()
+            Assert.Equal("1", Pos.TxtInvoiceNo.Text)
+            Assert.Equal(1, Pos.DGVINVOICE.Rows.Count)
+            Assert.True(Pos.BtnCloseInvoice.Enabled)
+            Dim Sent As Integer = If(IO.Directory.Exists(SmsGateway.Gateway.Outbox), IO.Directory.GetFiles(SmsGateway.Gateway.Outbox).Length, 0)
+            Pos.BtnCloseInvoice.PerformClick() : Pump()
+            Assert.False(CBool(Scalar(ConString, "SELECT BookMark FROM AllInvoices WHERE InvoiceCode=1")))
+            Dim Message As String = IO.File.ReadAllText(IO.Directory.GetFiles(SmsGateway.Gateway.Outbox).OrderBy(Function(F) IO.File.GetLastWriteTime(F)).Last)
+            Assert.Equal(Sent + 1, IO.Directory.GetFiles(SmsGateway.Gateway.Outbox).Length)
+            Assert.Contains("0555123456", Message)
+            Assert.Contains("طلبك جاهز", Message)
         Finally
             Answer.Stop() : CloseAll()
         End Try
