@@ -42,6 +42,12 @@ Public Class PointOfSaleTests
             Sup.BtnOk.PerformClick()
             Return True
         End If
+        If TypeOf Frm Is FrmNumbersPos Then
+            CType(Frm, FrmNumbersPos).TxtQty.Text = "2"
+            CType(Frm, FrmNumbersPos).TxtDiscount.Text = "1"
+            CType(Frm, FrmNumbersPos).BtnOk.PerformClick()
+            Return True
+        End If
         ' The open orders: the first one is recalled.
         If TypeOf Frm Is FrmReportOfSalesInvoicesPOS Then
             Dim Orders As FrmReportOfSalesInvoicesPOS = Frm
@@ -342,6 +348,37 @@ Public Class PointOfSaleTests
             Assert.Equal(Sent + 1, IO.Directory.GetFiles(SmsGateway.Gateway.Outbox).Length)
             Assert.Contains("0555123456", Message)
             Assert.Contains("طلبك جاهز", Message)
+        Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EditsALinesQuantityAndDiscount()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen()
+        Try
+            PickByTouch(Pos)
+            Pos.DGVINVOICE.CurrentCell = Pos.DGVINVOICE.Rows(0).Cells("Quantity")
+            Raise(Pos.DGVINVOICE, "OnCellDoubleClick", New DataGridViewCellEventArgs(Pos.DGVINVOICE.Columns("Quantity").Index, 0))
+            ' 2 at 10.00 less 1.00, and 15% tax on 19.00.
+            Assert.Equal(2.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Quantity").Value))
+            Assert.Equal(1.0, Val(Pos.DGVINVOICE.Rows(0).Cells("DiscountDetails").Value))
+            Assert.Equal("21.85", Pos.TxtNet.Text)
+        Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnOfferSellsTwoPiecesForItsPrice()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen("INSERT INTO AllInvoices (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,DateGr,DateEnd,PayType,UpdatePrice) VALUES (500,1,21,1,1,'2026/01/01','2026/12/31',2,0)",
+                                                    "INSERT INTO AllInvoicesDetails (InvoiceCode,ItemID,UnitID,WarehouseID,Quantity,Price) VALUES (500,'A1',20,2,2,17.25)")
+        Try
+            PickByTouch(Pos)
+            Assert.Equal("11.50", Pos.TxtNet.Text)
+            PickByTouch(Pos)
+            Assert.Equal("17.25", Pos.TxtNet.Text)
+            Assert.Equal("PS1", Pos.DGVINVOICE.Rows(1).Cells("SGroNo").Value.ToString)
         Finally
             Answer.Stop() : CloseAll()
         End Try
