@@ -164,19 +164,25 @@ Public Class PointOfSaleTests
     End Sub
 
     <Fact>
-    Public Sub PrintsTheReceiptWhenTheSettingsAsk()
+    Public Sub PrintsTheReceiptAndTheKitchenSlipWhenTheSettingsAsk()
         Dim Printer As String = "Cashier-" & Guid.NewGuid.ToString("N").Substring(0, 6)
-        Dim Pos As FrmSalesInvoicesPos = OpenScreen("UPDATE SettingSystem SET ChSelectPrint=1")
+        Dim Kitchen As String = "Kitchen-" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen("UPDATE SettingSystem SET ChSelectPrint=1", "UPDATE MainData SET PrintName='" & Kitchen & "' WHERE MDCode=10")
         Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "printcashier", Printer)
+        Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "Sales", "True")
         Try
             PickByTouch(Pos)
             Pos.BtnSave.PerformClick() : Pump()
-            Dim Receipt As String = IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")).Select(Function(F) IO.File.ReadAllText(F)).Single(Function(T) T.Contains(Printer))
+            Dim Prints = IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")).Select(Function(F) IO.File.ReadAllText(F)).ToList
+            Dim Receipt As String = Prints.Single(Function(T) T.Contains("Printer: " & Printer))
             Assert.Contains("SalesInvoicesCash.rpt", Receipt)
             Assert.Contains("عصير", Receipt)
             Assert.Equal(1, CInt(Scalar(ConString, "SELECT CopyNo FROM AllInvoices WHERE InvoiceCode=1")))
+            ' The kitchen slip of the item's group goes to the group's printer.
+            Assert.Contains("SalesInvoicesCashSub.rpt", Prints.Single(Function(T) T.Contains("Printer: " & Kitchen)))
         Finally
             Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "printcashier", "")
+            Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "Sales", "False")
             Answer.Stop() : CloseAll()
         End Try
     End Sub
@@ -380,6 +386,20 @@ Public Class PointOfSaleTests
             Assert.Equal("17.25", Pos.TxtNet.Text)
             Assert.Equal("PS1", Pos.DGVINVOICE.Rows(1).Cells("SGroNo").Value.ToString)
         Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OpensTheCashDrawerThroughTheCashierPrinter()
+        Dim Printer As String = "Drawer-" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen()
+        Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "printcashier", Printer)
+        Try
+            Pos.BtnOpenCash.PerformClick() : Pump()
+            Assert.Contains("OpenCashDrower.rpt", IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")).Select(Function(F) IO.File.ReadAllText(F)).Single(Function(T) T.Contains(Printer)))
+        Finally
+            Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "printcashier", "")
             Answer.Stop() : CloseAll()
         End Try
     End Sub
