@@ -405,6 +405,30 @@ Public Class PointOfSaleTests
     End Sub
 
     <Fact>
+    Public Sub AddsAnItemByItsScaleLabel()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen("UPDATE SettingSystem SET BarcodeInvoice=1")
+        Dim App As String = Cls.GetApplicationName
+        ' The label: item code to the 2nd character, the price (3 whole digits and 2 decimals) to
+        ' the 8th, a check digit.
+        For Each Setting In {({"PosCode", "2"}), ({"Price", "8"}), ({"CheckDigit", "9"})}
+            Cls.SetCommCurrentUserVar(App, Setting(0), Setting(1))
+        Next
+        Try
+            Pos.GetScaleSetting()
+            Pos.CmbItemNo.Text = "A10025001"
+            Raise(Pos.CmbItemNo, "OnLeave", EventArgs.Empty)
+            ' 2.50 of an item sold at 10.00 a piece: a quarter.
+            Assert.Equal(0.25, Val(Pos.DGVINVOICE.Rows(0).Cells("Quantity").Value))
+            Assert.Equal(10.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Price").Value))
+        Finally
+            For Each Setting In {"PosCode", "Price", "CheckDigit"}
+                Cls.SetCommCurrentUserVar(App, Setting, "")
+            Next
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OpensOnANewInvoice()
         Dim Pos As FrmSalesInvoicesPos = OpenScreen()
         Try
