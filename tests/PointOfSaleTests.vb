@@ -256,7 +256,7 @@ Public Class PointOfSaleTests
     End Sub
 
     <Fact>
-    Public Sub AddsByTheQuantityKeypadAndByBarcode()
+    Public Sub AddsByTheQuantityKeypadByBarcodeAndByName()
         Dim Pos As FrmSalesInvoicesPos = OpenScreen()
         Try
             ' Three by the keypad and a touch, then one more by the unit's barcode.
@@ -271,6 +271,12 @@ Public Class PointOfSaleTests
             Assert.Equal(1, Pos.DGVINVOICE.Rows.Count)
             Assert.Equal(4.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Quantity").Value))
             Assert.Equal("46.00", Pos.TxtNet.Text)
+            ' And one by its name.
+            Pos.CmbItemName.Text = "عصير"
+            Raise(Pos.CmbItemName, "OnLeave", EventArgs.Empty)
+            Assert.Equal("A1", Pos.CmbItemNo.Text)
+            Pos.BtnAddItems.PerformClick() : Pump()
+            Assert.Equal(5.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Quantity").Value))
         Finally
             Answer.Stop() : CloseAll()
         End Try
