@@ -10,4 +10,8 @@ DATA=${ERP_DATA:-$HOME/.erp-data}
 dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll "$PORT" "$DATA" &
 SERVER=$!
 trap 'kill $SERVER 2>/dev/null' EXIT
-MONO_IOMAP=all mono 001_InventoryAccount/src/bin/Debug/net48/App.exe
+APP="$PWD/001_InventoryAccount/src/bin/Debug/net48/App.exe"
+MONO_IOMAP=all mono "$APP"
+# The program starts itself again (the language switch, the connection dialog's Retry) as a new
+# mono process and the first one ends, so the stand-in stays up while any of them runs.
+while pgrep -f "$APP" >/dev/null; do sleep 1; done
