@@ -241,7 +241,8 @@ Partial Public Class ClsClasses
     End Sub
 
     ''' <summary>
-    ''' The text of a message key in the current language; the key itself when it is not known.
+    ''' The text of a message key in the current language (before a company file is open, the
+    ''' language the program started in); the key itself when it is not known.
     ''' </summary>
     Public Function GetMsg(ByVal Key As String) As String
         If Messages Is Nothing Then
@@ -255,7 +256,8 @@ Partial Public Class ClsClasses
             Messages = Loaded
         End If
         If Not Messages.ContainsKey(Key) Then Return Key
-        Return Messages(Key)(If(currentLanguage = "ar-Sa", 0, 1))
+        Dim Arabic As Boolean = If(currentLanguage = "", CultureInfo.CurrentUICulture.TwoLetterISOLanguageName = "ar", currentLanguage = "ar-Sa")
+        Return Messages(Key)(If(Arabic, 0, 1))
     End Function
 
     ''' <summary>
