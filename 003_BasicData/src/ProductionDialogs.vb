@@ -115,7 +115,8 @@ End Class
 
 ''' <summary>
 ''' Picks a row of one basic list, chosen by Frm: "1" cost centres, "16" branches, "20"
-''' customers. NOR is the code picked, "0" when nothing is.
+''' customers, "8" cars, "24" users, "26" the branch's salesmen. NOR is the code picked, "0" when
+''' nothing is.
 ''' </summary>
 Public Class FrmSearchData
     Inherits Form
@@ -134,6 +135,9 @@ Public Class FrmSearchData
             Case "1" : Text = "مراكز التكلفة - Cost Centres"
             Case "16" : Text = "الفروع - Branches"
             Case "20" : Text = "العملاء - Customers"
+            Case "8" : Text = "السيارات - Cars"
+            Case "24" : Text = "المستخدمون - Users"
+            Case "26" : Text = "المندوبون - Salesmen"
         End Select
         TxtSearch_TextChanged(sender, e)
     End Sub
@@ -144,9 +148,12 @@ Public Class FrmSearchData
             Case "1" : Sql = "SELECT MDCode AS Code," & LangField("MName") & " AS Name FROM MainData WHERE MFrmValue=15"
             Case "16" : Sql = "SELECT BWCode AS Code," & LangField("BWBrWaName") & " AS Name FROM BranchsAndWarehouse WHERE BWType=0"
             Case "20" : Sql = "SELECT ProviderCustomerID AS Code," & LangField("PCName") & " AS Name FROM ProviderCustomers WHERE FrmValueCust=0"
+            Case "8" : Sql = "SELECT NoID AS Code,TypeCar + ' | ' + PlantNo AS Name FROM CarsData"
+            Case "24" : Sql = "SELECT UserID AS Code,UserName AS Name FROM UsersData"
+            Case "26" : Sql = "SELECT SalesManCode AS Code," & LangField("SalName") & " AS Name FROM SalesManInfo WHERE BranchID=@V1"
             Case Else : Exit Sub
         End Select
-        ClsListWindows.FillList(Grid, {"Code|الرقم|No.", "Name|الاسم|Name"}, "SELECT * FROM (" & Sql & ") AS L WHERE Name LIKE @V0 ORDER BY Code", "%" & TxtSearch.Text & "%")
+        ClsListWindows.FillList(Grid, {"Code|الرقم|No.", "Name|الاسم|Name"}, "SELECT * FROM (" & Sql & ") AS L WHERE Name LIKE @V0 ORDER BY Code", "%" & TxtSearch.Text & "%", BranchID)
     End Sub
 
     Private Sub Grid_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles Grid.CellDoubleClick
