@@ -191,4 +191,58 @@ Public Class SettingsTests
             CloseAll()
         End Try
     End Sub
+    ''' <summary>
+    ''' The search lists answer with their first row, as a user choosing it.
+    ''' </summary>
+    Protected Overrides Function AnswerDialog(ByVal Frm As Form) As Boolean
+        If Not TypeOf Frm Is BasicData.FrmSearchData Then Return False
+        Frm.GetType.GetMethod("Choose", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Frm, Nothing)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' A delivery sale of the admin's, and one of user 2's by car 7.
+    ''' </summary>
+    Private Sub AddSales()
+        Dim Today As String = Format(Now, "yyyy/MM/dd")
+        Execute(ConString, "INSERT INTO AllInvoices (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,UserID,DateGr,TimeIN,NetInv,BonusPercent,CarID,TypeOrderPos) VALUES " &
+                "(1,1,9,1,1,1,'" & Today & "','10:00',100,2,0,3),(2,2,9,1,1,2,'" & Today & "','11:00',50,1,7,3)")
+    End Sub
+
+    <Fact>
+    Public Sub TheCarPickedInItsSearchListFiltersTheStatistics()
+        Dim Main As MainMDI = LogIn()
+        Try
+            Execute(ConString, "INSERT INTO CarsData (NoID,TypeCar,PlantNo) VALUES (7,N'فان','ABC 123')")
+            AddSales()
+            Dim Frm = OpenFromIcons(Of PointOfSales.FrmReportStatisticsPOS)(Main)
+            Answer.Start()
+            GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Frm.CmbCarName, {New KeyEventArgs(Keys.ControlKey)})
+            Answer.Stop()
+            Assert.Contains("FrmSearchData", Shown)
+            Assert.Equal(7, CInt(Frm.CmbCarName.SelectedValue))
+            Frm.BtnShow.PerformClick()
+            Assert.Equal("= بدون =|1|0|1|50", Rows(Frm)(0))
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WithoutTheirRightsAUserSeesOnlyHisSalesAndCannotSavePrinters()
+        Dim Main As MainMDI = LogIn()
+        Try
+            Dim Rights As Char() = CStr(Scalar(ConString, "SELECT PermssisonString FROM UserDataPermission WHERE UserID=1")).ToCharArray
+            Rights(133) = "0"c
+            Rights(613) = "0"c
+            Execute(ConString, "UPDATE UserDataPermission SET PermssisonString='" & New String(Rights) & "' WHERE UserID=1")
+            AddSales()
+            Dim Frm = OpenFromIcons(Of PointOfSales.FrmReportStatisticsPOS)(Main)
+            Assert.False(Frm.CmbUserName.Enabled)
+            Assert.Equal("= بدون =|1|0|2|100", Rows(Frm)(0))
+            Assert.False(OpenFromIcons(Of SettingSystem.FrmSettingPrinter)(Main).BtnSave.Enabled)
+        Finally
+            CloseAll()
+        End Try
+    End Sub
 End Class

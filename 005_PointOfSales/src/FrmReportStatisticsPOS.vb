@@ -35,7 +35,7 @@ Public Class FrmReportStatisticsPOS
         ' covers only that user's invoices.
         If Not ClsPer.HasPermission(PermissionString, 134) Then
             CmbUserName.Enabled = False
-            CmbUserName.SelectedValue = UserLoginID
+            CmbUserName.SelectedValue = CInt(Val(UserLoginID))
         End If
 
         sqlStr = "SELECT NoID,TypeCar + ' | ' + PlantNo as MA,TypeCar + ' | ' + PlantNo as ME FROM CarsData"
@@ -48,7 +48,7 @@ Public Class FrmReportStatisticsPOS
         ' When SalesmanPosID is not "0", the salesman is fixed to it.
         If SalesmanPosID <> "0" Then
             CmbNameSalesman.Enabled = False
-            CmbNameSalesman.SelectedValue = SalesmanPosID
+            CmbNameSalesman.SelectedValue = CInt(Val(SalesmanPosID))
         End If
 
     End Sub
@@ -64,7 +64,7 @@ Public Class FrmReportStatisticsPOS
                 Frm.Frm = "26"
                 Frm.ShowDialog()
                 If Frm.NOR <> "0" Then
-                    CmbNameSalesman.SelectedValue = Frm.NOR
+                    CmbNameSalesman.SelectedValue = CInt(Val(Frm.NOR))
                 End If
         End Select
     End Sub
@@ -77,7 +77,7 @@ Public Class FrmReportStatisticsPOS
                 Frm.Frm = "24"
                 Frm.ShowDialog()
                 If Frm.NOR <> "0" Then
-                    CmbUserName.SelectedValue = Frm.NOR
+                    CmbUserName.SelectedValue = CInt(Val(Frm.NOR))
                 End If
         End Select
     End Sub
@@ -553,7 +553,7 @@ Public Class FrmReportStatisticsPOS
                 Frm.Frm = "8"
                 Frm.ShowDialog()
                 If Frm.NOR <> "0" Then
-                    CmbCarName.SelectedValue = Frm.NOR
+                    CmbCarName.SelectedValue = CInt(Val(Frm.NOR))
                 End If
         End Select
     End Sub
