@@ -7,7 +7,7 @@ Imports Microsoft.Win32
 Imports Xunit
 
 ''' <summary>
-''' The printer settings and the POS sales statistics, opened as the icons screen opens them, and
+''' The printer settings and the POS sales statistics, opened from the icons screen's buttons, and
 ''' the registration window, opened from the main window's menu, on a new company file of a copy
 ''' that is not activated.
 ''' </summary>
@@ -25,13 +25,20 @@ Public Class SettingsTests
     End Function
 
     ''' <summary>
-    ''' A window of the icons screen, opened as its button opens it: inside the main window.
+    ''' A window that a button of the icons screen opens, the icons screen opened from its menu item.
     ''' </summary>
-    Private Shared Function OpenFromIcons(Of T As {Form, New})(ByVal Main As MainMDI) As T
-        Dim Frm As New T
-        Frm.MdiParent = Main
-        Frm.Show()
-        Return Frm
+    Private Shared Function OpenFromIcons(Of T As Form)(ByVal Main As MainMDI, ByVal Button As Func(Of FrmMainIcons, Button)) As T
+        If Not Main.MdiChildren.OfType(Of FrmMainIcons).Any Then Main.FrmIconsForm.PerformClick()
+        Button(Main.MdiChildren.OfType(Of FrmMainIcons).Single).PerformClick()
+        Return Main.MdiChildren.OfType(Of T).Last
+    End Function
+
+    Private Shared Function Printers(ByVal Main As MainMDI) As SettingSystem.FrmSettingPrinter
+        Return OpenFromIcons(Of SettingSystem.FrmSettingPrinter)(Main, Function(I) I.BtnPrinterCashier)
+    End Function
+
+    Private Shared Function Statistics(ByVal Main As MainMDI) As PointOfSales.FrmReportStatisticsPOS
+        Return OpenFromIcons(Of PointOfSales.FrmReportStatisticsPOS)(Main, Function(I) I.BtnReportSalesStat)
     End Function
 
     <Fact>
@@ -41,7 +48,7 @@ Public Class SettingsTests
             ' Group 12 holds group 13, so only the groups without sub-groups get printers.
             Execute(ConString, "INSERT INTO MainData (MDCode,MName,MNameEng,MFrmValue,MBranchID,PerNo,PrintName,PrintName1) VALUES " &
                     "(10,N'مشروبات','Drinks',2,0,0,'Bar','Bar 2'),(12,N'أطعمة','Food',2,0,0,'',''),(13,N'برجر','Burgers',2,0,12,'Kitchen','')")
-            Dim Frm = OpenFromIcons(Of SettingSystem.FrmSettingPrinter)(Main)
+            Dim Frm = Printers(Main)
             Dim Grid As DataGridView = Frm.DataGridView1
             Assert.Equal({"10", "13"}, Grid.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells("MDCode").Value)).ToArray)
             Assert.Equal("No Printer- بدون طابعه", Grid.Rows(1).Cells("PrintName1").Value)
@@ -66,7 +73,7 @@ Public Class SettingsTests
             Dim App As String = Cls.GetApplicationName
             Assert.Equal({"", "False", "True", "1", "True", "2"}, {"printcashier", "CUPE1", "CUPE2", "Copy", "Sales", "TypePrint"}.Select(Function(K) CStr(Cls.GetRegValue(App, K))).ToArray)
 
-            Frm = OpenFromIcons(Of SettingSystem.FrmSettingPrinter)(Main)
+            Frm = Printers(Main)
             Assert.True(Frm.ChCut2.Checked)
             Assert.False(Frm.ChCut1.Checked)
             Assert.Equal(1, Frm.DuCopy.SelectedIndex)
@@ -173,7 +180,7 @@ Public Class SettingsTests
                     "(1,1,9,1,1,1,'" & Today & "','10:00',100,2,0,0,1),(2,2,9,1,1,1,'" & Today & "','11:00',50,1,0,0,2),(3,1,10,1,1,1,'" & Today & "','12:00',30,0,0,0,1)")
             Execute(ConString, "INSERT INTO AllInvoicesDetails (InvoiceCode,ItemID,Quantity,QuantityBouns,QuantityFull,NetDetails,ProductItem) VALUES " &
                     "(1,'A',2,0,1,100,'0'),(2,'B',1,0,1,50,'0'),(3,'A',1,0,1,30,'0')")
-            Dim Frm = OpenFromIcons(Of PointOfSales.FrmReportStatisticsPOS)(Main)
+            Dim Frm = Statistics(Main)
             Assert.True(Frm.CmbUserName.Enabled)
             Assert.Equal({"= بدون =|2|2|3|120", "=========|0|0|0|0", Cls.GetMsg("TotalN") & "|2|2|3|120"}, Rows(Frm))
 
@@ -215,7 +222,7 @@ Public Class SettingsTests
         Try
             Execute(ConString, "INSERT INTO CarsData (NoID,TypeCar,PlantNo) VALUES (7,N'فان','ABC 123')")
             AddSales()
-            Dim Frm = OpenFromIcons(Of PointOfSales.FrmReportStatisticsPOS)(Main)
+            Dim Frm = Statistics(Main)
             Answer.Start()
             GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Frm.CmbCarName, {New KeyEventArgs(Keys.ControlKey)})
             Answer.Stop()
@@ -237,10 +244,10 @@ Public Class SettingsTests
             Rights(613) = "0"c
             Execute(ConString, "UPDATE UserDataPermission SET PermssisonString='" & New String(Rights) & "' WHERE UserID=1")
             AddSales()
-            Dim Frm = OpenFromIcons(Of PointOfSales.FrmReportStatisticsPOS)(Main)
+            Dim Frm = Statistics(Main)
             Assert.False(Frm.CmbUserName.Enabled)
             Assert.Equal("= بدون =|1|0|2|100", Rows(Frm)(0))
-            Assert.False(OpenFromIcons(Of SettingSystem.FrmSettingPrinter)(Main).BtnSave.Enabled)
+            Assert.False(Printers(Main).BtnSave.Enabled)
         Finally
             CloseAll()
         End Try
