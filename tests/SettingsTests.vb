@@ -132,6 +132,23 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub AnExpiredTrialOpensTheRegistrationWindowAtLogin()
+        ClearTrial()
+        StartProgram()
+        Cls.SetCommCurrentUserVarDemo(ApplicationDemo, ApplicationDemo, Encr_Descr_Class.Encrypt("101"))
+        ConString = NewCompanyFile()
+        Execute(ConString, "UPDATE SettingSystem SET ShowSetup=1")
+        Dim Main As MainMDI = LogInAs(FrmProgressBackup.SeedPassword)
+        Try
+            Dim Frm As SettingSystem.FrmRegisteration = Main.MdiChildren.OfType(Of SettingSystem.FrmRegisteration).Single
+            Assert.Equal(Cls.GetMsg("VerNotActiveN"), Frm.LblPActive.Text)
+            Assert.True(Frm.BtnReOnline.Enabled)
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AKeyOfTheWrongLengthIsRefusedBeforeAnythingIsSent()
         Dim Main As MainMDI = LogIn()
         Try
