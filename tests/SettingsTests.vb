@@ -3,7 +3,6 @@ Imports System.Reflection
 Imports Classes
 Imports FilesManager
 Imports Inventory_Account
-Imports Microsoft.Win32
 Imports Xunit
 
 ''' <summary>
@@ -86,14 +85,11 @@ Public Class SettingsTests
     End Sub
 
     ''' <summary>
-    ''' Every value under the key and its sub-keys, as text.
+    ''' The trial counter and the activation values, all that the registration window writes.
     ''' </summary>
-    Private Shared Function RegistryValues(ByVal Key As RegistryKey) As String
-        If Key Is Nothing Then Return ""
-        Using Key
-            Return String.Join(";", Key.GetValueNames.Select(Function(N) Key.Name & "\" & N & "=" & CStr(Key.GetValue(N)))) &
-                   String.Concat(Key.GetSubKeyNames.Select(Function(S) ";" & RegistryValues(Key.OpenSubKey(S))))
-        End Using
+    Private Function LicenceValues() As String
+        Return String.Join("|", {ApplicationDemo, KeySTr, KeySTrSC, SettingSystem.ModSetting.DateIn, SettingSystem.ModSetting.NumberIn}.Select(Function(K) CStr(Cls.GetRegValueDemo(ApplicationDemo, K)))) &
+               "|" & CStr(Cls.GetRegValueDemo(ApplicationDemo1, ApplicationDemo1))
     End Function
 
     Private Function OpenRegistration(ByVal Main As MainMDI, ByVal InvoiceNo As String, ByVal Key As String) As SettingSystem.FrmRegisteration
@@ -109,8 +105,8 @@ Public Class SettingsTests
     Public Sub ActivationAndTrialExtensionAreRefusedAndTheRegistryStaysAsItWas()
         Dim Main As MainMDI = LogIn()
         Try
-            Dim Before As String = RegistryValues(Registry.CurrentUser.OpenSubKey("SOFTWARE\Braterix"))
-            Assert.Contains(ApplicationDemo, Before)
+            Dim Before As String = LicenceValues()
+            Assert.Equal("1", TrialStarts())
             Dim Frm = OpenRegistration(Main, "1001", "ABCDE-FGHIJ-KLMNO-PQRST")
             Assert.Equal(Cls.GetMsg("VerNotActiveN"), Frm.LblPActive.Text)
             Assert.True(Frm.BtnReOnline.Enabled)
@@ -121,7 +117,8 @@ Public Class SettingsTests
             ' The licence service knows no key: the copy stays a trial and nothing is written.
             Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("EnterKeyN")) OrElse S.Contains(Cls.GetMsg("InterntNotfoundN")))
             Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("KeyProduc")))
-            Assert.Equal(Before, RegistryValues(Registry.CurrentUser.OpenSubKey("SOFTWARE\Braterix")))
+            Assert.Equal(Before, LicenceValues())
+            Assert.Equal("1", TrialStarts())
             Assert.False(Frm.IsDisposed)
             Frm.Close()
             Frm = OpenRegistration(Main, "", "")
