@@ -177,10 +177,10 @@ Public Class SettingsTests
     End Sub
 
     ''' <summary>
-    ''' The grid's rows: name, orders, units, persons and net, up to the separator.
+    ''' The grid's rows: number, name, orders, units, persons and net.
     ''' </summary>
     Private Shared Function Rows(ByVal Frm As PointOfSales.FrmReportStatisticsPOS) As String()
-        Return Frm.DGVINVOICE.Rows.Cast(Of DataGridViewRow).Select(Function(R) String.Join("|", {"MName", "OrderNo", "QtyNo", "PersonNo", "OrderNet"}.Select(Function(C) If(IsNumeric(R.Cells(C).Value), CStr(Val(R.Cells(C).Value)), CStr(R.Cells(C).Value))))).ToArray
+        Return Frm.DGVINVOICE.Rows.Cast(Of DataGridViewRow).Select(Function(R) String.Join("|", {"Sr", "MName", "OrderNo", "QtyNo", "PersonNo", "OrderNet"}.Select(Function(C) If(IsNumeric(R.Cells(C).Value), CStr(Val(R.Cells(C).Value)), CStr(R.Cells(C).Value))))).ToArray
     End Function
 
     <Fact>
@@ -196,11 +196,11 @@ Public Class SettingsTests
                     "(1,'A',2,0,1,100,'0'),(2,'B',1,0,1,50,'0'),(3,'A',1,0,1,30,'0')")
             Dim Frm = Statistics(Main)
             Assert.True(Frm.CmbUserName.Enabled)
-            Assert.Equal({"= بدون =|2|2|3|120", "=========|0|0|0|0", Cls.GetMsg("TotalN") & "|2|2|3|120"}, Rows(Frm))
+            Assert.Equal({"1|= بدون =|2|2|3|120", "|=========|0|0|0|0", "|" & Cls.GetMsg("TotalN") & "|2|2|3|120"}, Rows(Frm))
 
             Frm.CmbTypeSatNo.SelectedIndex = 3
             Frm.BtnShow.PerformClick()
-            Assert.Equal({"محلي|1|1|2|70", "سفري|1|1|1|50", "=========|0|0|0|0", Cls.GetMsg("TotalN") & "|2|2|3|120"}, Rows(Frm))
+            Assert.Equal({"1|محلي|1|1|2|70", "2|سفري|1|1|1|50", "|=========|0|0|0|0", "|" & Cls.GetMsg("TotalN") & "|2|2|3|120"}, Rows(Frm))
 
             Frm.btnPrintCashier.PerformClick()
             Dim Report As Reports.FrmMainReport = Application.OpenForms.OfType(Of Reports.FrmMainReport).Single
@@ -243,7 +243,7 @@ Public Class SettingsTests
             Assert.Contains("FrmSearchData", Shown)
             Assert.Equal(7, CInt(Frm.CmbCarName.SelectedValue))
             Frm.BtnShow.PerformClick()
-            Assert.Equal("= بدون =|1|0|1|50", Rows(Frm)(0))
+            Assert.Equal("1|= بدون =|1|0|1|50", Rows(Frm)(0))
         Finally
             CloseAll()
         End Try
@@ -260,7 +260,7 @@ Public Class SettingsTests
             AddSales()
             Dim Frm = Statistics(Main)
             Assert.False(Frm.CmbUserName.Enabled)
-            Assert.Equal("= بدون =|1|0|2|100", Rows(Frm)(0))
+            Assert.Equal("1|= بدون =|1|0|2|100", Rows(Frm)(0))
             Assert.False(Printers(Main).BtnSave.Enabled)
         Finally
             CloseAll()

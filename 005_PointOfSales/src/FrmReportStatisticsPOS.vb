@@ -273,6 +273,8 @@ Public Class FrmReportStatisticsPOS
             DGVINVOICE.DataSource = Tb.Tables("StatisticsPos")
             ADDLine()
             ADDTotal()
+            ' Mono raises no RowsAdded for rows that come through the data source, so number them here.
+            DGVINVOICE_RowsAdded(DGVINVOICE, Nothing)
 
         Catch ex As Exception
 
