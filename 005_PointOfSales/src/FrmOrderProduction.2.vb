@@ -338,7 +338,7 @@ Partial Public Class FrmOrderProduction
         ' X is set to False in NEWRECORD, so only a new record gets its cost center overwritten.
         ' The lock for a fixed cost center applies in both cases.
         If CostCenterPosID <> "0" Then
-            If X = False Then CmbCostCenter.SelectedValue = CostCenterPosID
+            If X = False Then CmbCostCenter.SelectedValue = CInt(CostCenterPosID)
             CmbCostCenter.Enabled = False
         Else
             If X = False Then CmbCostCenter.SelectedValue = 0
@@ -401,7 +401,7 @@ Partial Public Class FrmOrderProduction
             Call PostGaid(UserLoginID)
             CmbTypeInvoice.SelectedIndex = 0
             CmbCostCenter.SelectedValue = 0
-            CmbBranchName.SelectedValue = BranchID
+            CmbBranchName.SelectedValue = CInt(BranchID)
             CmbMainAcc.SelectedValue = 0
             TypeProduction()
         Catch ex As Exception
@@ -433,7 +433,7 @@ Partial Public Class FrmOrderProduction
             TxtInvoiceNo.SelectAll()
             Call PostGaid(UserLoginID)
             CmbTypeInvoice.SelectedIndex = 0
-            CmbBranchName.SelectedValue = BranchID
+            CmbBranchName.SelectedValue = CInt(BranchID)
             TypeProduction()
         Catch ex As Exception
         End Try

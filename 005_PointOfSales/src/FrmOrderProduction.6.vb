@@ -419,7 +419,7 @@ Partial Public Class FrmOrderProduction
                 ' A WarehousePosID other than "0" fixes the warehouse and locks the combo.
                 If WarehousePosID <> "0" Then
                     CmbWarehoseName.Enabled = False
-                    CmbWarehoseName.SelectedValue = WarehousePosID
+                    CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                 End If
 
 

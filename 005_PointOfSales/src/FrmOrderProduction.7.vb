@@ -58,7 +58,7 @@ Partial Class FrmOrderProduction
                     ' warehouse and locks the combo.
                     If ModPointOfSales.WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = ModPointOfSales.WarehousePosID
+                        CmbWarehoseName.SelectedValue = CInt(ModPointOfSales.WarehousePosID)
                     ElseIf WareID <> "" Then
                         CmbWarehoseName.SelectedValue = WareID
                         ' Cleared after one use, so a later item does not inherit the warehouse
@@ -121,7 +121,7 @@ Partial Class FrmOrderProduction
                     End If
                     If ModPointOfSales.WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = ModPointOfSales.WarehousePosID
+                        CmbWarehoseName.SelectedValue = CInt(ModPointOfSales.WarehousePosID)
                     ElseIf WareID <> "" Then
                         CmbWarehoseName.SelectedValue = WareID
                         WareID = ""

@@ -44,7 +44,7 @@ Partial Public Class FrmOrderProduction
             End If
             ' A WarehousePosID other than "0" overrides the warehouse the fill selected.
             If WarehousePosID <> "0" Then
-                CmbWarehoseName.SelectedValue = WarehousePosID
+                CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
             End If
             CmbUnitName.SelectedValue = TbP.Tables("Pro").Rows(I)("UnitID").ToString
             ' Batches are listed for the selected warehouse, so this must follow the warehouse
@@ -324,7 +324,7 @@ Partial Public Class FrmOrderProduction
                         ' A fixed point-of-sale warehouse locks the combo. The unit KeyUp handler
                         ' then skips straight to the add button.
                         CmbWarehoseNameMr.Enabled = False
-                        CmbWarehoseNameMr.SelectedValue = WarehousePosID
+                        CmbWarehoseNameMr.SelectedValue = CInt(WarehousePosID)
                     Else
                         ' WareID comes from the search dialog. It is used once and then cleared so
                         ' it does not carry over to the next item.
@@ -407,7 +407,7 @@ Partial Public Class FrmOrderProduction
                     End If
                     If WarehousePosID <> "0" Then
                         CmbWarehoseNameMr.Enabled = False
-                        CmbWarehoseNameMr.SelectedValue = WarehousePosID
+                        CmbWarehoseNameMr.SelectedValue = CInt(WarehousePosID)
                     Else
                         If WareID <> "" Then
                             CmbWarehoseNameMr.SelectedValue = WareID

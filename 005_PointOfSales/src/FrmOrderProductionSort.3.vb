@@ -340,7 +340,7 @@ Partial Public Class FrmOrderProductionSort
         ' new record gets the default assigned.
         If CostCenterPosID <> "0" Then
             If X = False Then
-                CmbCostCenter.SelectedValue = ModPointOfSales.CostCenterPosID
+                CmbCostCenter.SelectedValue = CInt(ModPointOfSales.CostCenterPosID)
             End If
             CmbCostCenter.Enabled = False
         Else

@@ -165,7 +165,7 @@ Partial Public Class FrmOrderProductionSort
                 ' A POS warehouse other than "0" is forced and the warehouse box is locked.
                 If WarehousePosID <> "0" Then
                     CmbWarehoseName.Enabled = False
-                    CmbWarehoseName.SelectedValue = WarehousePosID
+                    CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                 End If
                 ' The batch list depends on the selected warehouse, so the warehouse has to be
                 ' fixed first. The batch is then selected at 172, once its list exists.
@@ -243,7 +243,7 @@ Partial Public Class FrmOrderProductionSort
                     End If
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = WarehousePosID
+                        CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                     Else
                         ' A pending warehouse from the search dialog is used only when no POS
                         ' warehouse is fixed. It is cleared so that it applies a single time.
@@ -322,7 +322,7 @@ Partial Public Class FrmOrderProductionSort
 
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = WarehousePosID
+                        CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                     Else
                         If WareID <> "" Then
                             CmbWarehoseName.SelectedValue = WareID

@@ -1,0 +1,243 @@
+Imports System.Reflection
+Imports FilesManager
+Imports Inventory_Account
+Imports PointOfSales
+Imports Xunit
+
+''' <summary>
+''' The production windows as the main window's production menu opens them, on a company file
+''' made by the program: the work order, the sorting order and the distribution of expenses.
+''' </summary>
+Public Class ProductionTests
+    Inherits ProgramSession
+
+    Private Con As String
+    Private Main As MainMDI
+
+    ''' <summary>
+    ''' A product P1 made of 2 of M1 and 3 of M2 (unit 10, cost 5 and 4), both in stock in the
+    ''' main warehouse, and a cost type of 10 percent on account 5.
+    ''' </summary>
+    Private Sub Start(Optional ByVal Archived As Boolean = False)
+        ClearTrial()
+        StartProgram()
+        Con = NewCompanyFile()
+        Execute(Con, "UPDATE SettingSystem SET ShowSetup=1")
+        Execute(Con, "INSERT INTO MainData (MDCode,MName,MNameEng,MFrmValue) VALUES (10,N'حبة','Piece',1)")
+        For Each Item As String() In {New String() {"P1", "4", "0"}, New String() {"M1", "1", "5"}, New String() {"M2", "1", "4"}}
+            Execute(Con, "INSERT INTO Items (ItemID,ItemName,ItemNameEng,TypeItems,StatsItems) VALUES ('" & Item(0) & "','" & Item(0) & "','" & Item(0) & "'," & Item(1) & ",0)")
+            Execute(Con, "INSERT INTO UnitsItems (ItemID,UnitID,BranchID,Qty,UnitBarcode,UnitSalesPrice,UnitPriceAverage,UnitPriceCost,UnitPriceCostOpen) VALUES ('" & Item(0) & "',10,1,1,'B" & Item(0) & "'," & Item(2) & "," & Item(2) & "," & Item(2) & "," & Item(2) & ")")
+            Execute(Con, "INSERT INTO Quantity (ItemID,BranchID,WareHouseID,BatchNo,QuantityAv,QuantityIn) VALUES ('" & Item(0) & "',1,2,'',100,100)")
+        Next
+        Execute(Con, "INSERT INTO JoinItems (JoinItem,ItemID,UnitID,Qty) VALUES ('P1','M1',10,2)")
+        Execute(Con, "INSERT INTO JoinItems (JoinItem,ItemID,UnitID,Qty) VALUES ('P1','M2',10,3)")
+        Execute(Con, "INSERT INTO CostProduction (CostNo,CostValue,CostName,CostNameEng,CostStats,CostType,CostPercent,AccID) VALUES (1,1,N'كهرباء','Power',1,0,10,'5')")
+        If Archived Then Execute(Con, "UPDATE FinancialYear SET Archive=1")
+        Main = LogInAs(FrmProgressBackup.SeedPassword)
+        ' Message boxes and questions the windows ask on the way are answered too.
+        Answer.Start()
+    End Sub
+
+    Private Sub Finish()
+        CloseAll()
+        Answer.Stop()
+    End Sub
+
+    Private Function Open(Of T As Form)(ByVal Item As ToolStripMenuItem) As T
+        Item.PerformClick()
+        Application.DoEvents()
+        Return Main.MdiChildren.OfType(Of T).Last
+    End Function
+
+    ''' <summary>
+    ''' Raises a control's event as the user's action would (e.g. "OnLeave").
+    ''' </summary>
+    Private Shared Sub Raise(ByVal Ctl As Control, ByVal Name As String)
+        Ctl.GetType.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(Ctl, {EventArgs.Empty})
+    End Sub
+
+    Private Function Count(ByVal Sql As String) As Integer
+        Return CInt(Scalar(Con, Sql))
+    End Function
+
+    ''' <summary>
+    ''' Presses Yes on the questions the windows ask (delete, undo, go on).
+    ''' </summary>
+    Protected Overrides Function AnswerDialog(ByVal Frm As Form) As Boolean
+        ' Mono's message box: its Yes button carries no DialogResult, only its text.
+        If Not Frm.GetType.Name.Contains("MessageBox") Then Return False
+        Dim Yes As Button = Frm.Controls.OfType(Of Button).FirstOrDefault(Function(B) B.Text = "Yes")
+        If Yes Is Nothing Then Return False
+        Yes.PerformClick()
+        Return True
+    End Function
+
+    Private Shared Sub AddProduct(ByVal Frm As FrmOrderProduction, ByVal Qty As Integer)
+        Frm.CmbItemNo.Text = "P1"
+        Raise(Frm.CmbItemNo, "OnLeave")
+        Frm.TxtQty.Text = Qty.ToString
+        Frm.BtnAddItem.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' New, Qty of P1, the cost type, save; the code of the order saved.
+    ''' </summary>
+    Private Function NewWorkOrder(ByVal Frm As FrmOrderProduction, ByVal Qty As Integer) As Integer
+        Frm.BtnNew.PerformClick()
+        AddProduct(Frm, Qty)
+        Frm.CmbSubAcc.SelectedValue = 1
+        Raise(Frm.CmbSubAcc, "OnSelectionChangeCommitted")
+        Frm.BtnAddAcc.PerformClick()
+        Frm.BtnSave.PerformClick()
+        Return Count("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue=23")
+    End Function
+
+    Private Function ReportPage() As String
+        Return Application.OpenForms.OfType(Of Reports.FrmMainReport).Last.CrystalReportViewer1.Controls(0).Text
+    End Function
+
+    <Fact>
+    Public Sub WorkOrderIsSavedWithItsMaterialsAndCosts()
+        Start()
+        Try
+            Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
+            Frm.BtnNew.PerformClick()
+            AddProduct(Frm, 4)
+            ' 4 of P1 need 8 of M1 at 5 and 12 of M2 at 4, each against the 100 in stock.
+            Dim Materials = Frm.DGVINVOICER.Rows.Cast(Of DataGridViewRow).Where(Function(R) Not IsDBNull(R.Cells("ItemIDR").Value)).ToList
+            Assert.Equal({"M1|8|100|40", "M2|12|100|48"}, Materials.Select(Function(R) R.Cells("ItemIDR").Value & "|" & R.Cells("QuantityR").Value & "|" & R.Cells("QtyAv").Value & "|" & R.Cells("TotalDetailsR").Value))
+            Frm.CmbSubAcc.SelectedValue = 1
+            Raise(Frm.CmbSubAcc, "OnSelectionChangeCommitted")
+            Assert.Equal("8.8", Frm.TxtAmount.Text)
+            Frm.BtnAddAcc.PerformClick()
+            Frm.BtnSave.PerformClick()
+            Dim Code As Integer = Count("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue=23")
+            Assert.Equal(8, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ItemID='M1'"))
+            Assert.Equal(12, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ItemID='M2'"))
+            ' The product carries the materials' cost and their share of the expenses.
+            Assert.Equal(96.8, CDbl(Scalar(Con, "SELECT NetDetails FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ProductItem='0'")))
+            Assert.Equal(8.8, CDbl(Scalar(Con, "SELECT CostAmount FROM ExpensesProduction WHERE CostNo=1 AND InvoiceCode=" & Code)))
+            Assert.Equal(1, Count("SELECT COUNT(*) FROM AllTransfer WHERE FrmValue=92 AND OperationType=0"))
+            Assert.Equal("1", Frm.TxtInvoiceNo.Text)
+            Assert.False(Frm.BtnSave.Enabled)
+        Finally
+            Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrdersAreBrowsedEditedAndDeletedWithTheirJournal()
+        Start()
+        Try
+            Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
+            NewWorkOrder(Frm, 4)
+            Dim Second As Integer = NewWorkOrder(Frm, 2)
+            Frm.BtnFirst.PerformClick()
+            Assert.Equal("1", Frm.TxtInvoiceNo.Text)
+            Assert.False(Frm.BtnPrevious.Enabled)
+            Frm.BtnNext.PerformClick()
+            Assert.Equal("2", Frm.TxtInvoiceNo.Text)
+            Frm.BtnPrevious.PerformClick()
+            Assert.Equal("1", Frm.TxtInvoiceNo.Text)
+            Frm.BtnLast.PerformClick()
+            ' Edit: one more of P1 joins its line, and the materials follow.
+            Frm.BtnEdit.PerformClick()
+            AddProduct(Frm, 1)
+            Frm.BtnSave.PerformClick()
+            Assert.Equal(6, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Second & " AND ItemID='M1'"))
+            Assert.Equal(1, Count("SELECT COUNT(*) FROM AllTransfer WHERE FrmValue=92 AND OperationType=1"))
+            ' A journal entry that posts the order shows in the window, and goes with the order.
+            Execute(Con, "INSERT INTO MoveGaid (MoveID,DateGr,BranchID,FinancialID) VALUES (7,'2026/05/01',1,1)")
+            Execute(Con, "INSERT INTO MoveGaidDetail (MoveID,AccID,Debit,Credit,DocNo,GaneralType,BranchID,FinancialID) VALUES (7,'5',10,0,2,23,1,1)")
+            Frm.BtnFirst.PerformClick()
+            Frm.BtnLast.PerformClick()
+            Assert.Equal("7", Frm.LblGaidNo.Text)
+            Frm.BtnDelete.PerformClick()
+            Assert.Equal(0, Count("SELECT COUNT(*) FROM AllInvoices WHERE InvoiceCode=" & Second))
+            Assert.Equal(0, Count("SELECT COUNT(*) FROM AllInvoicesDetails WHERE InvoiceCode=" & Second))
+            Assert.Equal(0, Count("SELECT COUNT(*) FROM ExpensesProduction WHERE InvoiceCode=" & Second))
+            Assert.Equal(0, Count("SELECT COUNT(*) FROM MoveGaid"))
+            Assert.Equal("1", Frm.TxtInvoiceNo.Text)
+            ' Find opens the orders' report in place of the window.
+            Frm.BtnFind.PerformClick()
+            Application.DoEvents()
+            Assert.Single(Main.MdiChildren.OfType(Of FrmReportOfOrderProduction))
+        Finally
+            Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderPrintsTheOrderAndTheWorkSheet()
+        Start()
+        Try
+            Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
+            NewWorkOrder(Frm, 4)
+            Frm.BtnPrint.PerformClick()
+            Assert.Contains("Report: ProductionOrder.rpt", ReportPage)
+            Assert.Contains("P1", ReportPage)
+            Assert.Contains("CopyNo = 1", ReportPage)
+            Assert.Equal(1, Count("SELECT CopyNo FROM AllInvoices WHERE FrmValue=23"))
+            Frm.BtnPrintDe.PerformClick()
+            Assert.Contains("Report: ProductionDetialOrder.rpt", ReportPage)
+            Assert.Contains("M2", ReportPage)
+        Finally
+            Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderLoadsABookingAndShowsItsReceipt()
+        Start()
+        Try
+            Execute(Con, "INSERT INTO AllInvoices (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,PrCuID,PayType,DateGr) VALUES (50,9,30,1,1,0,0,'2026/05/01')")
+            Execute(Con, "INSERT INTO AllInvoicesDetails (InvoiceCode,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,OfferItem,ProductItem) VALUES (50,'P1',10,2,'',3,1,'0','0')")
+            Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
+            Frm.BtnNew.PerformClick()
+            Frm.TxtBooking.Text = "9"
+            Raise(Frm.TxtBooking, "OnLeave")
+            Assert.Equal("P1", Frm.DGVINVOICE.Rows(0).Cells("ItemID").Value)
+            Assert.Equal(3, CInt(Frm.DGVINVOICE.Rows(0).Cells("Quantity").Value))
+            Frm.BtnSave.PerformClick()
+            Assert.Equal(9, Count("SELECT BookingID FROM AllInvoices WHERE FrmValue=23"))
+            ' A receipt of the order's production shows its number, and the order can't be deleted.
+            Execute(Con, "INSERT INTO AllInvoices (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,ReturnInvoiceID) VALUES (60,4,24,1,1,1)")
+            Frm.BtnLast.PerformClick()
+            Assert.Equal("4", Frm.LblReturnInNo.Text)
+            Assert.False(Frm.BtnDelete.Enabled)
+        Finally
+            Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderOutsideTheYearIsRefused()
+        Start()
+        Try
+            Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
+            Frm.BtnNew.PerformClick()
+            AddProduct(Frm, 4)
+            Frm.DTInvoice.Text = "2025/05/01"
+            Frm.BtnSave.PerformClick()
+            Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("DateNotInYearN")))
+            Assert.Equal(0, Count("SELECT COUNT(*) FROM AllInvoices"))
+            Assert.True(Frm.BtnSave.Enabled)
+        Finally
+            Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ArchivedYearLocksTheProductionWindows()
+        Start(Archived:=True)
+        Try
+            For Each Frm As Form In {CType(Open(Of FrmOrderProduction)(Main.FrmProductionOrder), Form), Open(Of FrmOrderProductionSort)(Main.FrmSortedOrder), Open(Of FrmProductionExpenses)(Main.FrmExpenessDistribution)}
+                For Each Name As String In {"BtnNew", "BtnEdit", "BtnDelete", "BtnSave", "BtnUndo"}
+                    Assert.False(Frm.Controls.Find(Name, True).Single.Enabled, Frm.Name & "." & Name)
+                Next
+            Next
+        Finally
+            Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
+        End Try
+    End Sub
+End Class
