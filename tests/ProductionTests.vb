@@ -73,6 +73,7 @@ Public Class ProductionTests
     End Function
 
     Private Shared Sub AddProduct(ByVal Frm As FrmOrderProduction, ByVal Qty As Integer)
+        Frm.TabControl1.SelectedIndex = 0
         Frm.CmbItemNo.Text = "P1"
         Raise(Frm.CmbItemNo, "OnLeave")
         Frm.TxtQty.Text = Qty.ToString
@@ -85,6 +86,7 @@ Public Class ProductionTests
     Private Function NewWorkOrder(ByVal Frm As FrmOrderProduction, ByVal Qty As Integer) As Integer
         Frm.BtnNew.PerformClick()
         AddProduct(Frm, Qty)
+        Frm.TabControl1.SelectedIndex = 2
         Frm.CmbSubAcc.SelectedValue = 1
         Raise(Frm.CmbSubAcc, "OnSelectionChangeCommitted")
         Frm.BtnAddAcc.PerformClick()
@@ -106,6 +108,7 @@ Public Class ProductionTests
             ' 4 of P1 need 8 of M1 at 5 and 12 of M2 at 4, each against the 100 in stock.
             Dim Materials = Frm.DGVINVOICER.Rows.Cast(Of DataGridViewRow).Where(Function(R) Not IsDBNull(R.Cells("ItemIDR").Value)).ToList
             Assert.Equal({"M1|8|100|40", "M2|12|100|48"}, Materials.Select(Function(R) R.Cells("ItemIDR").Value & "|" & R.Cells("QuantityR").Value & "|" & R.Cells("QtyAv").Value & "|" & R.Cells("TotalDetailsR").Value))
+            Frm.TabControl1.SelectedIndex = 2
             Frm.CmbSubAcc.SelectedValue = 1
             Raise(Frm.CmbSubAcc, "OnSelectionChangeCommitted")
             Assert.Equal("8.8", Frm.TxtAmount.Text)
@@ -202,7 +205,8 @@ Public Class ProductionTests
             Assert.Equal(9, Count("SELECT BookingID FROM AllInvoices WHERE FrmValue=23"))
             ' A receipt of the order's production shows its number, and the order can't be deleted.
             Execute(Con, "INSERT INTO AllInvoices (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,ReturnInvoiceID) VALUES (60,4,24,1,1,1)")
-            Frm.BtnLast.PerformClick()
+            Frm.Close()
+            Frm = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
             Assert.Equal("4", Frm.LblReturnInNo.Text)
             Assert.False(Frm.BtnDelete.Enabled)
         Finally

@@ -189,11 +189,11 @@ Partial Public Class FrmOrderProduction
                     TxtIDDe.Text = DGVINVOICE.CurrentRow.Cells("ID").Value.ToString
                     CmbItemNo.Text = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
                     CmbItemNo_Leave(sender, e)
-                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value
                     ' Setting SelectedValue in code does not raise SelectionChangeCommitted, so
                     ' the handler is called directly.
                     CmbUnitName_SelectionChangeCommitted(sender, e)
-                    CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                    CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value
                     ' The batch list is rebuilt for this item and warehouse before the row's batch
                     ' is selected.
                     GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)

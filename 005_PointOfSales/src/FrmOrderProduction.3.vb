@@ -89,7 +89,6 @@ Partial Public Class FrmOrderProduction
             SqlCom.Parameters.Add("@InvoiceCode", SqlDbType.Int).Direction = ParameterDirection.Input
             SqlCom.Parameters(0).Value = CInt(Me.TxtID.Text)
             Num = SqlCom.ExecuteNonQuery
-            DeleteExpress()
             ' An empty result means no journal entry is linked, so both journal steps are skipped.
             GidID = Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 23).ToString
             If GidID <> "" Then
@@ -116,6 +115,8 @@ Partial Public Class FrmOrderProduction
             ' The commands sent through SqlCom run on this transaction; if one throws, this commit
             ' is skipped and closing the connection rolls their work back.
             Trans.Commit()
+            ' DeleteExpress writes on a connection of its own, so it waits for this commit.
+            DeleteExpress()
 
             ' Runs after the commit, outside the transaction.
             Clsmain.UPDATERECORDGAIDDEBITORCREDIT(GidID)

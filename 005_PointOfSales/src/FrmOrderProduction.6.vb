@@ -414,7 +414,7 @@ Partial Public Class FrmOrderProduction
 
                 End If
                 ' The unit is selected only after the unit list for this item is filled.
-                CmbUnitName.SelectedValue = sdr("UnitID").ToString
+                CmbUnitName.SelectedValue = sdr("UnitID")
 
                 ' A WarehousePosID other than "0" fixes the warehouse and locks the combo.
                 If WarehousePosID <> "0" Then

@@ -34,9 +34,9 @@ Partial Public Class FrmOrderProduction
                         ' are restored.
                         CmbItemNoMr.Text = Me.DGVINVOICER.CurrentRow.Cells("ItemIDR").Value.ToString
                         CmbItemNoMr_Leave(sender, e)
-                        CmbUnitNameMr.SelectedValue = Me.DGVINVOICER.CurrentRow.Cells("UnitIDR").Value.ToString
+                        CmbUnitNameMr.SelectedValue = Me.DGVINVOICER.CurrentRow.Cells("UnitIDR").Value
                         CmbUnitNameMr_SelectionChangeCommitted(sender, e)
-                        CmbWarehoseNameMr.SelectedValue = Me.DGVINVOICER.CurrentRow.Cells("WarehouseIDR").Value.ToString
+                        CmbWarehoseNameMr.SelectedValue = Me.DGVINVOICER.CurrentRow.Cells("WarehouseIDR").Value
                         ' Batch choices depend on item, branch and warehouse. So this call comes
                         ' after those three are set and before the row's batch is selected.
                         Clsmain.GetBatchNo(CmbItemNoMr.Text, BranchID, CmbWarehoseNameMr.SelectedValue, CmbBatchNoR)
@@ -436,7 +436,7 @@ Partial Public Class FrmOrderProduction
                 ' A PrCuID of 0 means the invoice has no customer record, so only the stored
                 ' customer name is shown as text.
                 If myReader("PrCuID").ToString <> 0 Then
-                    CmbNameCustomers.SelectedValue = myReader("PrCuID").ToString
+                    CmbNameCustomers.SelectedValue = myReader("PrCuID")
                 Else
                     CmbNameCustomers.SelectedValue = 0
                     CmbNameCustomers.Text = myReader("CustomerName").ToString

@@ -46,7 +46,7 @@ Partial Public Class FrmOrderProduction
             If WarehousePosID <> "0" Then
                 CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
             End If
-            CmbUnitName.SelectedValue = TbP.Tables("Pro").Rows(I)("UnitID").ToString
+            CmbUnitName.SelectedValue = TbP.Tables("Pro").Rows(I)("UnitID")
             ' Batches are listed for the selected warehouse, so this must follow the warehouse
             ' selection.
             Clsmain.GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)

@@ -177,12 +177,12 @@ Partial Public Class FrmOrderProductionSort
                     TxtIDDe.Text = DGVINVOICE.CurrentRow.Cells("ID").Value.ToString
                     CmbItemNo.Text = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
                     CmbItemNo_Leave(sender, e)
-                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value
                     ' This refills price and cost price from the item list. The row's stored Price
                     ' and CostPrice assigned below then overwrite them, so this call must stay
                     ' before them.
                     CmbUnitName_SelectionChangeCommitted(sender, e)
-                    CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                    CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value
                     ' This takes the item and warehouse chosen just above, so it has to run after
                     ' both and before the row's batch is selected.
                     GetBatchNo(CmbItemNo.Text, ModPointOfSales.BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)

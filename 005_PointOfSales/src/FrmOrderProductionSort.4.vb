@@ -102,7 +102,6 @@ Partial Public Class FrmOrderProductionSort
             ' A non-numeric ID makes CInt throw. The error is caught below, nothing is committed,
             ' and closing the connection discards the open transaction.
             cmd.Parameters.Add("@InvoiceCode", SqlDbType.Int).Direction = ParameterDirection.Input : cmd.Parameters(0).Value = CInt(TxtID.Text) : i = cmd.ExecuteNonQuery()
-            DeleteExpress()
             '//////////////////////Delete Gaid
             Dim Gaid As String = Clsmain.GetEnter10("ViewMovementsEntry", "MoveID", "DocNo", TxtInvoiceNo.Text, "BranchID", BranchID, "FinancialID", FinancialID, "GaneralType", 28).ToString
             If Gaid <> "" Then
@@ -124,6 +123,8 @@ Partial Public Class FrmOrderProductionSort
             ' The commit comes before the balance update, log and list refresh, so those run only
             ' once the deletes have succeeded.
             trn.Commit()
+            ' DeleteExpress writes on a connection of its own, so it waits for this commit.
+            DeleteExpress()
             Clsmain.UPDATERECORDGAIDDEBITORCREDIT(Gaid)
             ' Type 201 is the same form type the user activity report is opened with, so this
             ' deletion shows in that report.

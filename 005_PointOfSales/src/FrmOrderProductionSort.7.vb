@@ -161,7 +161,7 @@ Partial Public Class FrmOrderProductionSort
                         Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID.ToString, CmbWarehoseName)
                     End If
                 End If
-                CmbUnitName.SelectedValue = DataReader("UnitID").ToString
+                CmbUnitName.SelectedValue = DataReader("UnitID")
                 ' A POS warehouse other than "0" is forced and the warehouse box is locked.
                 If WarehousePosID <> "0" Then
                     CmbWarehoseName.Enabled = False
