@@ -15,7 +15,7 @@ Public Class ProductionTests
     Private Main As MainMDI
 
     ''' <summary>
-    ''' A product P1 made of 2 of M1 and 3 of M2 (unit 10, cost 5 and 4), both in stock in the
+    ''' A product 101 made of 2 of 201 and 3 of 202 (unit 10, cost 5 and 4), both in stock in the
     ''' main warehouse, and a cost type of 10 percent on account 5.
     ''' </summary>
     Private Sub Start(Optional ByVal Archived As Boolean = False)
@@ -24,13 +24,14 @@ Public Class ProductionTests
         Con = NewCompanyFile()
         Execute(Con, "UPDATE SettingSystem SET ShowSetup=1")
         Execute(Con, "INSERT INTO MainData (MDCode,MName,MNameEng,MFrmValue) VALUES (10,N'حبة','Piece',1)")
-        For Each Item As String() In {New String() {"P1", "4", "0"}, New String() {"M1", "1", "5"}, New String() {"M2", "1", "4"}}
+        For Each Item As String() In {New String() {"101", "4", "0"}, New String() {"201", "1", "5"}, New String() {"202", "1", "4"}}
             Execute(Con, "INSERT INTO Items (ItemID,ItemName,ItemNameEng,TypeItems,StatsItems) VALUES ('" & Item(0) & "','" & Item(0) & "','" & Item(0) & "'," & Item(1) & ",0)")
             Execute(Con, "INSERT INTO UnitsItems (ItemID,UnitID,BranchID,Qty,UnitBarcode,UnitSalesPrice,UnitPriceAverage,UnitPriceCost,UnitPriceCostOpen) VALUES ('" & Item(0) & "',10,1,1,'B" & Item(0) & "'," & Item(2) & "," & Item(2) & "," & Item(2) & "," & Item(2) & ")")
             Execute(Con, "INSERT INTO Quantity (ItemID,BranchID,WareHouseID,BatchNo,QuantityAv,QuantityIn) VALUES ('" & Item(0) & "',1,2,'',100,100)")
         Next
-        Execute(Con, "INSERT INTO JoinItems (JoinItem,ItemID,UnitID,Qty) VALUES ('P1','M1',10,2)")
-        Execute(Con, "INSERT INTO JoinItems (JoinItem,ItemID,UnitID,Qty) VALUES ('P1','M2',10,3)")
+        Execute(Con, "INSERT INTO JoinItems (JoinItem,ItemID,UnitID,Qty) VALUES ('101','201',10,2)")
+        Execute(Con, "INSERT INTO JoinItems (JoinItem,ItemID,UnitID,Qty) VALUES ('101','202',10,3)")
+        Execute(Con, "INSERT INTO TreeAccount (AccID,AccName,AccNameEng,MainAccountNo,MainOrSub,LevelAccount) VALUES ('5',N'مصروفات التشغيل','Running costs','0',1,1)")
         Execute(Con, "INSERT INTO CostProduction (CostNo,CostValue,CostName,CostNameEng,CostStats,CostType,CostPercent,AccID) VALUES (1,1,N'كهرباء','Power',1,0,10,'5')")
         If Archived Then Execute(Con, "UPDATE FinancialYear SET Archive=1")
         Main = LogInAs(FrmProgressBackup.SeedPassword)
@@ -74,14 +75,14 @@ Public Class ProductionTests
 
     Private Shared Sub AddProduct(ByVal Frm As FrmOrderProduction, ByVal Qty As Integer)
         Frm.TabControl1.SelectedIndex = 0
-        Frm.CmbItemNo.Text = "P1"
+        Frm.CmbItemNo.Text = "101"
         Raise(Frm.CmbItemNo, "OnLeave")
         Frm.TxtQty.Text = Qty.ToString
         Frm.BtnAddItem.PerformClick()
     End Sub
 
     ''' <summary>
-    ''' New, Qty of P1, the cost type, save; the code of the order saved.
+    ''' New, Qty of 101, the cost type, save; the code of the order saved.
     ''' </summary>
     Private Function NewWorkOrder(ByVal Frm As FrmOrderProduction, ByVal Qty As Integer) As Integer
         Frm.BtnNew.PerformClick()
@@ -105,9 +106,9 @@ Public Class ProductionTests
             Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
             Frm.BtnNew.PerformClick()
             AddProduct(Frm, 4)
-            ' 4 of P1 need 8 of M1 at 5 and 12 of M2 at 4, each against the 100 in stock.
+            ' 4 of 101 need 8 of 201 at 5 and 12 of 202 at 4, each against the 100 in stock.
             Dim Materials = Frm.DGVINVOICER.Rows.Cast(Of DataGridViewRow).Where(Function(R) Not IsDBNull(R.Cells("ItemIDR").Value)).ToList
-            Assert.Equal({"M1|8|100|40", "M2|12|100|48"}, Materials.Select(Function(R) R.Cells("ItemIDR").Value & "|" & R.Cells("QuantityR").Value & "|" & R.Cells("QtyAv").Value & "|" & R.Cells("TotalDetailsR").Value))
+            Assert.Equal({"201|8|100|40", "202|12|100|48"}, Materials.Select(Function(R) R.Cells("ItemIDR").Value & "|" & R.Cells("QuantityR").Value & "|" & R.Cells("QtyAv").Value & "|" & R.Cells("TotalDetailsR").Value))
             Frm.TabControl1.SelectedIndex = 2
             Frm.CmbSubAcc.SelectedValue = 1
             Raise(Frm.CmbSubAcc, "OnSelectionChangeCommitted")
@@ -115,8 +116,8 @@ Public Class ProductionTests
             Frm.BtnAddAcc.PerformClick()
             Frm.BtnSave.PerformClick()
             Dim Code As Integer = Count("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue=23")
-            Assert.Equal(8, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ItemID='M1'"))
-            Assert.Equal(12, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ItemID='M2'"))
+            Assert.Equal(8, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ItemID='201'"))
+            Assert.Equal(12, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ItemID='202'"))
             ' The product carries the materials' cost and their share of the expenses.
             Assert.Equal(96.8, CDbl(Scalar(Con, "SELECT NetDetails FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ProductItem='0'")))
             Assert.Equal(8.8, CDbl(Scalar(Con, "SELECT CostAmount FROM ExpensesProduction WHERE CostNo=1 AND InvoiceCode=" & Code)))
@@ -143,11 +144,11 @@ Public Class ProductionTests
             Frm.BtnPrevious.PerformClick()
             Assert.Equal("1", Frm.TxtInvoiceNo.Text)
             Frm.BtnLast.PerformClick()
-            ' Edit: one more of P1 joins its line, and the materials follow.
+            ' Edit: one more of 101 joins its line, and the materials follow.
             Frm.BtnEdit.PerformClick()
             AddProduct(Frm, 1)
             Frm.BtnSave.PerformClick()
-            Assert.Equal(6, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Second & " AND ItemID='M1'"))
+            Assert.Equal(6, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Second & " AND ItemID='201'"))
             Assert.Equal(1, Count("SELECT COUNT(*) FROM AllTransfer WHERE FrmValue=92 AND OperationType=1"))
             ' A journal entry that posts the order shows in the window, and goes with the order.
             Execute(Con, "INSERT INTO MoveGaid (MoveID,DateGr,BranchID,FinancialID) VALUES (7,'2026/05/01',1,1)")
@@ -178,12 +179,12 @@ Public Class ProductionTests
             NewWorkOrder(Frm, 4)
             Frm.BtnPrint.PerformClick()
             Assert.Contains("Report: ProductionOrder.rpt", ReportPage)
-            Assert.Contains("P1", ReportPage)
+            Assert.Contains("101", ReportPage)
             Assert.Contains("CopyNo = 1", ReportPage)
             Assert.Equal(1, Count("SELECT CopyNo FROM AllInvoices WHERE FrmValue=23"))
             Frm.BtnPrintDe.PerformClick()
             Assert.Contains("Report: ProductionDetialOrder.rpt", ReportPage)
-            Assert.Contains("M2", ReportPage)
+            Assert.Contains("202", ReportPage)
         Finally
             Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
         End Try
@@ -194,12 +195,12 @@ Public Class ProductionTests
         Start()
         Try
             Execute(Con, "INSERT INTO AllInvoices (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,PrCuID,PayType,DateGr) VALUES (50,9,30,1,1,0,0,'2026/05/01')")
-            Execute(Con, "INSERT INTO AllInvoicesDetails (InvoiceCode,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,OfferItem,ProductItem) VALUES (50,'P1',10,2,'',3,1,'0','0')")
+            Execute(Con, "INSERT INTO AllInvoicesDetails (InvoiceCode,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityFull,OfferItem,ProductItem) VALUES (50,'101',10,2,'',3,1,'0','0')")
             Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
             Frm.BtnNew.PerformClick()
             Frm.TxtBooking.Text = "9"
             Raise(Frm.TxtBooking, "OnLeave")
-            Assert.Equal("P1", Frm.DGVINVOICE.Rows(0).Cells("ItemID").Value)
+            Assert.Equal("101", Frm.DGVINVOICE.Rows(0).Cells("ItemID").Value)
             Assert.Equal(3, CInt(Frm.DGVINVOICE.Rows(0).Cells("Quantity").Value))
             Frm.BtnSave.PerformClick()
             Assert.Equal(9, Count("SELECT BookingID FROM AllInvoices WHERE FrmValue=23"))
@@ -228,6 +229,81 @@ Public Class ProductionTests
             Assert.True(Frm.BtnSave.Enabled)
         Finally
             Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' New sorting order: 10 of 101 at 9, sorted into 201 and 202.
+    ''' </summary>
+    Private Shared Sub NewSort(ByVal Frm As FrmOrderProductionSort, ByVal M1 As Integer, ByVal M2 As Integer)
+        Frm.BtnNew.PerformClick()
+        Frm.CmbItemNo.Text = "101"
+        Raise(Frm.CmbItemNo, "OnLeave")
+        Frm.TxtQty.Text = "10"
+        Frm.TxtPrice.Text = "9"
+        Frm.BtnAddItem.PerformClick()
+        For Each R As DataGridViewRow In Frm.DGVINVOICER.Rows
+            If Not IsDBNull(R.Cells("ItemIDR").Value) Then R.Cells("QuantityR").Value = If(R.Cells("ItemIDR").Value = "201", M1, M2)
+        Next
+        Frm.BtnSave.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub SortingOrderIsSavedEditedPrintedAndDeleted()
+        Start()
+        Try
+            Dim Frm As FrmOrderProductionSort = Open(Of FrmOrderProductionSort)(Main.FrmSortedOrder)
+            NewSort(Frm, 6, 3)
+            Dim Code As Integer = Count("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue=28")
+            Assert.Equal(6, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ItemID='201'"))
+            Assert.Equal(3, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ItemID='202'"))
+            Assert.Equal(1, Count("SELECT COUNT(*) FROM AllTransfer WHERE FrmValue=201 AND OperationType=0"))
+            Frm.BtnEdit.PerformClick()
+            For Each R As DataGridViewRow In Frm.DGVINVOICER.Rows
+                If Not IsDBNull(R.Cells("ItemIDR").Value) AndAlso R.Cells("ItemIDR").Value = "202" Then R.Cells("QuantityR").Value = 4
+            Next
+            Frm.BtnSave.PerformClick()
+            Assert.Equal(4, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ItemID='202'"))
+            Frm.BtnPrint.PerformClick()
+            Assert.Contains("Report: ProductionOrderSorted.rpt", ReportPage)
+            Assert.Contains("101", ReportPage)
+            Frm.BtnDelete.PerformClick()
+            Assert.Equal(0, Count("SELECT COUNT(*) FROM AllInvoicesDetails WHERE InvoiceCode=" & Code))
+            Assert.Equal(0, Count("SELECT COUNT(*) FROM AllInvoices WHERE FrmValue=28"))
+        Finally
+            Finish()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SortingMoreThanProducedIsRefused()
+        Start()
+        Try
+            Dim Frm As FrmOrderProductionSort = Open(Of FrmOrderProductionSort)(Main.FrmSortedOrder)
+            NewSort(Frm, 8, 3)
+            Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("QtySorted")))
+            Assert.Equal(0, Count("SELECT COUNT(*) FROM AllInvoices"))
+        Finally
+            Finish()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SortingOrderUpdatesThePricesOfTheSortedItems()
+        Start()
+        Try
+            Dim Frm As FrmOrderProductionSort = Open(Of FrmOrderProductionSort)(Main.FrmSortedOrder)
+            NewSort(Frm, 6, 4)
+            Frm.BtnEditPrice.PerformClick()
+            Assert.Equal(1, Count("SELECT UpdatePrice FROM AllInvoices WHERE FrmValue=28"))
+            Assert.Equal(1, Frm.CmbUpdatePrice.SelectedIndex)
+            ' 201's cost: 9 a sorted 101 over the 2 of it in each, 4.5; its average weighs the 12
+            ' sorted at 4.5 against the 88 more in stock at 5.
+            Assert.Equal(4.5, CDbl(Scalar(Con, "SELECT UnitPriceCost FROM UnitsItems WHERE ItemID='201'")))
+            Assert.Equal(4.94, CDbl(Scalar(Con, "SELECT UnitPriceAverage FROM UnitsItems WHERE ItemID='201'")))
+            Assert.Equal(1, Count("SELECT COUNT(*) FROM AllTransfer WHERE FrmValue=64"))
+        Finally
+            Finish()
         End Try
     End Sub
 
