@@ -125,7 +125,7 @@ Public Class ProductionTests
             Assert.Equal("1", Frm.TxtInvoiceNo.Text)
             Assert.False(Frm.BtnSave.Enabled)
         Finally
-            Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
+            Finish()
         End Try
     End Sub
 
@@ -167,7 +167,7 @@ Public Class ProductionTests
             Application.DoEvents()
             Assert.Single(Main.MdiChildren.OfType(Of FrmReportOfOrderProduction))
         Finally
-            Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
+            Finish()
         End Try
     End Sub
 
@@ -186,7 +186,7 @@ Public Class ProductionTests
             Assert.Contains("Report: ProductionDetialOrder.rpt", ReportPage)
             Assert.Contains("202", ReportPage)
         Finally
-            Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
+            Finish()
         End Try
     End Sub
 
@@ -211,7 +211,7 @@ Public Class ProductionTests
             Assert.Equal("4", Frm.LblReturnInNo.Text)
             Assert.False(Frm.BtnDelete.Enabled)
         Finally
-            Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
+            Finish()
         End Try
     End Sub
 
@@ -228,7 +228,7 @@ Public Class ProductionTests
             Assert.Equal(0, Count("SELECT COUNT(*) FROM AllInvoices"))
             Assert.True(Frm.BtnSave.Enabled)
         Finally
-            Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
+            Finish()
         End Try
     End Sub
 
@@ -308,6 +308,55 @@ Public Class ProductionTests
     End Sub
 
     <Fact>
+    Public Sub ExpensesOfAPeriodAreSpreadOverItsWorkOrders()
+        Start()
+        Try
+            ' Two work orders of 4 and 2 of 101 (materials 88 and 44), 3 and 1 hours long, and
+            ' 120 spent on the cost type's account in the year.
+            Dim Order As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
+            For Each Qty As Integer In {4, 2}
+                Order.BtnNew.PerformClick()
+                Order.TxtTimeProd.Text = (Qty - 1).ToString
+                AddProduct(Order, Qty)
+                Order.BtnSave.PerformClick()
+            Next
+            Order.Close()
+            Execute(Con, "INSERT INTO MoveGaid (MoveID,DateGr,BranchID,FinancialID) VALUES (3,'2026/06/01',1,1)")
+            Execute(Con, "INSERT INTO MoveGaidDetail (MoveID,AccID,Debit,Credit,DocNo,GaneralType,BranchID,FinancialID) VALUES (3,'5',120,0,1,1,1,1)")
+            Dim Frm As FrmProductionExpenses = Open(Of FrmProductionExpenses)(Main.FrmExpenessDistribution)
+            Frm.BtnNew.PerformClick()
+            Frm.DTFrom.Text = "2026/01/01"
+            Frm.DTTo.Text = "2026/12/31"
+            Frm.BtnAddCostPrice.PerformClick()
+            Assert.Equal(2, Frm.DGVINVOICM.Rows.Cast(Of DataGridViewRow).Count(Function(R) Not R.IsNewRow))
+            ' By total: 120 over 88 and 44.
+            Frm.CmbTypeInvoice.SelectedIndex = 2
+            Frm.BtnSave.PerformClick()
+            Assert.Equal(120, CDbl(Scalar(Con, "SELECT CostAmount FROM DistributionExpenses WHERE CostID=1")))
+            Assert.Equal(80, CDbl(Scalar(Con, "SELECT CostAmount FROM ExpensesProduction WHERE CostNo=1 AND InvoiceCode=1")))
+            Assert.Equal(40, CDbl(Scalar(Con, "SELECT DiscountInv FROM AllInvoices WHERE InvoiceCode=2")))
+            Assert.Equal(168, CDbl(Scalar(Con, "SELECT NetInv FROM AllInvoices WHERE InvoiceCode=1")))
+            Assert.Equal(1, Count("SELECT COUNT(*) FROM AllTransfer WHERE FrmValue=200 AND OperationType=0"))
+            ' Edit, by percentage of the production time: 3 to 1.
+            Frm.BtnEdit.PerformClick()
+            Frm.CmbTypeInvoice.SelectedIndex = 1
+            Frm.BtnSave.PerformClick()
+            Assert.Equal(90, CDbl(Scalar(Con, "SELECT CostAmount FROM ExpensesProduction WHERE CostNo=1 AND InvoiceCode=1")))
+            Assert.Equal(30, CDbl(Scalar(Con, "SELECT DiscountInv FROM AllInvoices WHERE InvoiceCode=2")))
+            ' The product's line carries its materials and its share.
+            Assert.Equal(178, CDbl(Scalar(Con, "SELECT NetDetails FROM AllInvoicesDetails WHERE InvoiceCode=1 AND ProductItem='0'")))
+            Assert.Equal(1, Count("SELECT DisType FROM DistributionExpenses"))
+            Frm.BtnPrint.PerformClick()
+            Assert.Contains("Report: ProductionExpenses.rpt", ReportPage)
+            Assert.Contains("120", ReportPage)
+            Frm.BtnDelete.PerformClick()
+            Assert.Equal(0, Count("SELECT COUNT(*) FROM DistributionExpenses"))
+        Finally
+            Finish()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ArchivedYearLocksTheProductionWindows()
         Start(Archived:=True)
         Try
@@ -317,7 +366,7 @@ Public Class ProductionTests
                 Next
             Next
         Finally
-            Console.WriteLine("DBG " & String.Join(" | ", Shown)) : Finish()
+            Finish()
         End Try
     End Sub
 End Class
