@@ -44,7 +44,7 @@ Public Class ProductionTests
         Answer.Stop()
     End Sub
 
-    Private Function Open(Of T As Form)(ByVal Item As ToolStripMenuItem) As T
+    Private Function Open(Of T As Form)(ByVal Item As ToolStripItem) As T
         Item.PerformClick()
         Application.DoEvents()
         Return Main.MdiChildren.OfType(Of T).Last
@@ -175,7 +175,8 @@ Public Class ProductionTests
     Public Sub WorkOrderPrintsTheOrderAndTheWorkSheet()
         Start()
         Try
-            Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
+            ' The toolbar's production button opens the same window.
+            Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.TProdction)
             NewWorkOrder(Frm, 4)
             Frm.BtnPrint.PerformClick()
             Assert.Contains("Report: ProductionOrder.rpt", ReportPage)
@@ -245,6 +246,9 @@ Public Class ProductionTests
         For Each R As DataGridViewRow In Frm.DGVINVOICER.Rows
             If Not IsDBNull(R.Cells("ItemIDR").Value) Then R.Cells("QuantityR").Value = If(R.Cells("ItemIDR").Value = "201", M1, M2)
         Next
+        ' The cost types' amounts on what was sorted, from the costs' tab.
+        Frm.TabControl1.SelectedIndex = 2
+        Frm.BtnAddCostPrice.PerformClick()
         Frm.BtnSave.PerformClick()
     End Sub
 
@@ -258,6 +262,9 @@ Public Class ProductionTests
             Assert.Equal(6, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ItemID='201'"))
             Assert.Equal(3, Count("SELECT Quantity FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ItemID='202'"))
             Assert.Equal(1, Count("SELECT COUNT(*) FROM AllTransfer WHERE FrmValue=201 AND OperationType=0"))
+            ' 10 percent of the 81 sorted at 9 is spread over the sorted items by their totals.
+            Assert.Equal(8.1, CDbl(Scalar(Con, "SELECT CostAmount FROM ExpensesProduction WHERE InvoiceCode=" & Code)))
+            Assert.Equal(5.4, CDbl(Scalar(Con, "SELECT DiscountDetails FROM AllInvoicesDetails WHERE InvoiceCode=" & Code & " AND ItemID='201'")))
             Frm.BtnEdit.PerformClick()
             For Each R As DataGridViewRow In Frm.DGVINVOICER.Rows
                 If Not IsDBNull(R.Cells("ItemIDR").Value) AndAlso R.Cells("ItemIDR").Value = "202" Then R.Cells("QuantityR").Value = 4
@@ -297,10 +304,11 @@ Public Class ProductionTests
             Frm.BtnEditPrice.PerformClick()
             Assert.Equal(1, Count("SELECT UpdatePrice FROM AllInvoices WHERE FrmValue=28"))
             Assert.Equal(1, Frm.CmbUpdatePrice.SelectedIndex)
-            ' 201's cost: 9 a sorted 101 over the 2 of it in each, 4.5; its average weighs the 12
-            ' sorted at 4.5 against the 88 more in stock at 5.
-            Assert.Equal(4.5, CDbl(Scalar(Con, "SELECT UnitPriceCost FROM UnitsItems WHERE ItemID='201'")))
-            Assert.Equal(4.94, CDbl(Scalar(Con, "SELECT UnitPriceAverage FROM UnitsItems WHERE ItemID='201'")))
+            ' 201's cost: 54 sorted at 9 and its 5.4 of the expenses, over the 6 sorted, over the 2
+            ' of it in each 101: 4.95; its average weighs the 12 sorted at 4.95 against the 88 more
+            ' in stock at 5.
+            Assert.Equal(4.95, CDbl(Scalar(Con, "SELECT UnitPriceCost FROM UnitsItems WHERE ItemID='201'")))
+            Assert.Equal(4.994, CDbl(Scalar(Con, "SELECT UnitPriceAverage FROM UnitsItems WHERE ItemID='201'")))
             Assert.Equal(1, Count("SELECT COUNT(*) FROM AllTransfer WHERE FrmValue=64"))
         Finally
             Finish()
