@@ -90,7 +90,7 @@ Partial Public Class FrmOrderProduction
         FrmReport.ShowDialog()
         ' "0" means the report closed without a selected booking.
         If FrmReport.BrJOBID <> "0" Then
-            CmbBranchName.SelectedValue = FrmReport.BrJOBID
+            CmbBranchName.SelectedValue = CInt(FrmReport.BrJOBID)
             TxtBooking.Text = FrmReport.InJOBID
             Call GetBookingNo()
         End If

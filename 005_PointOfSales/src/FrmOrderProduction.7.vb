@@ -60,7 +60,7 @@ Partial Class FrmOrderProduction
                         CmbWarehoseName.Enabled = False
                         CmbWarehoseName.SelectedValue = CInt(ModPointOfSales.WarehousePosID)
                     ElseIf WareID <> "" Then
-                        CmbWarehoseName.SelectedValue = WareID
+                        CmbWarehoseName.SelectedValue = CInt(WareID)
                         ' Cleared after one use, so a later item does not inherit the warehouse
                         ' from an earlier search.
                         WareID = ""
@@ -123,7 +123,7 @@ Partial Class FrmOrderProduction
                         CmbWarehoseName.Enabled = False
                         CmbWarehoseName.SelectedValue = CInt(ModPointOfSales.WarehousePosID)
                     ElseIf WareID <> "" Then
-                        CmbWarehoseName.SelectedValue = WareID
+                        CmbWarehoseName.SelectedValue = CInt(WareID)
                         WareID = ""
                     End If
                     CmbUnitName_SelectionChangeCommitted(sender, e)

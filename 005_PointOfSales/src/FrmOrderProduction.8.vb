@@ -303,7 +303,7 @@ Partial Public Class FrmOrderProduction
                 Frm.Frm = "20"
                 Frm.ShowDialog()
                 If Frm.NOR <> "0" Then
-                    CmbNameCustomers.SelectedValue = Frm.NOR
+                    CmbNameCustomers.SelectedValue = CInt(Frm.NOR)
                 End If
         End Select
     End Sub
@@ -365,7 +365,7 @@ Partial Public Class FrmOrderProduction
                 ' The same "0" rule applies here. Focus returns to the combo after the search form
                 ' closes.
                 If Frm.NOR <> "0" Then
-                    CmbCostCenter.SelectedValue = Frm.NOR
+                    CmbCostCenter.SelectedValue = CInt(Frm.NOR)
                 End If
                 CmbCostCenter.Focus()
             Case Keys.Enter : TxtTimeProd.Focus()
@@ -399,7 +399,7 @@ Partial Public Class FrmOrderProduction
                 Frm.Frm = "16"
                 Frm.ShowDialog()
                 If Frm.NOR <> "0" Then
-                    CmbBranchName.SelectedValue = Frm.NOR
+                    CmbBranchName.SelectedValue = CInt(Frm.NOR)
                 End If
         End Select
     End Sub

@@ -329,7 +329,7 @@ Partial Public Class FrmOrderProduction
                         ' WareID comes from the search dialog. It is used once and then cleared so
                         ' it does not carry over to the next item.
                         If WareID <> "" Then
-                            CmbWarehoseNameMr.SelectedValue = WareID
+                            CmbWarehoseNameMr.SelectedValue = CInt(WareID)
                             WareID = ""
                         End If
                     End If
@@ -410,7 +410,7 @@ Partial Public Class FrmOrderProduction
                         CmbWarehoseNameMr.SelectedValue = CInt(WarehousePosID)
                     Else
                         If WareID <> "" Then
-                            CmbWarehoseNameMr.SelectedValue = WareID
+                            CmbWarehoseNameMr.SelectedValue = CInt(WareID)
                             WareID = ""
                         End If
                     End If

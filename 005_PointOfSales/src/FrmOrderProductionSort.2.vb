@@ -150,7 +150,7 @@ Partial Public Class FrmOrderProductionSort
                 TxtNote.Text = sdr("Note").ToString
                 TxtTime.Text = sdr("TimeIN").ToString
                 TxtQutNo.Text = Val(sdr("OrderPurchase").ToString)
-                CmbCostCenter.SelectedValue = sdr("CostCenterID").ToString
+                CmbCostCenter.SelectedValue = sdr("CostCenterID")
                 CmbUpdatePrice.SelectedIndex = sdr("UpdatePrice").ToString
                 TxtTimeProd.Text = Val(sdr("BonusPercent").ToString)
                 ' Whichever branch ran, the balance is rounded to 2 decimals before display

@@ -248,7 +248,7 @@ Partial Public Class FrmOrderProductionSort
                         ' A pending warehouse from the search dialog is used only when no POS
                         ' warehouse is fixed. It is cleared so that it applies a single time.
                         If WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(WareID)
                             WareID = ""
                         End If
                     End If
@@ -325,7 +325,7 @@ Partial Public Class FrmOrderProductionSort
                         CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                     Else
                         If WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(WareID)
                             WareID = ""
                         End If
                     End If

@@ -423,7 +423,7 @@ Partial Public Class FrmOrderProductionSort
                 frm.ShowDialog()
                 ' A NOR of "0" leaves the current cost center selected.
                 If frm.NOR <> "0" Then
-                    CmbCostCenter.SelectedValue = frm.NOR
+                    CmbCostCenter.SelectedValue = CInt(frm.NOR)
                 End If
                 CmbCostCenter.Focus()
             Case Keys.Enter

@@ -35,7 +35,7 @@ Partial Public Class FrmOrderProductionSort
                 If FPro.CustSearchNo.Trim = "" Then
                     CmbNameProvider.Focus()
                 Else
-                    CmbNameProvider.SelectedValue = FPro.CustSearchNo
+                    CmbNameProvider.SelectedValue = CInt(FPro.CustSearchNo)
                     CmbNameProvider.Text = FPro.CustSearchName
                 End If
         End Select
