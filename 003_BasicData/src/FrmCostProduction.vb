@@ -289,7 +289,9 @@ Public Class FrmCostProduction
             ' No transaction is used: rows written before an exception stay written, and that
             ' exception skips BTNENABLEDTRUE, so the form stays in edit mode.
             For Each row As DataGridViewRow In DataGridView2.Rows
-                If Not row.IsNewRow Then
+                ' A row with no account is not saved: Mono's grid turns the new row into a blank
+                ' bound row beside the one the picker fills.
+                If Not row.IsNewRow AndAlso Convert.ToString(row.Cells("AccountID").Value) <> "" Then
                     Command.Parameters.Clear()
                     Command.CommandText = "Update  CostProduction set CostName=@CostName,CostStats=@CostStats,CostPercent=@CostPercent,AccID=@AccID,CostType=@CostType,CostNameEng=@CostNameEng Where  CostNo=@CostNo"
                     ' Values are set by position below, so the order of these Add calls must match

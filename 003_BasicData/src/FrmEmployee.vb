@@ -481,6 +481,10 @@ Partial Public Class FrmEmployee
         PermissionStringHr = Clsmain.GetEnter6("UserDataPermissionHR", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         ' The fixed lists start on their first item: male, on duty (Active 0), paid in cash.
         CmbGender.SelectedIndex = 0 : CmbStatus.SelectedIndex = 0 : CmbEmpPayment.SelectedIndex = 0
+        ' Mono's date picker reads an empty Text until its window is made, so the pickers of the
+        ' job tab get theirs now: the contract and the saved dates read them unseen.
+        Dim Made As IntPtr = DTWork.Handle
+        Made = DTWorkJob.Handle
         ShowEmployee("")
         BTNENABLEDTRUE()
     End Sub
@@ -828,10 +832,68 @@ Partial Public Class FrmEmployee
         row.Cells("Hourse").Value = Math.Round(PeriodHours(Cell("FromTime1"), Cell("ToTime1")) + PeriodHours(Cell("FromTime2"), Cell("ToTime2")), 1)
     End Sub
 
-    ''' <summary>Net salary: the basic salary and the allowances, less social insurance.</summary>
+    ''' <summary>
+    ''' Net salary: the basic salary and the allowances (the medical insurance among them, as the
+    ''' contract lists it), less social insurance.
+    ''' </summary>
     Private Sub Salary_TextChanged(sender As Object, e As EventArgs) Handles TxtBasicSalary.TextChanged, TxtHousAllow.TextChanged,
-            TxtTransAllow.TextChanged, TxtOtherAllow.TextChanged, TxtSocialInsurance.TextChanged
-        TxtNet.Text = Val(TxtBasicSalary.Text) + Val(TxtHousAllow.Text) + Val(TxtTransAllow.Text) + Val(TxtOtherAllow.Text) - Val(TxtSocialInsurance.Text)
+            TxtTransAllow.TextChanged, TxtHostP.TextChanged, TxtOtherAllow.TextChanged, TxtSocialInsurance.TextChanged
+        TxtNet.Text = Val(TxtBasicSalary.Text) + Val(TxtHousAllow.Text) + Val(TxtTransAllow.Text) + Val(TxtHostP.Text) + Val(TxtOtherAllow.Text) - Val(TxtSocialInsurance.Text)
+    End Sub
+
+    ''' <summary>Codes and numbers take digits only, as the other windows' number boxes do.</summary>
+    Private Sub Numbers_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtEmployeeCode.KeyPress, TxtMobile.KeyPress,
+            TxtPhone.KeyPress, TxtPassportNo.KeyPress, TxtResidenceNo.KeyPress, TxtPassword.KeyPress
+        If Asc(e.KeyChar) <> 13 AndAlso Asc(e.KeyChar) <> 0 AndAlso Asc(e.KeyChar) <> 8 AndAlso Not IsNumeric(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>Amounts, hours and rates take digits, the point and backspace, as the other windows' amounts do.</summary>
+    Private Sub Amounts_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtBasicSalary.KeyPress, TxtHousAllow.KeyPress,
+            TxtTransAllow.KeyPress, TxtHostP.KeyPress, TxtOtherAllow.KeyPress, TxtSocialInsurance.KeyPress, TxtHouersNo.KeyPress,
+            TxtBounsNo.KeyPress, TxtAbsenNo.KeyPress, TxtLeatNo.KeyPress, TxtLeatMNo.KeyPress
+        If Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57 Then Exit Sub
+        If Asc(e.KeyChar) = 46 Or Asc(e.KeyChar) = 8 Then Exit Sub
+        e.Handled = True
+    End Sub
+
+    Private Sub TxtEmployeeNameA_GotFocus(sender As Object, e As EventArgs) Handles TxtEmployeeNameA.GotFocus
+        SetKeyboardLanguage("ar-SA")
+    End Sub
+
+    Private Sub TxtEmployeeNameE_GotFocus(sender As Object, e As EventArgs) Handles TxtEmployeeNameE.GotFocus
+        SetKeyboardLanguage("en")
+    End Sub
+
+    Private Declare Function capCreateCaptureWindowA Lib "avicap32.dll" (ByVal Name As String, ByVal Style As Integer, ByVal X As Integer,
+        ByVal Y As Integer, ByVal Width As Integer, ByVal Height As Integer, ByVal Parent As IntPtr, ByVal Id As Integer) As IntPtr
+    Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As String) As Integer
+    Private Declare Function DestroyWindow Lib "user32" (ByVal hWnd As IntPtr) As Boolean
+
+    ''' <summary>
+    ''' Takes a frame from the first camera into Images\EmployeeCode.bmp beside the program; the file
+    ''' becomes the photo as a browsed one does. With no camera the photo stays as it was.
+    ''' </summary>
+    Private Sub BtnCamra_Click(sender As Object, e As EventArgs) Handles BtnCamra.Click
+        Try
+            Dim FileName As String = IO.Path.Combine(Application.StartupPath, "Images", TxtEmployeeCode.Text & ".bmp")
+            ' A child window (WS_CHILD) of the photo box, joined to the first capture driver.
+            Dim Cam As IntPtr = capCreateCaptureWindowA("", &H40000000, 0, 0, PCBLog.Width, PCBLog.Height, PCBLog.Handle, 0)
+            Try
+                If SendMessage(Cam, &H40A, 0, Nothing) = 0 Then Exit Sub   ' WM_CAP_DRIVER_CONNECT
+                IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(FileName))
+                SendMessage(Cam, &H43C, 0, Nothing)                        ' WM_CAP_GRAB_FRAME
+                SendMessage(Cam, &H419, 0, FileName)                       ' WM_CAP_FILE_SAVEDIB
+                SendMessage(Cam, &H40B, 0, Nothing)                        ' WM_CAP_DRIVER_DISCONNECT
+            Finally
+                DestroyWindow(Cam)
+            End Try
+            ' Emptied first so that a new frame under the same name is read again.
+            TxtImageLog.Text = ""
+            TxtImageLog.Text = FileName
+        Catch ex As Exception
+        End Try
     End Sub
 #End Region
 End Class
