@@ -117,6 +117,8 @@ Public Class BasicDataTests
             Dim Frm As FrmCostProduction = Open(Of FrmCostProduction)(Main.FrmTypeCostProduction)
             NewCostType(Frm, "كهرباء المصنع")
             Assert.Equal("1", Frm.TxtCostValue.Text)
+            ' One row, the picked account's: no blank row beside it.
+            Assert.Equal(1, CInt(Scalar(ConString, "SELECT COUNT(*) FROM CostProduction")))
             Assert.Equal("كهرباء المصنع|كهرباء المصنع|5101|10", CStr(Scalar(ConString, "SELECT CostName || '|' || CostNameEng || '|' || AccID || '|' || CAST(CostPercent AS int) FROM CostProduction WHERE CostValue=1")))
             Assert.Equal(1, CInt(Scalar(ConString, "SELECT COUNT(*) FROM AllTransfer WHERE FrmValue=90 AND OperationType=0")))
             Assert.False(Frm.BtnSave.Enabled)
