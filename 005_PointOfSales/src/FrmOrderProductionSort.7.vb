@@ -161,11 +161,11 @@ Partial Public Class FrmOrderProductionSort
                         Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID.ToString, CmbWarehoseName)
                     End If
                 End If
-                CmbUnitName.SelectedValue = DataReader("UnitID").ToString
+                CmbUnitName.SelectedValue = DataReader("UnitID")
                 ' A POS warehouse other than "0" is forced and the warehouse box is locked.
                 If WarehousePosID <> "0" Then
                     CmbWarehoseName.Enabled = False
-                    CmbWarehoseName.SelectedValue = WarehousePosID
+                    CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                 End If
                 ' The batch list depends on the selected warehouse, so the warehouse has to be
                 ' fixed first. The batch is then selected at 172, once its list exists.
@@ -243,12 +243,12 @@ Partial Public Class FrmOrderProductionSort
                     End If
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = WarehousePosID
+                        CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                     Else
                         ' A pending warehouse from the search dialog is used only when no POS
                         ' warehouse is fixed. It is cleared so that it applies a single time.
                         If WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(WareID)
                             WareID = ""
                         End If
                     End If
@@ -322,10 +322,10 @@ Partial Public Class FrmOrderProductionSort
 
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = WarehousePosID
+                        CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                     Else
                         If WareID <> "" Then
-                            CmbWarehoseName.SelectedValue = WareID
+                            CmbWarehoseName.SelectedValue = CInt(WareID)
                             WareID = ""
                         End If
                     End If
