@@ -170,6 +170,10 @@ Public Class PointOfSaleTests
         Dim Pos As FrmSalesInvoicesPos = OpenScreen("UPDATE SettingSystem SET ChSelectPrint=1", "UPDATE MainData SET PrintName='" & Kitchen & "' WHERE MDCode=10")
         Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "printcashier", Printer)
         Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "Sales", "True")
+        ' One copy, no second cashier printer.
+        For Each Setting In {({"Copy", "0"}), ({"printcashier1", ""}), ({"CUPE1", "False"}), ({"CUPE2", "False"})}
+            Cls.SetCommCurrentUserVar(Cls.GetApplicationName, Setting(0), Setting(1))
+        Next
         Try
             PickByTouch(Pos)
             Pos.BtnSave.PerformClick() : Pump()
