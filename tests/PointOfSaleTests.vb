@@ -439,6 +439,25 @@ Public Class PointOfSaleTests
     End Sub
 
     <Fact>
+    Public Sub PicksTheUnitOfAnItemSoldInSeveral()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen("INSERT INTO MainData (MDCode,MName,MNameEng,MFrmValue,MBranchID,MNotes) VALUES (21,N'علبة','Box',1,1,'')",
+                                                    "INSERT INTO UnitsItems (ItemID,UnitID,BranchID,Qty,UnitBarcode,UnitSalesPrice,UnitPriceAverage,UnitPriceCost) VALUES ('A1',21,1,6,'6282',55,36,36)")
+        Try
+            CType(Pos.PanelGroup.Controls(0), Button).PerformClick() : Pump()
+            CType(Pos.PanelItem.Controls(0), Button).PerformClick() : Pump()
+            ' The units to choose from, the piece first; the box is chosen.
+            Assert.True(Pos.DataGridView2.Visible)
+            Assert.Equal(2, Pos.DataGridView2.Rows.Count)
+            Pos.DataGridView2.CurrentCell = Pos.DataGridView2.Rows(1).Cells("AddU")
+            Raise(Pos.DataGridView2, "OnCellClick", New DataGridViewCellEventArgs(Pos.DataGridView2.Columns("AddU").Index, 1))
+            Assert.Equal("21", Pos.DGVINVOICE.Rows(0).Cells("UnitID").Value.ToString)
+            Assert.Equal(55.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Price").Value))
+        Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OpensOnANewInvoice()
         Dim Pos As FrmSalesInvoicesPos = OpenScreen()
         Try

@@ -553,7 +553,7 @@ Partial Public Class FrmSalesInvoicesPos
     Private Sub DataGridView2_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick
         ' Setting SelectedValue in code does not raise SelectionChangeCommitted, so the handler is
         ' called directly before the item is added.
-        CmbUnitName.SelectedValue = DataGridView2.CurrentRow.Cells("UnitIDU").Value.ToString
+        CmbUnitName.SelectedValue = DataGridView2.CurrentRow.Cells("UnitIDU").Value
 
         Call CmbUnitName_SelectionChangeCommitted(sender, e)
         ' An empty or zero TxtQtyNo adds a quantity of 1.
