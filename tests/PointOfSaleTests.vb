@@ -458,6 +458,25 @@ Public Class PointOfSaleTests
     End Sub
 
     <Fact>
+    Public Sub RefusesADiscountAboveTheLimitAtSave()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen("UPDATE SettingSystem SET DisPercent=5")
+        Try
+            PickByTouch(Pos)
+            Pos.TxtDiscountPer.Text = "10"
+            Raise(Pos.TxtDiscountPer, "OnLeave", EventArgs.Empty)
+            Assert.Equal("1", Pos.TxtDiscountAmount.Text)
+            Pos.BtnSave.PerformClick() : Pump()
+            Assert.Equal(0, CInt(Scalar(ConString, "SELECT COUNT(*) FROM AllInvoices WHERE FrmValue=9")))
+            Pos.TxtDiscountPer.Text = "5"
+            Raise(Pos.TxtDiscountPer, "OnLeave", EventArgs.Empty)
+            Pos.BtnSave.PerformClick() : Pump()
+            Assert.Equal(0.5, CDbl(Scalar(ConString, "SELECT DiscountInv FROM AllInvoices WHERE FrmValue=9")))
+        Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OpensOnANewInvoice()
         Dim Pos As FrmSalesInvoicesPos = OpenScreen()
         Try
