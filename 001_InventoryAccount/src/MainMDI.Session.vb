@@ -13,10 +13,19 @@ Partial Public Class MainMDI
         LoadDispay()
         AppStatus()
         GetSetting()
+        SaveClientSize()
         Arams()
         ' The login window sets the idle minutes after Show(), and Mono raises Shown inside Show():
         ' the lock starts once the login code has run.
         BeginInvoke(New MethodInvoker(AddressOf StartIdleLock))
+    End Sub
+
+    ''' <summary>
+    ''' Saves the size of the main window's inner area, which the point-of-sale windows take (GetSize).
+    ''' </summary>
+    Private Sub SaveClientSize() Handles Me.SizeChanged
+        Dim Client As MdiClient = Controls.OfType(Of MdiClient).FirstOrDefault
+        If Client IsNot Nothing Then Clsmain.GetSaveSize(Client.ClientSize.Width, Client.ClientSize.Height)
     End Sub
 
     ''' <summary>

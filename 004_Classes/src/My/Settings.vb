@@ -14,6 +14,16 @@ Namespace My
             End Get
         End Property
 
+        ''' <summary>
+        ''' Mono writes a setting that was not set in this run as empty, so each is set before saving.
+        ''' </summary>
+        Public Overrides Sub Save()
+            For Each Setting As Global.System.Configuration.SettingsProperty In Properties
+                Me(Setting.Name) = Me(Setting.Name)
+            Next
+            MyBase.Save()
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")>
         Public Property ExitU() As String
             Get
