@@ -74,4 +74,44 @@ Partial Class FrmSalesInvoicesReturnPos
     Friend WithEvents ComisEmp As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents BatchNo As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents SNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BtnBrowse As System.Windows.Forms.Button
+    Friend WithEvents BtnBrowseOrder As System.Windows.Forms.Button
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents BtnPrint As System.Windows.Forms.Button
+    Friend WithEvents BtnSave As System.Windows.Forms.Button
+    Friend WithEvents C0 As System.Windows.Forms.Button
+    Friend WithEvents C1 As System.Windows.Forms.Button
+    Friend WithEvents C2 As System.Windows.Forms.Button
+    Friend WithEvents C3 As System.Windows.Forms.Button
+    Friend WithEvents C4 As System.Windows.Forms.Button
+    Friend WithEvents C5 As System.Windows.Forms.Button
+    Friend WithEvents C6 As System.Windows.Forms.Button
+    Friend WithEvents C7 As System.Windows.Forms.Button
+    Friend WithEvents C8 As System.Windows.Forms.Button
+    Friend WithEvents C9 As System.Windows.Forms.Button
+    Friend WithEvents CC As System.Windows.Forms.Button
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents DataGridViewImageColumn2 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents TxtDiscountAmount As System.Windows.Forms.TextBox
+    Friend WithEvents TxtIDDe As System.Windows.Forms.TextBox
+    Friend WithEvents TxtNet As System.Windows.Forms.TextBox
+    Friend WithEvents TxtOrderNo As System.Windows.Forms.Label
+    Friend WithEvents TxtTotals As System.Windows.Forms.TextBox
 End Class

@@ -225,12 +225,12 @@ Partial Public Class FrmSalesInvoicesReturnPos
             TxtQty.Text = 1
             TxtDiscountItems.Text = 0
         Else
-            TxtPrice.Text = Math.Round((Val(GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtReturnNo.Text, FinancialID, "9", "PR"))), 3)
+            TxtPrice.Text = Math.Round((Val(Clsmain.GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtReturnNo.Text, FinancialID, "9", "PR"))), 3)
             TxtQty.Text = 1
             ' TxtQty and TxtPrice are set before this line because the discount uses them. The
             ' "DR" value is a percentage, so 10 × (1 × 25.5) × 0.01 = 2.55.
-            TxtDiscountItems.Text = Math.Round((Val(GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtReturnNo.Text, FinancialID, "9", "DR")) * ((Val(TxtQty.Text) * Val(TxtPrice.Text)) * Val(0.01))), 3)
-            TxtTaxPerItem.Text = Math.Round((Val(GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtReturnNo.Text, FinancialID, "9", "V"))), 3)
+            TxtDiscountItems.Text = Math.Round((Val(Clsmain.GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtReturnNo.Text, FinancialID, "9", "DR")) * ((Val(TxtQty.Text) * Val(TxtPrice.Text)) * Val(0.01))), 3)
+            TxtTaxPerItem.Text = Math.Round((Val(Clsmain.GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtReturnNo.Text, FinancialID, "9", "V"))), 3)
         End If
 
     End Sub

@@ -1,8 +1,8 @@
 Partial Public Class FrmSalesInvoicesReturnPos
     Inherits System.Windows.Forms.Form
 
-    Dim TbD As DataTable
-    Dim ObOffer() As Object
+    Dim TbD As New DataTable
+    Dim ObOffer(5) As Object
 
 #Region "Valis"
 

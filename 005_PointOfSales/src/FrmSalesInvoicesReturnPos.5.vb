@@ -4,7 +4,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class FrmSalesInvoicesReturnPos
     Inherits System.Windows.Forms.Form
 
-    Dim Report As ReportDocument
+    Dim Report As New ReportDocument
 
     Friend WithEvents TxtID As System.Windows.Forms.TextBox
 

@@ -219,7 +219,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
 
         Dim DisUser As String
         Dim PerDis As String
-        DisUser = DiscountUser(UserLoginID, BranchID, 0)
+        DisUser = Clsmain.DiscountUser(UserLoginID, BranchID, 0)
         ' The cap is the user's allowed percent of the line gross, e.g. qty 2, price 50, user
         ' limit 10 gives 10.000. A larger discount is cut back to the cap.
         PerDis = Math.Round(Val(TxtQty.Text) * Val(TxtPrice.Text) * Val(DisUser) * 0.01, 3)

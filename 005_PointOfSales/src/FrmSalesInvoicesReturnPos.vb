@@ -16,12 +16,15 @@ Partial Public Class FrmSalesInvoicesReturnPos
     Friend WithEvents SGroNo As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
 
-    Dim Clsmain As ClsClasses
-    Dim ClsPer As ClsPermissions
-    Dim TbG As DataTable
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Dim Clsmain As New ClsClasses
+    Dim ClsPer As New ClsPermissions
+    Dim TbG As New DataTable
     Dim AdG As SqlDataAdapter
     Dim cmdG As SqlCommandBuilder
-    Dim TbI As DataTable
+    Dim TbI As New DataTable
     Dim AdI As SqlDataAdapter
     Dim cmdI As SqlCommandBuilder
     Dim ParityNo As String
@@ -40,13 +43,49 @@ Partial Public Class FrmSalesInvoicesReturnPos
     Dim Weight As String
     Dim CheckDigit As String
     Dim WeightTax As String
-    Dim objDis() As Object
-    Dim ObInformation() As Object
+    Dim objDis(3) As Object
+    Dim ObInformation(4) As Object
     Dim CloseOrder As String
     Dim DisUser As String
     Dim PrintAuto As String
     Dim NameCompany As String
-    Private Sub FrmSalesInvoicesReturnPos_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Dim X As Boolean = True
+    Dim Ad As SqlDataAdapter
+    Dim cmd As SqlCommandBuilder
+    Dim TbU As New DataTable
+    Dim AdU As SqlDataAdapter
+    Dim cmdU As SqlCommandBuilder
+    Dim RWG As Integer = 0
+    Dim RUG As Integer = 0
+    Dim RWI As Integer = 0
+    Dim RUI As Integer = 0
+    ' The customer display's port settings and the scale label's parts, the sold order's type and
+    ' department, and the receipt's parameters.
+    Dim ParitySelected As IO.Ports.Parity
+    Dim DataSelected As Integer
+    Dim StopSelected As IO.Ports.StopBits
+    Dim PosCodeValue, TotalPriceCategoryValue, WeightValue, CheckDigitValue As String
+    Dim TyOrder As String = "0"
+    Dim DepartmentID As String = "0"
+    Dim paramFields As CrystalDecisions.CrystalReports.Engine.ParameterFieldDefinitions
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private Sub FrmSalesInvoicesReturnPos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ObInformation = Clsmain.GetEmailCompany()
         ' The language has to match "ar-Sa" or "en-Us" exactly. Any other value skips the unit and
         ' warehouse lists and leaves NameCompany unset.
@@ -336,7 +375,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
         Next
         Me.PanelGroup.Enabled = True
     End Sub
-    Public Function SHOWPHOTO(ByVal ID As Array, ByVal f) As Object
+    Public Function SHOWPHOTO(ByVal ID As Array, ByVal f As Object) As Object
         Try
             Dim arrImage() As Byte = CType(ID, Byte())
             ' An empty byte array leaves the button without an image. Any decoding error is caught
@@ -387,7 +426,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
         End Try
     End Sub
 
-    Private Sub FrmSalesInvoicesReturnPos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FrmSalesInvoicesReturnPos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
     End Sub
 
@@ -395,7 +434,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
     ''' The permission string is loaded here, before the group buttons exist, because ClickRooms
     ''' checks it when a group is clicked.
     ''' </summary>
-    Private Sub FrmSalesInvoicesReturnPos_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmSalesInvoicesReturnPos_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         NEWRECORD()
         Display4CustomerWelcome()
