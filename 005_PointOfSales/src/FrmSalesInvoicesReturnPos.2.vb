@@ -226,9 +226,10 @@ Partial Public Class FrmSalesInvoicesReturnPos
             TxtDiscountItems.Text = 0
         Else
             TxtPrice.Text = Math.Round((Val(Clsmain.GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtReturnNo.Text, FinancialID, "9", "PR"))), 3)
-            TxtQty.Text = 1
-            ' TxtQty and TxtPrice are set before this line because the discount uses them. The
-            ' "DR" value is a percentage, so 10 × (1 × 25.5) × 0.01 = 2.55.
+            TxtQty.Text = If(Val(TxtQtyNo.Text) = 0, 1, Val(TxtQtyNo.Text))
+            ' TxtQty (the keypad's quantity, which the callers then give the line) and TxtPrice
+            ' are set before this line because the discount uses them. The "DR" value is a
+            ' percentage, so 10 × (1 × 25.5) × 0.01 = 2.55.
             TxtDiscountItems.Text = Math.Round((Val(Clsmain.GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtReturnNo.Text, FinancialID, "9", "DR")) * ((Val(TxtQty.Text) * Val(TxtPrice.Text)) * Val(0.01))), 3)
             TxtTaxPerItem.Text = Math.Round((Val(Clsmain.GetPriceReturn(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, BranchID, TxtReturnNo.Text, FinancialID, "9", "V"))), 3)
         End If
@@ -255,11 +256,11 @@ Partial Public Class FrmSalesInvoicesReturnPos
 
                 If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
                     Dim ItemID, ExtID As String
-                    ' The item ID must be read before RemoveAt, because the row no longer exists
+                    ' The item ID must be read before the row is deleted, because the row no longer exists
                     ' afterwards.
                     ItemID = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
                     ExtID = ""
-                    DGVINVOICE.Rows.RemoveAt(DeleteROW)
+                    CType(DGVINVOICE.Rows(DeleteROW).DataBoundItem, DataRowView).Delete()
                     DeleteMulteRows(ItemID, ExtID)
                     SUMTotal()
                     FillData()

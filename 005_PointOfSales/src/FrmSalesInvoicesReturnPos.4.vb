@@ -192,9 +192,9 @@ Partial Public Class FrmSalesInvoicesReturnPos
                     End If
                     ' Preselects the item's default unit. The POS warehouse is preselected only
                     ' when it is not "0".
-                    CmbUnitName.SelectedValue = Clsmain.GetEnter4("Items", "MDCodeUnit", "ItemID", CmbItemNo.Text)
+                    CmbUnitName.SelectedValue = CInt(Val(Clsmain.GetEnter4("Items", "MDCodeUnit", "ItemID", CmbItemNo.Text)))
                     If WarehousePosID <> "0" Then
-                        CmbWarehoseName.SelectedValue = WarehousePosID
+                        CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                     End If
                     CmbUnitName_SelectionChangeCommitted(sender, e)
                 End If

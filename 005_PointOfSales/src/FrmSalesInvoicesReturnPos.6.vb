@@ -162,7 +162,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
                 ' This must come after the warehouse combo is filled, or the POS warehouse has no
                 ' matching item to select.
                 If WarehousePosID <> "0" Then
-                    CmbWarehoseName.SelectedValue = WarehousePosID
+                    CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                 End If
 
                 TxtQty.Text = 1
@@ -408,9 +408,10 @@ Partial Public Class FrmSalesInvoicesReturnPos
             PanelItem.Controls.Clear()
         End If
         ' These run after loading, so the permission check overrides the BtnPrint.Enabled = True
-        ' set by LoadDispayInvoices.
+        ' set by LoadDispayInvoices; an archived year keeps Save off.
         BtnSave.Enabled = HasPermission(PermissionString, 592)
         BtnPrint.Enabled = HasPermission(PermissionString, 593)
+        ArchiveFiles()
     End Sub
 
 
@@ -539,7 +540,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
 
     Private Sub DataGridView2_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick
         ' Applies the clicked unit the same way a combo selection would, then adds the line.
-        CmbUnitName.SelectedValue = DataGridView2.CurrentRow.Cells("UnitIDU").Value.ToString
+        CmbUnitName.SelectedValue = DataGridView2.CurrentRow.Cells("UnitIDU").Value
         CmbUnitName_SelectionChangeCommitted(sender, e)
         If Val(TxtQtyNo.Text) = 0 Then
             TxtQty.Text = 1

@@ -222,7 +222,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
                     ' locks the combo to that warehouse.
                     If WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = 0
-                        CmbWarehoseName.SelectedValue = WarehousePosID
+                        CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                     End If
                     TxtQty.Text = 1
                     CmbUnitName_SelectionChangeCommitted(sender, e)
@@ -267,7 +267,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
                     ' Lookup by name always locks the warehouse combo and sets it to
                     ' WarehousePosID, even when that value is "0".
                     CmbWarehoseName.Enabled = 0
-                    CmbWarehoseName.SelectedValue = WarehousePosID
+                    CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                     TxtQty.Text = 1
                     CmbUnitName_SelectionChangeCommitted(sender, e)
 
