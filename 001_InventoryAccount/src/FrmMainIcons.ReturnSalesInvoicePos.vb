@@ -1,6 +1,6 @@
 Namespace Inventory_Account
 ''' <summary>
-''' The icons screen's point-of-sale return button; out of the build until PointOfSales.FrmSalesInvoicesReturnPos builds (README).
+''' The icons screen's point-of-sale return button.
 ''' </summary>
 Partial Public Class FrmMainIcons
     Private Sub FrmReturnSalesInvoicePos_Click(sender As Object, e As EventArgs) Handles FrmReturnSalesInvoicePos.Click
