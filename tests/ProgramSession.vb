@@ -9,6 +9,7 @@ Imports Inventory_Account
 ''' are answered by a timer, as a user would.
 ''' </summary>
 Public MustInherit Class ProgramSession
+    Implements IDisposable
     Protected ReadOnly Cls As New ClsClasses
     Protected ReadOnly Shown As New List(Of String)
     Protected WithEvents Answer As New Timer With {.Interval = 50}
@@ -101,5 +102,13 @@ Public MustInherit Class ProgramSession
         For Each Frm As Form In Application.OpenForms.Cast(Of Form).ToList
             Frm.Close()
         Next
+    End Sub
+
+    ''' <summary>
+    ''' xunit disposes each test's instance after the test: its timer stops, so it answers no
+    ''' dialog of a later test.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Answer.Stop()
     End Sub
 End Class
