@@ -194,26 +194,33 @@ Public Class ReturnPosTests
     End Sub
 
     ''' <summary>
-    ''' The saved return prints on the cashier's printer: the return receipt with its lines.
+    ''' The saved return prints on the cashier's printer (the return receipt with its lines) and,
+    ''' as the settings ask, a slip on the printer of each group of its items.
     ''' </summary>
     <Fact>
     Public Sub PrintsTheReturnReceipt()
         Dim ConString As String = Nothing
-        Dim Main As MainMDI = Start(ConString)
         Dim Printer As String = "Cashier " & Guid.NewGuid.ToString("N")
+        Dim Kitchen As String = "Kitchen " & Guid.NewGuid.ToString("N")
+        Dim Main As MainMDI = Start(ConString, "UPDATE MainData SET PrintName='" & Kitchen & "' WHERE MDCode=20")
         Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "printcashier", Printer)
         Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "Copy", "0")
+        Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "Return", "True")
         Try
             Dim Frm As FrmSalesInvoicesReturnPos = OpenReturn(Main)
             ChooseInvoice(Frm, "1")
             Ctl(Of Button)(Frm, "BtnSave").PerformClick()
             Ctl(Of Button)(Frm, "BtnPrint").PerformClick()
-            Dim Printed As String = Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")).Select(Function(F) File.ReadAllText(F)).Single(Function(T) T.Contains(Printer))
+            Dim Printed As String = Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")).Select(Function(F) File.ReadAllText(F)).Single(Function(T) T.Contains("Printer: " & Printer))
             Assert.Contains("Report: SalesInvoicesReturnCash.rpt", Printed)
             Assert.Contains("[ViewAllInvoice_InvoiceDetails]", Printed)
             Assert.Contains("عصير", Printed)
+            Dim Slip As String = Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")).Select(Function(F) File.ReadAllText(F)).Single(Function(T) T.Contains("Printer: " & Kitchen))
+            Assert.Contains("Report: SalesInvoicesReturnCashSub.rpt", Slip)
+            Assert.Contains("عصير", Slip)
         Finally
             Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "printcashier", "")
+            Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "Return", "")
             Answer.Stop()
             CloseAll()
         End Try
