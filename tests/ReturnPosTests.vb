@@ -88,6 +88,8 @@ Public Class ReturnPosTests
         Dim Main As MainMDI = Start(ConString)
         Try
             Dim Frm As FrmSalesInvoicesReturnPos = OpenReturn(Main)
+            ' No width is stored for the POS windows: the window keeps its layout's.
+            Assert.True(Frm.Width >= 1000)
             ChooseInvoice(Frm, "1")
             Assert.Equal("1", Ctl(Of TextBox)(Frm, "TxtReturnNo").Text)
             Assert.Equal("7", Ctl(Of Label)(Frm, "TxtOrderNo").Text)
