@@ -196,6 +196,26 @@ Public Class ReturnPosTests
     End Sub
 
     ''' <summary>
+    ''' A return is dated today: outside the current financial year it is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub RefusesADayOutsideTheYear()
+        Dim ConString As String = Nothing
+        Dim Main As MainMDI = Start(ConString, "UPDATE FinancialYear SET BeginingFYGr='2020/01/01', EndingFYGr='2020/12/31'")
+        Try
+            Dim Frm As FrmSalesInvoicesReturnPos = OpenReturn(Main)
+            ChooseInvoice(Frm, "1")
+            Ctl(Of Button)(Frm, "BtnSave").PerformClick()
+            Application.DoEvents()
+            Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("DateNotInYearN")))
+            Assert.Equal(0, CInt(Scalar(ConString, "SELECT COUNT(*) FROM AllInvoices WHERE FrmValue=10")))
+        Finally
+            Answer.Stop()
+            CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The saved return prints on the cashier's printer (the return receipt with its lines) and,
     ''' as the settings ask, a slip on the printer of each group of its items.
     ''' </summary>
