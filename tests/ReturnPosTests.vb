@@ -228,6 +228,7 @@ Public Class ReturnPosTests
         Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "printcashier", Printer)
         Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "Copy", "0")
         Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "Return", "True")
+        Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "printcashier1", "")
         Try
             Dim Frm As FrmSalesInvoicesReturnPos = OpenReturn(Main)
             ChooseInvoice(Frm, "1")
