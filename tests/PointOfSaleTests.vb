@@ -170,6 +170,10 @@ Public Class PointOfSaleTests
         Dim Pos As FrmSalesInvoicesPos = OpenScreen("UPDATE SettingSystem SET ChSelectPrint=1", "UPDATE MainData SET PrintName='" & Kitchen & "' WHERE MDCode=10")
         Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "printcashier", Printer)
         Cls.SetCommCurrentUserVar(Cls.GetApplicationName, "Sales", "True")
+        ' One copy, no second cashier printer.
+        For Each Setting In {({"Copy", "0"}), ({"printcashier1", ""}), ({"CUPE1", "False"}), ({"CUPE2", "False"})}
+            Cls.SetCommCurrentUserVar(Cls.GetApplicationName, Setting(0), Setting(1))
+        Next
         Try
             PickByTouch(Pos)
             Pos.BtnSave.PerformClick() : Pump()
@@ -256,7 +260,7 @@ Public Class PointOfSaleTests
     End Sub
 
     <Fact>
-    Public Sub AddsByTheQuantityKeypadAndByBarcode()
+    Public Sub AddsByTheQuantityKeypadByBarcodeAndByName()
         Dim Pos As FrmSalesInvoicesPos = OpenScreen()
         Try
             ' Three by the keypad and a touch, then one more by the unit's barcode.
@@ -271,6 +275,12 @@ Public Class PointOfSaleTests
             Assert.Equal(1, Pos.DGVINVOICE.Rows.Count)
             Assert.Equal(4.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Quantity").Value))
             Assert.Equal("46.00", Pos.TxtNet.Text)
+            ' And one by its name.
+            Pos.CmbItemName.Text = "عصير"
+            Raise(Pos.CmbItemName, "OnLeave", EventArgs.Empty)
+            Assert.Equal("A1", Pos.CmbItemNo.Text)
+            Pos.BtnAddItems.PerformClick() : Pump()
+            Assert.Equal(5.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Quantity").Value))
         Finally
             Answer.Stop() : CloseAll()
         End Try

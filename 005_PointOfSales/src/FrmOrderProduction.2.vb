@@ -189,11 +189,11 @@ Partial Public Class FrmOrderProduction
                     TxtIDDe.Text = DGVINVOICE.CurrentRow.Cells("ID").Value.ToString
                     CmbItemNo.Text = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
                     CmbItemNo_Leave(sender, e)
-                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value.ToString
+                    CmbUnitName.SelectedValue = DGVINVOICE.CurrentRow.Cells("UnitID").Value
                     ' Setting SelectedValue in code does not raise SelectionChangeCommitted, so
                     ' the handler is called directly.
                     CmbUnitName_SelectionChangeCommitted(sender, e)
-                    CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value.ToString
+                    CmbWarehoseName.SelectedValue = DGVINVOICE.CurrentRow.Cells("WarehouseID").Value
                     ' The batch list is rebuilt for this item and warehouse before the row's batch
                     ' is selected.
                     GetBatchNo(CmbItemNo.Text, BranchID, CmbWarehoseName.SelectedValue, CmbBatchNo)
@@ -338,7 +338,7 @@ Partial Public Class FrmOrderProduction
         ' X is set to False in NEWRECORD, so only a new record gets its cost center overwritten.
         ' The lock for a fixed cost center applies in both cases.
         If CostCenterPosID <> "0" Then
-            If X = False Then CmbCostCenter.SelectedValue = CostCenterPosID
+            If X = False Then CmbCostCenter.SelectedValue = CInt(CostCenterPosID)
             CmbCostCenter.Enabled = False
         Else
             If X = False Then CmbCostCenter.SelectedValue = 0
@@ -401,7 +401,7 @@ Partial Public Class FrmOrderProduction
             Call PostGaid(UserLoginID)
             CmbTypeInvoice.SelectedIndex = 0
             CmbCostCenter.SelectedValue = 0
-            CmbBranchName.SelectedValue = BranchID
+            CmbBranchName.SelectedValue = CInt(BranchID)
             CmbMainAcc.SelectedValue = 0
             TypeProduction()
         Catch ex As Exception
@@ -433,7 +433,7 @@ Partial Public Class FrmOrderProduction
             TxtInvoiceNo.SelectAll()
             Call PostGaid(UserLoginID)
             CmbTypeInvoice.SelectedIndex = 0
-            CmbBranchName.SelectedValue = BranchID
+            CmbBranchName.SelectedValue = CInt(BranchID)
             TypeProduction()
         Catch ex As Exception
         End Try

@@ -58,9 +58,9 @@ Partial Class FrmOrderProduction
                     ' warehouse and locks the combo.
                     If ModPointOfSales.WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = ModPointOfSales.WarehousePosID
+                        CmbWarehoseName.SelectedValue = CInt(ModPointOfSales.WarehousePosID)
                     ElseIf WareID <> "" Then
-                        CmbWarehoseName.SelectedValue = WareID
+                        CmbWarehoseName.SelectedValue = CInt(WareID)
                         ' Cleared after one use, so a later item does not inherit the warehouse
                         ' from an earlier search.
                         WareID = ""
@@ -121,9 +121,9 @@ Partial Class FrmOrderProduction
                     End If
                     If ModPointOfSales.WarehousePosID <> "0" Then
                         CmbWarehoseName.Enabled = False
-                        CmbWarehoseName.SelectedValue = ModPointOfSales.WarehousePosID
+                        CmbWarehoseName.SelectedValue = CInt(ModPointOfSales.WarehousePosID)
                     ElseIf WareID <> "" Then
-                        CmbWarehoseName.SelectedValue = WareID
+                        CmbWarehoseName.SelectedValue = CInt(WareID)
                         WareID = ""
                     End If
                     CmbUnitName_SelectionChangeCommitted(sender, e)
