@@ -162,7 +162,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
                 ' This must come after the warehouse combo is filled, or the POS warehouse has no
                 ' matching item to select.
                 If WarehousePosID <> "0" Then
-                    CmbWarehoseName.SelectedValue = WarehousePosID
+                    CmbWarehoseName.SelectedValue = CInt(WarehousePosID)
                 End If
 
                 TxtQty.Text = 1
@@ -219,7 +219,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
 
         Dim DisUser As String
         Dim PerDis As String
-        DisUser = DiscountUser(UserLoginID, BranchID, 0)
+        DisUser = Clsmain.DiscountUser(UserLoginID, BranchID, 0)
         ' The cap is the user's allowed percent of the line gross, e.g. qty 2, price 50, user
         ' limit 10 gives 10.000. A larger discount is cut back to the cap.
         PerDis = Math.Round(Val(TxtQty.Text) * Val(TxtPrice.Text) * Val(DisUser) * 0.01, 3)
@@ -408,9 +408,10 @@ Partial Public Class FrmSalesInvoicesReturnPos
             PanelItem.Controls.Clear()
         End If
         ' These run after loading, so the permission check overrides the BtnPrint.Enabled = True
-        ' set by LoadDispayInvoices.
+        ' set by LoadDispayInvoices; an archived year keeps Save off.
         BtnSave.Enabled = HasPermission(PermissionString, 592)
         BtnPrint.Enabled = HasPermission(PermissionString, 593)
+        ArchiveFiles()
     End Sub
 
 
@@ -539,7 +540,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
 
     Private Sub DataGridView2_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick
         ' Applies the clicked unit the same way a combo selection would, then adds the line.
-        CmbUnitName.SelectedValue = DataGridView2.CurrentRow.Cells("UnitIDU").Value.ToString
+        CmbUnitName.SelectedValue = DataGridView2.CurrentRow.Cells("UnitIDU").Value
         CmbUnitName_SelectionChangeCommitted(sender, e)
         If Val(TxtQtyNo.Text) = 0 Then
             TxtQty.Text = 1
