@@ -65,10 +65,6 @@ Public Class BasicDataTests
                 "VALUES ('" & AccID & "', N'" & Name & "', '" & Name & "', '" & Parent & "', 0, 0, 1, 0, '0', 0, '', 0)")
     End Sub
 
-    Private Sub CostType(ByVal CostNo As Integer, ByVal CostValue As Integer, ByVal Name As String, ByVal AccID As String)
-        Execute(ConString, "INSERT INTO CostProduction (CostNo,CostValue,CostName,CostNameEng,CostStats,CostType,CostPercent,AccID) VALUES (" & CostNo & "," & CostValue & ",N'" & Name & "','" & Name & "',0,0,10,'" & AccID & "')")
-    End Sub
-
     ''' <summary>Runs a step while the timer answers the dialogs it opens.</summary>
     Private Sub Answering(ByVal [Step] As Action)
         Answer.Start()
@@ -160,21 +156,25 @@ Public Class BasicDataTests
     <Fact>
     Public Sub CostTypeSaveNeedsANameAnUnusedNameAndAnAccount()
         LogIn()
-        CostType(1, 1, "كهرباء", "5101")
         Try
             Dim Frm As FrmCostProduction = Open(Of FrmCostProduction)(Main.FrmTypeCostProduction)
+            NewCostType(Frm, "كهرباء")
+            ' A second new cost type in the same window: the grid offers its new row again.
+            PickAccount = "5102"
             NewCostType(Frm, "")
             Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("SelectNameN")))
             Frm.TxtUnitArb.Text = "كهرباء"
             Answering(Sub() Frm.BtnSave.PerformClick())
             Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("NameFoundN")))
-            ' A new name but no account.
-            Frm.BtnUndo.PerformClick()
-            Frm.BtnNew.PerformClick()
             Frm.TxtUnitArb.Text = "ماء"
             Answering(Sub() Frm.BtnSave.PerformClick())
+            Assert.Equal("1:كهرباء:5101,2:ماء:5102", CStr(Scalar(ConString, "SELECT group_concat(CostValue || ':' || CostName || ':' || AccID) FROM CostProduction")))
+            ' A new name but no account.
+            Frm.BtnNew.PerformClick()
+            Frm.TxtUnitArb.Text = "غاز"
+            Answering(Sub() Frm.BtnSave.PerformClick())
             Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("TxtAccountNoN")))
-            Assert.Equal(1, CInt(Scalar(ConString, "SELECT COUNT(*) FROM CostProduction")))
+            Assert.Equal(2, CInt(Scalar(ConString, "SELECT COUNT(*) FROM CostProduction")))
         Finally
             CloseAll()
         End Try
@@ -182,7 +182,8 @@ Public Class BasicDataTests
 
     ''' <summary>
     ''' Without the PIN right, edit and delete go on only after a user who holds it types his
-    ''' password; undo brings back what is stored, and a detach in edit mode deletes at once.
+    ''' password; in edit mode an account is attached through the picker, undo brings back what is
+    ''' stored, and a detach deletes at once.
     ''' </summary>
     <Fact>
     Public Sub CostTypeEditAndDeleteAskThePin()
@@ -191,10 +192,9 @@ Public Class BasicDataTests
         Execute(ConString, "INSERT INTO UsersData (UserID,UserName,UserPassword,NoActive) VALUES (2,'supervisor','" & Encr_Descr_Class.Encrypt("4321") & "',0)")
         Execute(ConString, "INSERT INTO UserDataPermission (UserID,BranchID,PermssisonString) VALUES (2,1,'" & Per & "')")
         Execute(ConString, "UPDATE UserDataPermission SET PermssisonString='" & Per.Remove(580, 1).Insert(580, "0") & "' WHERE UserID=1")
-        CostType(1, 1, "كهرباء", "5101")
-        CostType(2, 1, "كهرباء", "5102")
         Try
             Dim Frm As FrmCostProduction = Open(Of FrmCostProduction)(Main.FrmTypeCostProduction)
+            NewCostType(Frm, "كهرباء")
             Pin = "1111"
             Answering(Sub() Frm.BtnEdit.PerformClick())
             Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("PassWordErrorN")))
@@ -202,6 +202,12 @@ Public Class BasicDataTests
             Pin = "4321"
             Answering(Sub() Frm.BtnEdit.PerformClick())
             Assert.True(Frm.BtnSave.Enabled)
+            PickAccount = "5102"
+            Frm.DataGridView2.CurrentCell = Frm.DataGridView2.Rows(1).Cells("BtnAcc")
+            Answering(Sub() Raise(Frm.DataGridView2, "OnCellClick", New DataGridViewCellEventArgs(Frm.DataGridView2.Columns("BtnAcc").Index, 1)))
+            Answering(Sub() Frm.BtnSave.PerformClick())
+            Assert.Equal("1:5101,2:5102", CStr(Scalar(ConString, "SELECT group_concat(CostNo || ':' || AccID) FROM CostProduction WHERE CostValue=1")))
+            Answering(Sub() Frm.BtnEdit.PerformClick())
             Frm.TxtUnitArb.Text = "كهرباء وماء"
             Frm.BtnUndo.PerformClick()
             Assert.Equal("كهرباء", Frm.TxtUnitArb.Text)
@@ -224,9 +230,9 @@ Public Class BasicDataTests
     <Fact>
     Public Sub CostTypesArePrintedThroughTheReportWindow()
         LogIn()
-        CostType(1, 1, "كهرباء", "5101")
         Try
             Dim Frm As FrmCostProduction = Open(Of FrmCostProduction)(Main.FrmTypeCostProduction)
+            NewCostType(Frm, "كهرباء")
             Frm.BtnPrint.PerformClick()
             Assert.Contains("Report: CostProduction.rpt", Printed)
             Assert.Contains("1 | كهرباء | كهرباء | 10", Printed)

@@ -190,6 +190,8 @@ Public Class FrmCostProduction
         LisBSearch.Enabled = False
         ' In edit mode the blank new row is shown, so Rows.Count is one higher than the number of
         ' real account rows.
+        ' Mono's grid leaves its new-row flag set after a pick into the new row and then never offers that row again.
+        GetType(DataGridView).GetField("new_row_editing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.SetValue(DataGridView2, False)
         DataGridView2.AllowUserToAddRows = True
         DataGridView2.Columns("CmbAccountName").ReadOnly = False
         EnableTrueTextBox(Me)
