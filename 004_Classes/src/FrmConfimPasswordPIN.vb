@@ -17,7 +17,7 @@ Public Class FrmConfimPasswordPIN
 
     Public Sub New()
         Name = "FrmConfimPasswordPIN"
-        Text = "PIN"
+        Text = Clsmain.GetMsg("PinTitleN")
         FormBorderStyle = FormBorderStyle.FixedDialog
         StartPosition = FormStartPosition.CenterParent
         MinimizeBox = False
@@ -26,9 +26,9 @@ Public Class FrmConfimPasswordPIN
         TxtPassword.SetBounds(10, 12, 240, 23)
         TxtPassword.UseSystemPasswordChar = True
         BtnOk.SetBounds(94, 45, 75, 26)
-        BtnOk.Text = "OK"
+        BtnOk.Text = Clsmain.GetMsg("OkN")
         BtnCancel.SetBounds(175, 45, 75, 26)
-        BtnCancel.Text = "Cancel"
+        BtnCancel.Text = Clsmain.GetMsg("CancelN")
         Controls.AddRange({TxtPassword, BtnOk, BtnCancel})
         AcceptButton = BtnOk
         CancelButton = BtnCancel
