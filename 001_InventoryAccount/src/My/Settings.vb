@@ -5,7 +5,7 @@ Namespace My
     ''' StatusApplication, read by ClsInventory_Account.GetStatuesApplication.
     ''' </summary>
     Partial Friend NotInheritable Class MySettings
-        Inherits Global.System.Configuration.ApplicationSettingsBase
+        Inherits Global.Classes.UserSettings
 
         Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()), MySettings)
 

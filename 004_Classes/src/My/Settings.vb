@@ -4,7 +4,7 @@ Namespace My
     ''' default times TF and TT of the time pickers.
     ''' </summary>
     Partial Friend NotInheritable Class MySettings
-        Inherits Global.System.Configuration.ApplicationSettingsBase
+        Inherits Global.Classes.UserSettings
 
         Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()), MySettings)
 
@@ -13,16 +13,6 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
-
-        ''' <summary>
-        ''' Mono writes a setting that was not set in this run as empty, so each is set before saving.
-        ''' </summary>
-        Public Overrides Sub Save()
-            For Each Setting As Global.System.Configuration.SettingsProperty In Properties
-                Me(Setting.Name) = Me(Setting.Name)
-            Next
-            MyBase.Save()
-        End Sub
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")>
         Public Property ExitU() As String
