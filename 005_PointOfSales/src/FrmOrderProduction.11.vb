@@ -25,16 +25,6 @@ Partial Public Class FrmOrderProduction
         Clsmain.FILLCOMBOBOX6("BranchsAndWarehouse", "BWBrWaName" & Eng, "BWCode", "BWType", 1, CmbWare)
     End Sub
 
-    ''' <summary>
-    ''' The calendar that dates are stored in and the local currency that amounts are written in.
-    ''' </summary>
-    Sub GetSetting()
-        Dim Eng As String = If(currentLanguage = "en-Us", "Eng", "")
-        CalnderID = Val(Clsmain.GetEnter2("SettingSystem", "TypeCalendarNo"))
-        CurrName = CStr(Clsmain.GetEnter4("Currency", "CurrencyName" & Eng, "LocalOrForiegn", 0))
-        PartCurr = CStr(Clsmain.GetEnter4("Currency", "CurrencyPart" & Eng, "LocalOrForiegn", 0))
-    End Sub
-
     Private Sub FrmOrderProduction_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' The permission string is loaded before the buttons and the order list read it.
         PermissionString = GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)

@@ -17,14 +17,4 @@ Partial Public Class FrmOrderProductionSort
         Clsmain.FILLCOMBOBOX4("ViewUnitItems", "MName" & Eng, "MDCode", CmbUnitD)
         Clsmain.FILLCOMBOBOX6("BranchsAndWarehouse", "BWBrWaName" & Eng, "BWCode", "BWType", 1, CmbWare)
     End Sub
-
-    ''' <summary>
-    ''' The calendar that dates are stored in and the local currency that amounts are written in.
-    ''' </summary>
-    Sub GetSetting()
-        Dim Eng As String = If(currentLanguage = "en-Us", "Eng", "")
-        CalnderID = Val(Clsmain.GetEnter2("SettingSystem", "TypeCalendarNo"))
-        CurrName = CStr(Clsmain.GetEnter4("Currency", "CurrencyName" & Eng, "LocalOrForiegn", 0))
-        PartCurr = CStr(Clsmain.GetEnter4("Currency", "CurrencyPart" & Eng, "LocalOrForiegn", 0))
-    End Sub
 End Class

@@ -74,6 +74,16 @@ Friend Module ModPointOfSales
     Private ReadOnly Cls As New Classes.ClsClasses
     Private ReadOnly Per As New Classes.ClsPermissions
 
+    ''' <summary>
+    ''' The calendar that dates are stored in and the local currency that amounts are written in,
+    ''' which the work order and sorting windows read on load.
+    ''' </summary>
+    Public Sub GetSetting()
+        Dim Eng As String = If(currentLanguage = "en-Us", "Eng", "")
+        CalnderID = Val(Cls.GetEnter2("SettingSystem", "TypeCalendarNo"))
+        CurrName = CStr(Cls.GetEnter4("Currency", "CurrencyName" & Eng, "LocalOrForiegn", 0))
+        PartCurr = CStr(Cls.GetEnter4("Currency", "CurrencyPart" & Eng, "LocalOrForiegn", 0))
+    End Sub
     Public Function GetMsg(ByVal Key As String) As String
         Return Cls.GetMsg(Key)
     End Function
