@@ -466,6 +466,8 @@ Partial Public Class FrmEmployee
     Dim DsCombo As New DataSet
 
     Private Sub FrmEmployee_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' The designer writes the Arabic texts; in English, FrmEmployee.en.resx gives the English ones.
+        Classes.ClsClasses.ApplyLanguage(Me)
         Clsmain = New Classes.ClsClasses
         Tb = New DataTable
         Tb1 = New DataTable

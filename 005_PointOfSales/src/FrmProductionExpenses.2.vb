@@ -4,6 +4,9 @@ Partial Public Class FrmProductionExpenses
     Inherits System.Windows.Forms.Form
 
     Private Sub FrmProductionExpenses_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        ' The designer writes the Arabic texts; in English, FrmProductionExpenses.en.resx gives the
+        ' English ones.
+        Classes.ClsClasses.ApplyLanguage(Me)
 
         Me.LblBrCode.Text = BranchCodeNo
         If currentLanguage = "ar-Sa" Then
