@@ -14,6 +14,10 @@ Public Class MainWindowTests
     ''' Answers Yes to the program's questions (the year-end transfer asks before it writes).
     ''' </summary>
     Protected Overrides Function AnswerDialog(ByVal Frm As Form) As Boolean
+        If TypeOf Frm Is FrmExitSystem Then
+            CType(Frm, FrmExitSystem).BtnNo.PerformClick()
+            Return True
+        End If
         If Not Frm.GetType.Name.Contains("MessageBox") Then Return False
         Frm.DialogResult = DialogResult.Yes
         Return True
@@ -94,6 +98,43 @@ Public Class MainWindowTests
             Pump()
             Assert.True(Main.IsDisposed)
             Assert.Contains(Application.OpenForms.OfType(Of FrmLogin), Function(F) F.Visible)
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheIconsScreensExitAsksAsFileExitDoesAndNoKeepsTheLoginForTheLogOut()
+        NewFile()
+        Dim Main As MainMDI = LogInAs(FrmProgressBackup.SeedPassword)
+        Try
+            Main.FrmIconsForm.PerformClick()
+            Answer.Start()
+            Main.MdiChildren.OfType(Of FrmMainIcons).Single.BtnExitSystem.PerformClick()
+            Answer.Stop()
+            Assert.Contains("FrmExitSystem", Shown)
+            ' No closes nothing: the hidden login window stays for the log-out.
+            Assert.Contains(Application.OpenForms.OfType(Of FrmLogin), Function(F) Not F.Visible)
+            Main.FrmLogoutUser.PerformClick()
+            Pump()
+            Assert.True(Main.IsDisposed)
+            Assert.Contains(Application.OpenForms.OfType(Of FrmLogin), Function(F) F.Visible)
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheCalculatorItemStartsTheCalculatorAndTheProgramGoesOn()
+        NewFile()
+        Dim Main As MainMDI = LogInAs(FrmProgressBackup.SeedPassword)
+        Dim Calculators = Function() Process.GetProcesses.Where(Function(P) IO.File.Exists("/proc/" & P.Id & "/cmdline") AndAlso IO.File.ReadAllText("/proc/" & P.Id & "/cmdline").Contains("Calc.exe")).ToList
+        Try
+            Main.TColuc.PerformClick()
+            Dim Started As List(Of Process) = Calculators()
+            Assert.Single(Started)
+            Started(0).Kill()
+            Assert.False(Main.IsDisposed)
         Finally
             CloseAll()
         End Try

@@ -162,7 +162,7 @@ Partial Public Class FrmMainIcons
     End Sub
 
     Private Sub BtnExitSystem_Click(sender As Object, e As EventArgs) Handles BtnExitSystem.Click
-        Application.Exit()
+        CType(Me.MdiParent, MainMDI).BTNEXITSYSTEM()
     End Sub
 
     Public Sub CloseAllForms()
