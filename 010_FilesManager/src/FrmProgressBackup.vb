@@ -133,7 +133,8 @@ Public Class FrmProgressBackup
 
     ''' <summary>
     ''' Runs the script on an existing file: a table that is there gets only its missing columns,
-    ''' a view or procedure that is there stays, and the first rows of a new file are not added.
+    ''' a view, procedure or trigger that is there stays, and the first rows of a new file are not
+    ''' added.
     ''' </summary>
     Public Sub MaintainFile(ByVal ConString As String)
         Using Con As New SqlConnection(ConString)
@@ -150,7 +151,7 @@ Public Class FrmProgressBackup
                     Else
                         AddMissingColumns(Con, Table.Groups(1).Value, Statement, Columns)
                     End If
-                ElseIf Regex.IsMatch(Statement, "^CREATE\s+(VIEW|PROCEDURE|PROC)\b", RegexOptions.IgnoreCase) Then
+                ElseIf Regex.IsMatch(Statement, "^CREATE\s+(VIEW|PROCEDURE|PROC|TRIGGER)\b", RegexOptions.IgnoreCase) Then
                     ' An object that is already there makes the statement fail; it is kept as it is.
                     Try
                         Execute(Con, Statement)

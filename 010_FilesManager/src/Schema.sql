@@ -789,6 +789,23 @@ BEGIN
     DELETE FROM MoveGaidDetail WHERE MoveID = @MoveID AND DocNo = @DocNo AND GaneralType = @GT
 END
 GO
+CREATE TRIGGER AllInvoicesDetails_Stock ON AllInvoicesDetails AFTER INSERT, DELETE
+AS
+BEGIN
+    -- Each Quantity row of an item, warehouse and batch that the lines touch is counted again as
+    -- the year-end transfer counts it (FrmTransferBalance.GetSum, EditQtyStock): QuantityIn plus
+    -- the inward lines less the outward lines, in base units. A line with no Quantity row changes none.
+    SET NOCOUNT ON
+    UPDATE Quantity SET QuantityAv = isnull(Round(QuantityIn,3),0)
+        +isnull(Round((Select isnull(SUM((Quantity+QuantityBouns)*QuantityFull),0) from AllInvoicesDetails where AllInvoicesDetails.ItemID=Quantity.ItemID and AllInvoicesDetails.WarehouseID=Quantity.WarehouseID and AllInvoicesDetails.BatchNo=Quantity.BatchNo and AllInvoicesDetails.InvoiceCode in (Select InvoiceCode from AllInvoices where BranchID=Quantity.BranchID and FrmValue in (1,3,6,10,12,24,25,26,28,30) and (FrmValue<>25 OR isnull(AllInvoicesDetails.ProductItem,0)='0') and (FrmValue<>30 OR isnull(AllInvoicesDetails.OfferItem,0)<>'0') and (FrmValue<>26 OR isnull(AllInvoicesDetails.ProductItem,0)<>'0') and (FrmValue<>28 OR isnull(AllInvoicesDetails.ProductItem,0)<>'0')))
+            +(Select isnull(SUM(QuantityBouns-Quantity),0) from AllInvoicesDetails where (QuantityBouns-Quantity)>=0 and AllInvoicesDetails.ItemID=Quantity.ItemID and AllInvoicesDetails.WarehouseID=Quantity.WarehouseID and AllInvoicesDetails.BatchNo=Quantity.BatchNo and AllInvoicesDetails.InvoiceCode in (Select InvoiceCode from AllInvoices where BranchID=Quantity.BranchID and FrmValue =7)),3),0)
+        -isnull(Round((Select isnull(SUM((Quantity+QuantityBouns)*QuantityFull),0) from AllInvoicesDetails where AllInvoicesDetails.ItemID=Quantity.ItemID and AllInvoicesDetails.WarehouseID=Quantity.WarehouseID and AllInvoicesDetails.BatchNo=Quantity.BatchNo and AllInvoicesDetails.InvoiceCode in (Select InvoiceCode from AllInvoices where BranchID=Quantity.BranchID and FrmValue in (2,4,5,9,13,23,25,26,28,31) and (FrmValue<>25 OR isnull(AllInvoicesDetails.ProductItem,0)<>'0') and (FrmValue<>31 OR isnull(AllInvoicesDetails.OfferItem,0)<>'0') and (FrmValue<>26 OR isnull(AllInvoicesDetails.ProductItem,0)='0') and (FrmValue<>28 OR isnull(AllInvoicesDetails.ProductItem,0)='0') and (FrmValue<>23 OR isnull(AllInvoicesDetails.ProductItem,0)<>'0')))
+            +(Select isnull(SUM(Quantity-QuantityBouns),0) from AllInvoicesDetails where (QuantityBouns-Quantity)<0 and AllInvoicesDetails.ItemID=Quantity.ItemID and AllInvoicesDetails.WarehouseID=Quantity.WarehouseID and AllInvoicesDetails.BatchNo=Quantity.BatchNo and AllInvoicesDetails.InvoiceCode in (Select InvoiceCode from AllInvoices where BranchID=Quantity.BranchID and FrmValue =7)),3),0)
+    WHERE ItemID in (Select ItemID from Items where TypeItems not in (1,6))
+        AND (EXISTS (SELECT 1 FROM inserted WHERE inserted.ItemID = Quantity.ItemID AND inserted.WarehouseID = Quantity.WareHouseID AND inserted.BatchNo = Quantity.BatchNo)
+        OR EXISTS (SELECT 1 FROM deleted WHERE deleted.ItemID = Quantity.ItemID AND deleted.WarehouseID = Quantity.WareHouseID AND deleted.BatchNo = Quantity.BatchNo))
+END
+GO
 INSERT INTO SettingSystem (TypeCalendarNo, ShowSetup, StatsCardNo, TypeCardNo, TypePayPoint, WarningDays, BookingDay, DayNoInstallement,
     BarcodeInvoice, ChRoundSales, PostType, ShowIcons, ShowDetailsForm, SendSMSCusto, ChSelectPrint, TableInvoice, SelectDepPos,
     PriceDeci, TimeOrder, CashierUnder, DisPercent, MinAmount, DisPoint, PassWordUser)

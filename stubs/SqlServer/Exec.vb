@@ -186,6 +186,8 @@ Partial Public Class Session
                     End If
                 ElseIf what = "TABLE" AndAlso h = "CREATE" Then
                     CreateTable(ts)
+                ElseIf what = "TRIGGER" AndAlso h = "CREATE" Then
+                    CreateTrigger(ts)
                 ElseIf what = "TABLE" AndAlso h = "ALTER" AndAlso ts.Count > 4 AndAlso ts.Skip(3).Any(Function(x) x.Is("ADD")) Then
                     Dim k = 2, table = TSql.ObjName(ts, k)
                     If ts(k).Is("ADD") AndAlso Not ts(k + 1).Is("CONSTRAINT") Then
@@ -223,6 +225,33 @@ Partial Public Class Session
         Dim hasIdentity = items.Any(Function(it) it.Any(Function(x) x.Is("IDENTITY")))
         Run1(TSql.Join(a.Take(open)) & " (" & String.Join(", ", items.Select(Function(it) TSql.ColumnDef(it, hasIdentity))) & ")")
     End Sub
+
+    ' CREATE TRIGGER name ON table AFTER INSERT, DELETE AS statements: a SQLite row trigger name_EVENT for each
+    ' event, in which the tables inserted and deleted are the row (NEW, OLD) or no row. SET statements are left out.
+    Private Sub CreateTrigger(ts As List(Of Tok))
+        Dim k = 2, name = TSql.ObjName(ts, k)
+        k += 1
+        Dim table = TSql.ObjName(ts, k), asAt = ts.FindIndex(k, Function(x) x.Is("AS"))
+        Dim cols = TableInfo("main", table).Keys
+        For Each ev In ts.GetRange(k, asAt - k).Where(Function(x) x.Is("INSERT", "DELETE")).Select(Function(x) x.Name)
+            Dim body As New List(Of String)
+            For Each s In SimpleStatements(New TSql.Parser(ts.Skip(asAt + 1).ToList()).ParseAll()).Where(Function(x) Not x(0).Is("SET"))
+                Dim a = Translated(s, New Dictionary(Of String, Object))
+                For i = a.Count - 1 To 0 Step -1
+                    If Not a(i).Is("INSERTED", "DELETED") OrElse (i + 1 < a.Count AndAlso a(i + 1).IsOp(".")) Then Continue For
+                    Dim row = If(a(i).Name = "INSERTED", "NEW", "OLD")
+                    Dim src = If((row = "NEW") = (ev = "INSERT"), "SELECT " & String.Join(", ", cols.Select(Function(c) row & ".[" & c & "] AS [" & c & "]")), "SELECT * FROM [" & table & "] WHERE 0")
+                    a.InsertRange(i, TSql.Tokenize("(" & src & ") AS"))
+                Next
+                body.Add(TSql.Join(a))
+            Next
+            Run1("CREATE TRIGGER [" & name & "_" & ev & "] AFTER " & ev & " ON [" & table & "] FOR EACH ROW BEGIN " & String.Join("; ", body) & "; END")
+        Next
+    End Sub
+
+    Private Shared Function SimpleStatements(stmts As List(Of Stmt)) As IEnumerable(Of List(Of Tok))
+        Return stmts.SelectMany(Function(s) If(s.Kind = "BLOCK", SimpleStatements(s.Body), If(s.Kind = "SIMPLE", {s.Toks}, New List(Of Tok)() {})))
+    End Function
 
     Private Sub CreateDatabase(name As String)
         If SystemDbs.Contains(name.ToLowerInvariant()) OrElse DbFile(name) IsNot Nothing Then Throw New SqlError(1801, "Database '" & name & "' already exists. Choose a different database name.")
