@@ -233,6 +233,43 @@ Public Class ProductionTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub WorkOrderTakesEachComponentOnceFromItsFirstWarehouse()
+        Start()
+        Try
+            ' 201 in two warehouses, the one of the lower number added last.
+            Execute(Con, "INSERT INTO BranchsAndWarehouse (BWCode,BwCodeID,BWBrWaName,BWBrWaNameEng,BWType) VALUES (3,'3',N'مستودع 3','Store 3',1)")
+            Execute(Con, "UPDATE Quantity SET WareHouseID=3 WHERE ItemID='201'")
+            Execute(Con, "INSERT INTO Quantity (ItemID,BranchID,WareHouseID,BatchNo,QuantityAv,QuantityIn) VALUES ('201',1,2,'',40,40)")
+            Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
+            Frm.BtnNew.PerformClick()
+            AddProduct(Frm, 1)
+            Dim Materials = Frm.DGVINVOICER.Rows.Cast(Of DataGridViewRow).Where(Function(R) Not IsDBNull(R.Cells("ItemIDR").Value)).ToList
+            Assert.Equal({"201|2|2|40|10", "202|3|2|100|12"}, Materials.Select(Function(R) R.Cells("ItemIDR").Value & "|" & R.Cells("QuantityR").Value & "|" & R.Cells("WarehouseIDR").Value & "|" & R.Cells("QtyAv").Value & "|" & R.Cells("TotalDetailsR").Value))
+            Frm.BtnSave.PerformClick()
+            Assert.Equal(1, Count("SELECT COUNT(*) FROM AllInvoicesDetails WHERE ItemID='201'"))
+            Assert.Equal(22, CDbl(Scalar(Con, "SELECT NetDetails FROM AllInvoicesDetails WHERE ProductItem='0'")))
+        Finally
+            Finish()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderWithAComponentOutOfStockIsRefused()
+        Start()
+        Try
+            Execute(Con, "DELETE FROM Quantity WHERE ItemID='202'")
+            Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
+            Frm.BtnNew.PerformClick()
+            AddProduct(Frm, 1)
+            Frm.BtnSave.PerformClick()
+            Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("NotFoundItemWarehouse")))
+            Assert.Equal(0, Count("SELECT COUNT(*) FROM AllInvoices"))
+        Finally
+            Finish()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' New sorting order: 10 of 101 at 9, sorted into 201 and 202.
     ''' </summary>

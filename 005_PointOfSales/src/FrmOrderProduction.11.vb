@@ -192,7 +192,7 @@ Partial Public Class FrmOrderProduction
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the materials from the components (View_Complex) of every product line: each
+    ''' Rebuilds the materials from the components (JoinItems) of every product line: each
     ''' component is needed Qty times per product, valued at its unit cost.
     ''' </summary>
     Private Sub FillPriceMatrila()
@@ -209,17 +209,22 @@ Partial Public Class FrmOrderProduction
             Dim Eng As String = If(currentLanguage = "en-Us", "Eng", "")
             Using SQLCon As New SqlConnection(SqlConstring)
                 SQLCon.Open()
-                Dim Sqlcom As New SqlCommand("Select ItemID,ItemName" & Eng & " as ItemName,UnitID,MName" & Eng & " as MName,Qty,WareHouseID,BWBrWaName" & Eng & " as BWBrWaName,BatchNo from View_Complex where JoinItem=@JoinItem and BranchID=@BranchID", SQLCon)
+                ' Each component once, from its first stock row in warehouse order; one with no stock
+                ' row keeps no warehouse, so that ValtionItemFound refuses the order.
+                Dim Sqlcom As New SqlCommand("Select J.ItemID,I.ItemName" & Eng & " as ItemName,J.UnitID,U.MName" & Eng & " as MName,J.Qty,Q.WareHouseID,W.BWBrWaName" & Eng & " as BWBrWaName,Q.BatchNo from JoinItems J join Items I on I.ItemID=J.ItemID left join MainData U on U.MDCode=J.UnitID left join Quantity Q on Q.ItemID=J.ItemID and Q.BranchID=@BranchID left join BranchsAndWarehouse W on W.BWCode=Q.WareHouseID where J.JoinItem=@JoinItem Order By J.ItemID,J.UnitID,Q.WareHouseID,Q.BatchNo", SQLCon)
                 Sqlcom.Parameters.AddWithValue("@JoinItem", ItemsID)
                 Sqlcom.Parameters.AddWithValue("@BranchID", BranchID)
+                Dim Last As String = Nothing
                 Using sdr As SqlDataReader = Sqlcom.ExecuteReader()
                     While sdr.Read
+                        If sdr("ItemID").ToString & "|" & sdr("UnitID").ToString = Last Then Continue While
+                        Last = sdr("ItemID").ToString & "|" & sdr("UnitID").ToString
                         Dim RowP As DataRow = TbR.NewRow
                         RowP("ItemIDR") = sdr("ItemID").ToString
                         RowP("ItemName") = sdr("ItemName").ToString & If(sdr("BatchNo").ToString = "", "", " # " & sdr("BatchNo").ToString)
                         RowP("UnitIDR") = sdr("UnitID").ToString
                         RowP("Unit") = sdr("MName").ToString
-                        RowP("WarehouseIDR") = sdr("WareHouseID").ToString
+                        RowP("WarehouseIDR") = sdr("WareHouseID")
                         RowP("Warehouse") = sdr("BWBrWaName").ToString
                         RowP("BatchNoR") = sdr("BatchNo").ToString
                         RowP("QuantityR") = Math.Round(Qty * Val(sdr("Qty").ToString), 3)
