@@ -409,6 +409,9 @@ Public Class BasicDataTests
     Public Sub EmployeePhotoIsShownAndCleared()
         LogIn()
         Dim Photo As String = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString("N") & ".png")
+        Using Bmp As New Drawing.Bitmap(4, 4)
+            Bmp.Save(Photo, Drawing.Imaging.ImageFormat.Png)
+        End Using
         Execute(ConString, "INSERT INTO EmployeesDetails (EmployeeCode,EmployeeNameA,EmployeeNameE,BranchID,Active,AccIDDe,ImageLog) VALUES ('1',N'خالد','Khaled',1,0,'0','" & Photo & "')")
         Try
             Main.FrmEmployee.PerformClick()
@@ -416,15 +419,22 @@ Public Class BasicDataTests
             FindCode = "1"
             Answering(Sub() Frm.BtnFind.PerformClick())
             Assert.Equal(Photo, Frm.PCBLog.ImageLocation)
+            ' The box loads the photo in the background.
+            Dim Until As Date = Now.AddSeconds(5)
+            While Frm.PCBLog.Image Is Nothing AndAlso Now < Until
+                Application.DoEvents()
+            End While
+            Assert.NotNull(Frm.PCBLog.Image)
             Frm.BtnEdit.PerformClick()
             Frm.BtnCamra.PerformClick()
             Assert.Equal(Photo, Frm.TxtImageLog.Text)
             Frm.BtnClear.PerformClick()
-            Assert.Equal("", Frm.PCBLog.ImageLocation)
+            Assert.Null(Frm.PCBLog.Image)
             Answering(Sub() Frm.BtnSave.PerformClick())
             Assert.Equal("", CStr(Scalar(ConString, "SELECT ImageLog FROM EmployeesDetails")))
         Finally
             CloseAll()
+            IO.File.Delete(Photo)
         End Try
     End Sub
 

@@ -813,6 +813,7 @@ Partial Public Class FrmEmployee
     ''' <summary>The photo follows its path, so clearing or showing the form clears or shows it.</summary>
     Private Sub TxtImageLog_TextChanged(sender As Object, e As EventArgs) Handles TxtImageLog.TextChanged
         PCBLog.ImageLocation = TxtImageLog.Text
+        If TxtImageLog.Text = "" Then PCBLog.Image = Nothing
     End Sub
 
     ''' <summary>Copies the selected day's two periods and hours to every day.</summary>
