@@ -287,6 +287,27 @@ Public Class PointOfSaleTests
     End Sub
 
     ''' <summary>
+    ''' An unknown barcode plays the warning sound (POS1.wav, in the background) and clears the
+    ''' code; the window and its line stay.
+    ''' </summary>
+    <Fact>
+    Public Sub AnUnknownBarcodeLeavesTheInvoiceAsItWas()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen()
+        Try
+            PickByTouch(Pos)
+            Pos.CmbItemNo.Text = "9999999"
+            Raise(Pos.CmbItemNo, "OnLeave", EventArgs.Empty)
+            Threading.Thread.Sleep(500) : Pump()
+            Assert.Equal("", Pos.CmbItemNo.Text)
+            Assert.Contains(Pos, Main.MdiChildren)
+            Assert.Equal(1, Pos.DGVINVOICE.Rows.Count)
+            Assert.Equal(1.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Quantity").Value))
+        Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A cashier without right PerNo, and a supervisor "sup" (password 9999, 10% discount limit)
     ''' who holds every right.
     ''' </summary>
