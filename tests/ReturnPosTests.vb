@@ -251,10 +251,11 @@ Public Class ReturnPosTests
 
     ''' <summary>
     ''' The keypad sets the quantity of the next line; a scale label (item code in 3 digits, weight
-    ''' in 5 with 3 decimals) adds 1.5 of the item at its list price.
+    ''' in 5 with 3 decimals) adds 1.5 of the item at its list price, and Save writes that line
+    ''' (its unset cells as 0) under the return's header.
     ''' </summary>
     <Fact>
-    Public Sub KeypadAndScaleLabel()
+    Public Sub AddsByKeypadAndScaleLabelAndSavesTheLine()
         Dim ConString As String = Nothing
         Dim App As String = Cls.GetApplicationName
         For Each KV As String() In {({"PostFlag", "0"}), ({"PosCode", "3"}), ({"Price", "0"}), ({"Weight", "8"}), ({"CheckDigit", "0"})}
@@ -276,6 +277,10 @@ Public Class ReturnPosTests
             Assert.Equal(1, Grid.Rows.Count)
             Assert.Equal(1.5, Val(Grid.Rows(0).Cells("Quantity").Value))
             Assert.Equal(12.0, Val(Grid.Rows(0).Cells("Price").Value))
+            Ctl(Of Button)(Frm, "BtnSave").PerformClick()
+            Dim Saved As String = Ctl(Of TextBox)(Frm, "TxtID").Text
+            Assert.Equal(Saved, CStr(Scalar(ConString, "SELECT InvoiceCode FROM AllInvoices WHERE FrmValue=10 AND ReturnInvoiceID=1")))
+            Assert.Equal(1.5, CDbl(Scalar(ConString, "SELECT Quantity FROM AllInvoicesDetails WHERE ItemID='101' AND QuantityBouns=0 AND InvoiceCode=" & Saved)))
         Finally
             For Each K As String In {"PostFlag", "PosCode", "Price", "Weight", "CheckDigit"}
                 Cls.SetCommCurrentUserVar(App, K, "")

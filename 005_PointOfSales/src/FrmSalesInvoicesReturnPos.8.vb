@@ -53,15 +53,15 @@ Partial Public Class FrmSalesInvoicesReturnPos
             For Each row As DataGridViewRow In DGVINVOICE.Rows
                 If Not row.IsNewRow Then
                     Cmd.Parameters.Clear()
-                    AddValues(Cmd, "InvoiceCode", TxtID.Text, "ItemID", row.Cells("ItemID").Value.ToString, "UnitID", Val(row.Cells("UnitID").Value),
-                              "WarehouseID", Val(row.Cells("WarehouseID").Value), "Quantity", Val(row.Cells("Quantity").Value), "QuantityBouns", Val(row.Cells("QuantityBouns").Value),
-                              "QuantityFull", Val(row.Cells("QuantityFull").Value), "Price", Val(row.Cells("Price").Value), "TotalDetails", Val(row.Cells("TotalDetails").Value),
-                              "DiscountDetails", Val(row.Cells("DiscountDetails").Value), "NetDetails", Val(row.Cells("NetDetails").Value), "CostPrice", Val(row.Cells("CostPrice").Value),
-                              "OtherPrice", Val(row.Cells("OtherPrice").Value), "OfferItem", row.Cells("OfferItem").Value.ToString, "ProductItem", row.Cells("ProductItem").Value.ToString,
-                              "SerialNo", "", "NotesItem", row.Cells("NotesItem").Value.ToString, "TaxDetails", Val(row.Cells("TaxDetails").Value),
-                              "TaxPerItem", Val(row.Cells("TaxPerItem").Value), "ItemSpID", row.Cells("ItemSpID").Value.ToString, "UnitSpID", 0, "QuantitySpFull", 0,
-                              "EmployeeID", row.Cells("EmployeeID").Value.ToString, "ComisEmp", 0, "BatchNo", row.Cells("BatchNo").Value.ToString, "SpecialNo", Val(row.Cells("SNo").Value),
-                              "SpeciaQty", Val(row.Cells("QuantityS").Value), "SpeciaPrice", Val(row.Cells("PriceS").Value), "SpeciaState", row.Cells("St").Value.ToString)
+                    AddValues(Cmd, "InvoiceCode", TxtID.Text, "ItemID", row.Cells("ItemID").Value.ToString, "UnitID", Val(row.Cells("UnitID").Value.ToString),
+                              "WarehouseID", Val(row.Cells("WarehouseID").Value.ToString), "Quantity", Val(row.Cells("Quantity").Value.ToString), "QuantityBouns", Val(row.Cells("QuantityBouns").Value.ToString),
+                              "QuantityFull", Val(row.Cells("QuantityFull").Value.ToString), "Price", Val(row.Cells("Price").Value.ToString), "TotalDetails", Val(row.Cells("TotalDetails").Value.ToString),
+                              "DiscountDetails", Val(row.Cells("DiscountDetails").Value.ToString), "NetDetails", Val(row.Cells("NetDetails").Value.ToString), "CostPrice", Val(row.Cells("CostPrice").Value.ToString),
+                              "OtherPrice", Val(row.Cells("OtherPrice").Value.ToString), "OfferItem", row.Cells("OfferItem").Value.ToString, "ProductItem", row.Cells("ProductItem").Value.ToString,
+                              "SerialNo", "", "NotesItem", row.Cells("NotesItem").Value.ToString, "TaxDetails", Val(row.Cells("TaxDetails").Value.ToString),
+                              "TaxPerItem", Val(row.Cells("TaxPerItem").Value.ToString), "ItemSpID", row.Cells("ItemSpID").Value.ToString, "UnitSpID", 0, "QuantitySpFull", 0,
+                              "EmployeeID", row.Cells("EmployeeID").Value.ToString, "ComisEmp", 0, "BatchNo", row.Cells("BatchNo").Value.ToString, "SpecialNo", Val(row.Cells("SNo").Value.ToString),
+                              "SpeciaQty", Val(row.Cells("QuantityS").Value.ToString), "SpeciaPrice", Val(row.Cells("PriceS").Value.ToString), "SpeciaState", row.Cells("St").Value.ToString)
                     Cmd.ExecuteNonQuery()
                 End If
             Next
