@@ -3,8 +3,7 @@ Imports System.Data.SqlClient
 Namespace Inventory_Account
 ''' <summary>
 ''' The icons screen: the touch-screen launcher of the point of sale inside the main window, with a
-''' keypad for the table number. Each button opens its window in the main window; the buttons that
-''' open the point-of-sale and printer windows stand in their own pieces (FrmMainIcons.*.vb).
+''' keypad for the table number. Each button opens its window in the main window.
 ''' </summary>
 Partial Public Class FrmMainIcons
     Dim clsmain As New Classes.ClsClasses
@@ -149,10 +148,35 @@ Partial Public Class FrmMainIcons
         End Try
     End Sub
 
+    Private Sub FrmSalesInvoicePos_Click(sender As Object, e As EventArgs) Handles FrmSalesInvoicePos.Click
+        Try
+            Dim c As New PointOfSales.FrmSalesInvoicesPos
+            c.MdiParent = Me.MdiParent
+            c.Width = clsmain.GetSize()
+            c.SitNo = TxtTableNo.Text
+            c.PerNo = GetLastOrderInvoice()
+            c.Show()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub FrmReturnSalesInvoicePos_Click(sender As Object, e As EventArgs) Handles FrmReturnSalesInvoicePos.Click
+        Dim c As New PointOfSales.FrmSalesInvoicesReturnPos
+        c.MdiParent = Me.MdiParent
+        c.Width = clsmain.GetSize()
+        c.Show()
+    End Sub
+
     Private Sub BtnOptions_Click(sender As Object, e As EventArgs) Handles BtnOptions.Click
         Dim c As New SettingSystem.FrmOptionsSystem
         c.MdiParent = Me.MdiParent
         c.Show()
+    End Sub
+
+    Private Sub BtnPrinterCashier_Click(sender As Object, e As EventArgs) Handles BtnPrinterCashier.Click
+        Dim f As SettingSystem.FrmSettingPrinter = New SettingSystem.FrmSettingPrinter
+        f.MdiParent = Me.MdiParent
+        f.Show()
     End Sub
 
     Private Sub BtnDriver_Click(sender As Object, e As EventArgs) Handles BtnDriver.Click
@@ -178,6 +202,12 @@ Partial Public Class FrmMainIcons
 
     Private Sub BtnReportReturnOrder_Click(sender As Object, e As EventArgs) Handles BtnReportReturnOrder.Click
         Dim c As New PointOfSales.FrmReportReturnLocalOrder
+        c.MdiParent = Me.MdiParent
+        c.Show()
+    End Sub
+
+    Private Sub BtnReportSalesStat_Click(sender As Object, e As EventArgs) Handles BtnReportSalesStat.Click
+        Dim c As New PointOfSales.FrmReportStatisticsPOS
         c.MdiParent = Me.MdiParent
         c.Show()
     End Sub
