@@ -83,8 +83,7 @@ Public Class StockTests
 
     ''' <summary>
     ''' Sold 3 of A1: 97 in the Quantity row and on the item's button, which the year-end rebuild
-    ''' leaves as it is (while it mends a row that drifted); the return of the invoice gives them
-    ''' back.
+    ''' leaves as it is (while it mends a row that drifted); returning 1 of them gives 98.
     ''' </summary>
     <Fact>
     Public Sub APosSaleLowersTheStockAndItsReturnRaisesIt()
@@ -108,8 +107,19 @@ Public Class StockTests
 
             Dim Ret As FrmSalesInvoicesReturnPos = OpenIcon(Of FrmSalesInvoicesReturnPos)(Function(I) I.FrmReturnSalesInvoicePos)
             CType(Ret.Controls.Find("BtnBrowseOrder", True)(0), Button).PerformClick() : Pump()
+            ' One of the three back: the sold line deleted, then 1 of A1 touched in its unit.
+            Dim Grid As DataGridView = Ret.Controls.Find("DGVINVOICE", True)(0)
+            Grid.CurrentCell = Grid.Rows(0).Cells(Grid.Columns.Cast(Of DataGridViewColumn).First(Function(C) C.Visible).Index)
+            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns("Delete").Index, 0)})
+            CType(Ret.Controls.Find("C1", True)(0), Button).PerformClick()
+            CType(Ret.Controls.Find("10", True)(0), Button).PerformClick() : Pump()
+            CType(Ret.Controls.Find("A1", True)(0), Button).PerformClick() : Pump()
+            Dim Units As DataGridView = Ret.Controls.Find("DataGridView2", True)(0)
+            Units.CurrentCell = Units.Rows(0).Cells("UnitNameU")
+            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Units, {New DataGridViewCellEventArgs(Units.Columns("UnitNameU").Index, 0)})
+            Pump()
             CType(Ret.Controls.Find("BtnSave", True)(0), Button).PerformClick() : Pump()
-            Assert.Equal(100.0, Stock("A1"))
+            Assert.Equal(98.0, Stock("A1"))
         Finally
             Answer.Stop() : CloseAll()
         End Try
