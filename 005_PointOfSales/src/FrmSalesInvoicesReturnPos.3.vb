@@ -212,15 +212,8 @@ Partial Public Class FrmSalesInvoicesReturnPos
         Next
     End Sub
 
-    ''' <summary>
-    ''' Mono's combo cells show the value they hold: the unit's (and warehouse's) name is looked up
-    ''' in its column's list.
-    ''' </summary>
     Private Sub DGVINVOICE_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles DGVINVOICE.CellFormatting
-        Dim Col As DataGridViewComboBoxColumn = TryCast(DGVINVOICE.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
-        If Col Is Nothing OrElse Not TypeOf Col.DataSource Is DataTable OrElse e.Value Is Nothing Then Exit Sub
-        Dim Found() As DataRow = CType(Col.DataSource, DataTable).Select(Col.ValueMember & "=" & Val(e.Value.ToString))
-        If Found.Length > 0 Then e.Value = Found(0)(Col.DisplayMember).ToString
+        ShowComboName(DGVINVOICE, e)
     End Sub
 
     ''' <summary>
