@@ -38,12 +38,6 @@ Public Class MainWindowTests
         Return NewCompanyFile()
     End Function
 
-    Private Shared Sub Pump()
-        For i As Integer = 1 To 10
-            Application.DoEvents()
-        Next
-    End Sub
-
     <Fact>
     Public Sub APermissionDisablesItsItemAndTheBranchSwitchBringsItsOwn()
         Dim ConString As String = NewFile()

@@ -113,12 +113,6 @@ Public Class PointOfSaleTests
         Return Main.MdiChildren.OfType(Of FrmSalesInvoicesPos).Single
     End Function
 
-    Private Shared Sub Pump()
-        For i As Integer = 1 To 10
-            Application.DoEvents()
-        Next
-    End Sub
-
     ''' <summary>Touches the first group, then its first item: the line the item gives.</summary>
     Private Function PickByTouch(ByVal Pos As FrmSalesInvoicesPos) As DataGridViewRow
         CType(Pos.PanelGroup.Controls(0), Button).PerformClick() : Pump()

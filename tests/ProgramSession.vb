@@ -97,6 +97,21 @@ Public MustInherit Class ProgramSession
         Return Application.OpenForms.OfType(Of MainMDI).FirstOrDefault
     End Function
 
+    Protected Shared Sub Pump()
+        For i As Integer = 1 To 10
+            Application.DoEvents()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Clicks a cell of a grid, as a touch on it does.
+    ''' </summary>
+    Protected Shared Sub ClickCell(ByVal Grid As DataGridView, ByVal RowIndex As Integer, ByVal Column As String)
+        Dim ColIndex As Integer = Grid.Columns(Column).Index
+        Grid.CurrentCell = Grid.Rows(RowIndex).Cells(Grid.Columns.Cast(Of DataGridViewColumn).First(Function(C) C.Visible).Index)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(ColIndex, RowIndex)})
+    End Sub
+
     Protected Shared Sub CloseAll()
         FClos = "1"
         For Each Frm As Form In Application.OpenForms.Cast(Of Form).ToList

@@ -325,15 +325,6 @@ Public Class ReturnPosTests
     End Sub
 
     ''' <summary>
-    ''' Clicks a cell of a grid, as a touch on it does.
-    ''' </summary>
-    Private Shared Sub ClickCell(ByVal Grid As DataGridView, ByVal RowIndex As Integer, ByVal Column As String)
-        Dim ColIndex As Integer = Grid.Columns(Column).Index
-        Grid.CurrentCell = Grid.Rows(RowIndex).Cells(Grid.Columns.Cast(Of DataGridViewColumn).First(Function(C) C.Visible).Index)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(ColIndex, RowIndex)})
-    End Sub
-
-    ''' <summary>
     ''' Touches the item's group, then the item, then the unit in the list of its units.
     ''' </summary>
     Private Shared Sub AddItem(ByVal Frm As Form, ByVal ItemID As String, ByVal UnitID As String)

@@ -68,12 +68,6 @@ Public Class StockTests
         Return CDbl(Scalar(Con, "SELECT QuantityAv FROM Quantity WHERE ItemID='" & ItemID & "'"))
     End Function
 
-    Private Shared Sub Pump()
-        For i As Integer = 1 To 10
-            Application.DoEvents()
-        Next
-    End Sub
-
     Private Function OpenIcon(Of T As Form)(ByVal Icon As Func(Of FrmMainIcons, Button)) As T
         Main.FrmIconsForm.PerformClick()
         Icon(Main.MdiChildren.OfType(Of FrmMainIcons).Last).PerformClick()
@@ -109,14 +103,12 @@ Public Class StockTests
             CType(Ret.Controls.Find("BtnBrowseOrder", True)(0), Button).PerformClick() : Pump()
             ' One of the three back: the sold line deleted, then 1 of A1 touched in its unit.
             Dim Grid As DataGridView = Ret.Controls.Find("DGVINVOICE", True)(0)
-            Grid.CurrentCell = Grid.Rows(0).Cells(Grid.Columns.Cast(Of DataGridViewColumn).First(Function(C) C.Visible).Index)
-            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns("Delete").Index, 0)})
+            ClickCell(Grid, 0, "Delete")
             CType(Ret.Controls.Find("C1", True)(0), Button).PerformClick()
             CType(Ret.Controls.Find("10", True)(0), Button).PerformClick() : Pump()
             CType(Ret.Controls.Find("A1", True)(0), Button).PerformClick() : Pump()
             Dim Units As DataGridView = Ret.Controls.Find("DataGridView2", True)(0)
-            Units.CurrentCell = Units.Rows(0).Cells("UnitNameU")
-            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Units, {New DataGridViewCellEventArgs(Units.Columns("UnitNameU").Index, 0)})
+            ClickCell(Units, 0, "UnitNameU")
             Pump()
             CType(Ret.Controls.Find("BtnSave", True)(0), Button).PerformClick() : Pump()
             Assert.Equal(98.0, Stock("A1"))
