@@ -12,10 +12,8 @@ SERVER=$!
 trap 'kill $SERVER 2>/dev/null' EXIT
 APP="$PWD/001_InventoryAccount/src/bin/Debug/net48/App.exe"
 # The main window starts the calculator as Shell("Calc.exe"), which Mono looks for on PATH: the
-# stand-in (stubs/Calc) stands there.
-CALC="$PWD/stubs/Calc/bin/Debug/net48"
-chmod +x "$CALC/Calc.exe"
-export PATH="$CALC:$PATH"
+# stand-in (stubs/Calc), which hands on to xcalc, stands there.
+export PATH="$PWD/stubs/Calc:$PATH"
 MONO_IOMAP=all mono "$APP"
 # The program starts itself again (the language switch, the connection dialog's Retry) as a new
 # mono process and the first one ends, so the stand-in stays up while any of them runs.

@@ -13,8 +13,7 @@ trap 'kill $SERVER 2>/dev/null; rm -rf "$DATA"' EXIT
 for i in $(seq 50); do grep -q listening "$DATA/server.log" 2>/dev/null && break; sleep 0.2; done
 export SQLSERVER_PORT=$PORT
 # The calculator stand-in, on PATH as run-app.sh puts it.
-chmod +x stubs/Calc/bin/Debug/net48/Calc.exe
-export PATH="$PWD/stubs/Calc/bin/Debug/net48:$PATH"
+export PATH="$PWD/stubs/Calc:$PATH"
 RUNNER="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 # The program's registry and settings go to a fresh home, so a test run starts as a new install.
 mkdir -p "$DATA/home"

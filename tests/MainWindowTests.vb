@@ -122,12 +122,18 @@ Public Class MainWindowTests
     Public Sub TheCalculatorItemStartsTheCalculatorAndTheProgramGoesOn()
         NewFile()
         Dim Main As MainMDI = LogInAs(FrmProgressBackup.SeedPassword)
-        Dim Calculators = Function() Process.GetProcesses.Where(Function(P) IO.File.Exists("/proc/" & P.Id & "/cmdline") AndAlso IO.File.ReadAllText("/proc/" & P.Id & "/cmdline").Contains("Calc.exe")).ToList
+        ' The program's own child processes, by /proc's parent id (the stat line's fourth field).
+        Dim Children = Function() Process.GetProcesses.Where(Function(P) IO.File.Exists("/proc/" & P.Id & "/stat") AndAlso IO.File.ReadAllText("/proc/" & P.Id & "/stat").Split(")"c).Last.Split(" "c)(2) = CStr(Process.GetCurrentProcess.Id)).ToList
         Try
             Main.TColuc.PerformClick()
-            Dim Started As List(Of Process) = Calculators()
-            Assert.Single(Started)
-            Started(0).Kill()
+            Dim Started As Process = Assert.Single(Children())
+            ' Calc.exe hands on to xcalc under the same process id.
+            For i As Integer = 1 To 50
+                If IO.File.ReadAllText("/proc/" & Started.Id & "/cmdline").StartsWith("xcalc") Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.StartsWith("xcalc", IO.File.ReadAllText("/proc/" & Started.Id & "/cmdline"))
+            Started.Kill()
             Assert.False(Main.IsDisposed)
         Finally
             CloseAll()
