@@ -473,6 +473,22 @@ Public Class PointOfSaleTests
     End Sub
 
     <Fact>
+    Public Sub AddsABoxByItsUnitBarcode()
+        Dim Pos As FrmSalesInvoicesPos = OpenScreen("INSERT INTO MainData (MDCode,MName,MNameEng,MFrmValue,MBranchID,MNotes) VALUES (21,N'علبة','Box',1,1,'')",
+                                                    "INSERT INTO UnitsItems (ItemID,UnitID,BranchID,Qty,UnitBarcode,UnitSalesPrice,UnitPriceAverage,UnitPriceCost) VALUES ('A1',21,1,6,'6282',55,36,36)")
+        Try
+            Pos.CmbItemNo.Text = "6282"
+            Raise(Pos.CmbItemNo, "OnLeave", EventArgs.Empty)
+            Pos.BtnAddItems.PerformClick() : Pump()
+            Assert.Equal("21", Pos.DGVINVOICE.Rows(0).Cells("UnitID").Value.ToString)
+            Assert.Equal(55.0, Val(Pos.DGVINVOICE.Rows(0).Cells("Price").Value))
+            Assert.Equal("63.25", Pos.TxtNet.Text)
+        Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RefusesADiscountAboveTheLimitAtSave()
         Dim Pos As FrmSalesInvoicesPos = OpenScreen("UPDATE SettingSystem SET DisPercent=5")
         Try

@@ -325,6 +325,37 @@ Public Class ReturnPosTests
     End Sub
 
     ''' <summary>
+    ''' Invoice 3 sold a piece at 10 and a carton at 110: a carton scanned back by its barcode is
+    ''' a carton line at the carton's 110, not twelve pieces' 120.
+    ''' </summary>
+    <Fact>
+    Public Sub ReturnsAUnitScannedAtThePriceItWasSold()
+        Dim ConString As String = Nothing
+        Dim Details As String = "INSERT INTO AllInvoicesDetails (InvoiceCode,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityBouns,QuantityFull,Price,TotalDetails,DiscountDetails,TaxDetails,TaxPerItem,NetDetails,CostPrice,OtherPrice,OfferItem,ProductItem,NotesItem,ItemSpID,EmployeeID,SpecialNo,SpeciaQty,SpeciaPrice,SpeciaState) VALUES (3,'101',"
+        Dim Main As MainMDI = Start(ConString, "UPDATE SettingSystem SET BarcodeInvoice='True'",
+            "INSERT INTO AllInvoices (InvoiceCode,InvoiceID,FrmValue,BranchID,FinancialID,UserID,DateGr,TimeIN,TotalInv,DiscountInv,NetInv,TaxAmount,ReturnInvoiceID,OrderPosNo,TypeOrderPos) VALUES (3,3,9,1,1,1,'" & Format(Now, "yyyy/MM/dd") & "','12:00:00',120,0,138,18,0,9,1)",
+            Details & "10,2,'',1,0,1,10,10,0,1.5,15,11.5,6,0,'0','0','','','',0,0,0,'')",
+            Details & "11,2,'',1,0,12,110,110,0,16.5,15,126.5,72,0,'0','0','','','',0,0,0,'')")
+        Try
+            Dim Frm As FrmSalesInvoicesReturnPos = OpenReturn(Main)
+            ChooseInvoice(Frm, "3")
+            Dim Grid As DataGridView = Ctl(Of DataGridView)(Frm, "DGVINVOICE")
+            ClickCell(Grid, 0, "Delete")
+            ClickCell(Grid, 0, "Delete")
+            Dim Code As ComboBox = Ctl(Of ComboBox)(Frm, "CmbItemNo")
+            Code.Text = "62811"
+            GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Code, {EventArgs.Empty})
+            Application.DoEvents()
+            Assert.Equal(1, Grid.Rows.Count)
+            Assert.Equal("11", Grid.Rows(0).Cells("UnitID").Value.ToString)
+            Assert.Equal(110.0, Val(Grid.Rows(0).Cells("Price").Value))
+        Finally
+            Answer.Stop()
+            CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Touches the item's group, then the item, then the unit in the list of its units.
     ''' </summary>
     Private Shared Sub AddItem(ByVal Frm As Form, ByVal ItemID As String, ByVal UnitID As String)

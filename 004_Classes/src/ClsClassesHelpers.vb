@@ -410,13 +410,13 @@ Partial Public Class ClsClasses
         Return Val(GetScalar(Sql, ItemID, WareID, BraID, InvoiceID, FinID, FrmValue, BatchNo))
     End Function
     ''' <summary>
-    ''' What the item's paid line on an invoice gives its return: Kind "PR" the price of one UnitID
-    ''' (the sold price of a base unit times the unit's size), "DR" the line's discount in percent,
-    ''' "V" its tax percent.
+    ''' What the item's paid line on an invoice gives its return, the line of the same UnitID first:
+    ''' Kind "PR" the price of one UnitID (the sold price of a base unit times the unit's size),
+    ''' "DR" the line's discount in percent, "V" its tax percent.
     ''' </summary>
     Public Function GetPriceReturn(ByVal ItemID As String, ByVal UnitID As Object, ByVal WareID As Object, ByVal BraID As Object, ByVal InvoiceID As String, ByVal FinID As Object, ByVal FrmValue As Object, ByVal Kind As String)
         Dim FIELD As String = If(Kind = "PR", "Price/QuantityFull", If(Kind = "DR", "DiscountDetails*100/TotalDetails", "TaxPerItem"))
-        Dim Value As Double = Val(GetScalar("SELECT " & FIELD & " FROM ViewAllInvoice_InvoiceDetails" & WhereText("ItemID", "WarehouseID", "BranchID", "InvoiceID", "FinancialID", "FrmValue") & " and OfferItem='0'", ItemID, WareID, BraID, InvoiceID, FinID, FrmValue))
+        Dim Value As Double = Val(GetScalar("SELECT " & FIELD & " FROM ViewAllInvoice_InvoiceDetails" & WhereText("ItemID", "WarehouseID", "BranchID", "InvoiceID", "FinancialID", "FrmValue") & " and OfferItem='0' ORDER BY CASE WHEN UnitID=@V6 THEN 0 ELSE 1 END", ItemID, WareID, BraID, InvoiceID, FinID, FrmValue, UnitID))
         If Kind = "PR" Then Value *= Val(GetEnter8("UnitsItems", "Qty", "ItemID", ItemID, "UnitID", UnitID, "BranchID", BraID))
         Return Value
     End Function

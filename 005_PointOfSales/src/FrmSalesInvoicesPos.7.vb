@@ -296,6 +296,8 @@ Partial Public Class FrmSalesInvoicesPos
                     Clsmain.FILLCOMBOBOXUNIT8("ViewUnits", "MNameEng", "UnitID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, "Qty", CmbUnitName)
                     Clsmain.FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
                 End If
+                ' The scanned unit, once the item's units are filled.
+                CmbUnitName.SelectedValue = CInt(sqlread("UnitID"))
 
                 ' AmountVan is the tax rate in percent that later feeds the tax calculation in
                 ' TxtQty_TextChanged.

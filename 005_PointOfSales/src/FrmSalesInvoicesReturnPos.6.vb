@@ -155,6 +155,8 @@ Partial Public Class FrmSalesInvoicesReturnPos
                     FILLCOMBOBOX8("ViewWarehouseItems", "BWBrWaNameEng", "WareHouseID", "ItemID", CmbItemNo.Text, "BranchID", BranchID, CmbWarehoseName)
 
                 End If
+                ' The scanned unit, once the item's units are filled.
+                CmbUnitName.SelectedValue = CInt(MyReader("UnitID"))
                 ' AmountVan is the item's tax percent. It feeds the line tax in
                 ' TxtQty_TextChanged.
                 TxtTaxPerItem.Text = Val(MyReader("AmountVan").ToString)
