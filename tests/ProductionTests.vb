@@ -73,9 +73,9 @@ Public Class ProductionTests
         Return True
     End Function
 
-    Private Shared Sub AddProduct(ByVal Frm As FrmOrderProduction, ByVal Qty As Integer)
+    Private Shared Sub AddProduct(ByVal Frm As FrmOrderProduction, ByVal Qty As Integer, Optional ByVal Product As String = "101")
         Frm.TabControl1.SelectedIndex = 0
-        Frm.CmbItemNo.Text = "101"
+        Frm.CmbItemNo.Text = Product
         Raise(Frm.CmbItemNo, "OnLeave")
         Frm.TxtQty.Text = Qty.ToString
         Frm.BtnAddItem.PerformClick()
@@ -124,6 +124,37 @@ Public Class ProductionTests
             Assert.Equal(1, Count("SELECT COUNT(*) FROM AllTransfer WHERE FrmValue=92 AND OperationType=0"))
             Assert.Equal("1", Frm.TxtInvoiceNo.Text)
             Assert.False(Frm.BtnSave.Enabled)
+        Finally
+            Finish()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 101 ×4 and 103 ×1, 103's line removed, 102 ×3 added: the removed line stays out of the grid,
+    ''' the materials and the saved order (102 made of 1 of 201, 103 of 1 of 202).
+    ''' </summary>
+    <Fact>
+    Public Sub ARemovedProductLineStaysOutOfTheWorkOrder()
+        Start()
+        Try
+            For Each Product As String() In {New String() {"102", "201"}, New String() {"103", "202"}}
+                Execute(Con, "INSERT INTO Items (ItemID,ItemName,ItemNameEng,TypeItems,StatsItems) VALUES ('" & Product(0) & "','" & Product(0) & "','" & Product(0) & "',4,0)")
+                Execute(Con, "INSERT INTO UnitsItems (ItemID,UnitID,BranchID,Qty,UnitBarcode,UnitSalesPrice,UnitPriceAverage,UnitPriceCost,UnitPriceCostOpen) VALUES ('" & Product(0) & "',10,1,1,'B" & Product(0) & "',0,0,0,0)")
+                Execute(Con, "INSERT INTO JoinItems (JoinItem,ItemID,UnitID,Qty) VALUES ('" & Product(0) & "','" & Product(1) & "',10,1)")
+                Execute(Con, "INSERT INTO Quantity (ItemID,BranchID,WareHouseID,BatchNo,QuantityAv,QuantityIn) VALUES ('" & Product(0) & "',1,2,'',0,0)")
+            Next
+            Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
+            Frm.BtnNew.PerformClick()
+            AddProduct(Frm, 4)
+            AddProduct(Frm, 1, "103")
+            ClickCell(Frm.DGVINVOICE, 1, "Delete")
+            AddProduct(Frm, 3, "102")
+            Assert.Equal({"101|4", "102|3"}, Frm.DGVINVOICE.Rows.Cast(Of DataGridViewRow).Where(Function(R) Not R.IsNewRow).Select(Function(R) R.Cells("ItemID").Value & "|" & R.Cells("Quantity").Value))
+            Dim Materials = Frm.DGVINVOICER.Rows.Cast(Of DataGridViewRow).Where(Function(R) Not IsDBNull(R.Cells("ItemIDR").Value))
+            Assert.Equal({"101|201|8", "101|202|12", "102|201|3"}, Materials.Select(Function(R) R.Cells("ProductItemR").Value & "|" & R.Cells("ItemIDR").Value & "|" & R.Cells("QuantityR").Value))
+            Frm.BtnSave.PerformClick()
+            Assert.Equal(0, Count("SELECT COUNT(*) FROM AllInvoicesDetails WHERE ItemID='103' OR ProductItem='103'"))
+            Assert.Equal(3, Count("SELECT Quantity FROM AllInvoicesDetails WHERE ItemID='102'"))
         Finally
             Finish()
         End Try

@@ -164,4 +164,28 @@ Public Class StockTests
         Next
         Assert.Equal(26.0, CDbl(Scalar(ConString, "SELECT QuantityAv FROM Quantity")))
     End Sub
+
+    ''' <summary>
+    ''' A1 and B1 touched, A1's line deleted, A2 touched (at 30): the invoice holds B1 and A2 alone,
+    ''' and A1's stock stays whole.
+    ''' </summary>
+    <Fact>
+    Public Sub ADeletedPosLineStaysOutOfTheInvoice()
+        Start(Item("A1", 0).Concat(Item("B1", 0)).Concat(Item("A2", 0)).Concat({"UPDATE UnitsItems SET UnitSalesPrice=30 WHERE ItemID='A2'"}).ToArray)
+        Try
+            Dim Pos As FrmSalesInvoicesPos = OpenIcon(Of FrmSalesInvoicesPos)(Function(I) I.FrmSalesInvoicePos)
+            Pos.PanelGroup.Controls.OfType(Of Button).Single.PerformClick() : Pump()
+            CType(Pos.PanelItem.Controls("A1"), Button).PerformClick() : Pump()
+            CType(Pos.PanelItem.Controls("B1"), Button).PerformClick() : Pump()
+            ClickCell(Pos.DGVINVOICE, 0, "Delete")
+            CType(Pos.PanelItem.Controls("A2"), Button).PerformClick() : Pump()
+            Assert.Equal({"B1", "A2"}, Pos.DGVINVOICE.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells("ItemID").Value.ToString))
+            Assert.Equal("46.00", Pos.TxtNet.Text)
+            Pos.BtnSave.PerformClick() : Pump()
+            Assert.Equal(2, CInt(Scalar(Con, "SELECT COUNT(*) FROM AllInvoicesDetails")))
+            Assert.Equal({100.0, 99.0, 99.0}, {Stock("A1"), Stock("B1"), Stock("A2")})
+        Finally
+            Answer.Stop() : CloseAll()
+        End Try
+    End Sub
 End Class

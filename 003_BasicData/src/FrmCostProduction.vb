@@ -678,13 +678,13 @@ Public Class FrmCostProduction
             ' Grid buttons act only in add or edit mode.
             If BtnSave.Enabled Then
                 If e.ColumnIndex = (DataGridView2.Columns("AddAcc1").Index.ToString) Then
-                    ' In add mode the row exists only in the grid, so removing it from the grid is
-                    ' enough.
+                    ' In add mode the row is not stored yet, so removing it from the grid and its
+                    ' table is enough.
                     If Not X Then
                         Dim a As Integer
                         a = e.RowIndex
                         id = a.ToString
-                        DataGridView2.Rows.RemoveAt(id)
+                        Clsmain.DeleteGridRow(DataGridView2, id)
                     Else
                         ' In edit mode the stored row is deleted from the database at once; Undo
                         ' does not bring it back.

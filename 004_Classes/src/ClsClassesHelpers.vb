@@ -205,6 +205,15 @@ Partial Public Class ClsClasses
         Next
     End Sub
     ''' <summary>
+    ''' Removes a line of a grid as a bound grid's own removal does: the row it shows is deleted
+    ''' from its table, so that the next binding leaves it out (Mono's Rows.RemoveAt takes it from
+    ''' the grid only). A line of a grid that is not bound, or the new row, goes through RemoveAt.
+    ''' </summary>
+    Public Sub DeleteGridRow(ByVal Grid As DataGridView, ByVal Index As Integer)
+        Dim Bound As DataRowView = TryCast(Grid.Rows(Index).DataBoundItem, DataRowView)
+        If Bound Is Nothing OrElse Grid.Rows(Index).IsNewRow Then Grid.Rows.RemoveAt(Index) Else Bound.Delete()
+    End Sub
+    ''' <summary>
     ''' The batches of an item in a warehouse of the branch.
     ''' </summary>
     Public Sub GetBatchNo(ByVal ItemID As String, ByVal BraID As String, ByVal WareID As Object, ByVal COMBO As Object)

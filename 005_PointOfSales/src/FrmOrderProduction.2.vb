@@ -175,7 +175,7 @@ Partial Public Class FrmOrderProduction
                 If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
                     A = MessageBox.Show(GetMsg("DeleteN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
                     If A = vbYes Then
-                        DGVINVOICE.Rows.RemoveAt(DeleteROW)
+                        Clsmain.DeleteGridRow(DGVINVOICE, DeleteROW)
                         Call FillData()
                         DeleteROW = ""
                         Call ClearText()

@@ -451,12 +451,12 @@ Partial Class FrmOrderProduction
 
     Private Sub DGVINVOICEE_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGVINVOICEE.CellClick
         Try
-            ' A click in the DelE column removes the row from the grid only. The table changes
-            ' when SaveRecordExpress runs. A header click (RowIndex -1) or a click on the new row
+            ' A click in the DelE column removes the line from the grid and its bound table only.
+            ' ExpensesProduction changes when SaveRecordExpress runs. A header click (RowIndex -1) or a click on the new row
             ' throws, and the catch leaves the grid unchanged.
             If e.ColumnIndex = DGVINVOICEE.Columns("DelE").Index Then
                 DeleteROW = e.RowIndex.ToString()
-                DGVINVOICEE.Rows.RemoveAt(CInt(DeleteROW))
+                Clsmain.DeleteGridRow(DGVINVOICEE, CInt(DeleteROW))
                 DeleteROW = ""
             End If
         Catch ex As Exception

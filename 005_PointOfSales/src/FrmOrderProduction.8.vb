@@ -22,7 +22,7 @@ Partial Public Class FrmOrderProduction
                             ' DeleteROW holds the row index as text and is converted to an integer
                             ' here. FillData runs after the removal, so it sees the grid without
                             ' this row.
-                            DGVINVOICER.Rows.RemoveAt(DeleteROW)
+                            Clsmain.DeleteGridRow(DGVINVOICER, DeleteROW)
                             FillData()
                             DeleteROW = ""
                             ClearText()

@@ -165,7 +165,7 @@ Partial Public Class FrmOrderProductionSort
                     If Result = 6 Then
                         ' The row is removed first, so the data, prices and totals rebuilt after
                         ' it leave it out.
-                        DGVINVOICE.Rows.RemoveAt(DeleteROW)
+                        Clsmain.DeleteGridRow(DGVINVOICE, DeleteROW)
                         FillData()
                         DeleteROW = ""
                         ClearText()

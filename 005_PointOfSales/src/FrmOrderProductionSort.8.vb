@@ -213,7 +213,7 @@ Partial Public Class FrmOrderProductionSort
             ' Both throw and are swallowed by the Catch.
             If e.ColumnIndex = DGVINVOICEE.Columns.Item("DelE").Index Then
                 DeleteROW = e.RowIndex.ToString
-                DGVINVOICEE.Rows.RemoveAt(DeleteROW)
+                Clsmain.DeleteGridRow(DGVINVOICEE, DeleteROW)
                 DeleteROW = ""
             End If
         Catch ex As Exception

@@ -325,9 +325,9 @@ Partial Public Class FrmProductionExpenses
 
 
                 DeleteROW = e.RowIndex.ToString
-                ' A header click (RowIndex -1) or a click on the uncommitted new row makes
-                ' RemoveAt throw. The empty Catch ignores it.
-                DGVINVOICEE.Rows.RemoveAt(DeleteROW)
+                ' A header click (RowIndex -1) or a click on the uncommitted new row makes the
+                ' removal throw. The empty Catch ignores it.
+                Clsmain.DeleteGridRow(DGVINVOICEE, DeleteROW)
                 DeleteROW = ""
 
             End If

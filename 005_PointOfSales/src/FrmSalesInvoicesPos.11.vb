@@ -117,7 +117,7 @@ Partial Public Class FrmSalesInvoicesPos
     ''' </summary>
     Private Sub DeleteMulteRows(ByVal ID As String, ByVal ItSp As String)
         For I As Integer = DGVINVOICE.Rows.Count - 1 To 0 Step -1
-            If DGVINVOICE.Rows(I).Cells("OfferItem").Value.ToString = ID AndAlso DGVINVOICE.Rows(I).Cells("ItemSpID").Value.ToString = ItSp Then DGVINVOICE.Rows.RemoveAt(I)
+            If DGVINVOICE.Rows(I).Cells("OfferItem").Value.ToString = ID AndAlso DGVINVOICE.Rows(I).Cells("ItemSpID").Value.ToString = ItSp Then Clsmain.DeleteGridRow(DGVINVOICE, I)
         Next
     End Sub
 

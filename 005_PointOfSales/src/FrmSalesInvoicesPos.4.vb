@@ -59,9 +59,9 @@ Partial Public Class FrmSalesInvoicesPos
                 End If
                 If e.ColumnIndex = Me.DGVINVOICE.Columns("Delete").Index Then
                     Dim ID As String
-                    ' The ItemID is read before RemoveAt, while the row still exists.
+                    ' The ItemID is read before the line is deleted, while the row still exists.
                     ID = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
-                    DGVINVOICE.Rows.RemoveAt(DeleteROW)
+                    Clsmain.DeleteGridRow(DGVINVOICE, DeleteROW)
 
                     ' Related rows and offer prices are updated before SUMTotal so that the totals
                     ' include them.
