@@ -260,7 +260,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
                     ' afterwards.
                     ItemID = DGVINVOICE.CurrentRow.Cells("ItemID").Value.ToString
                     ExtID = ""
-                    CType(DGVINVOICE.Rows(DeleteROW).DataBoundItem, DataRowView).Delete()
+                    Clsmain.DeleteGridRow(DGVINVOICE, DeleteROW)
                     DeleteMulteRows(ItemID, ExtID)
                     SUMTotal()
                     FillData()

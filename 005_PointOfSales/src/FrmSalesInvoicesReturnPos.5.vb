@@ -128,7 +128,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
                         ' A QtyItem of 0 means the returned quantity no longer earns a reward, so
                         ' the free row is dropped. RowsAdded does not fire on removal, so the S
                         ' numbers keep a gap until the next row is added.
-                        CType(DGVINVOICE.Rows(i).DataBoundItem, DataRowView).Delete()
+                        Clsmain.DeleteGridRow(DGVINVOICE, i)
                     End If
                     ClearText()
                 End If

@@ -104,7 +104,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
     ''' </summary>
     Sub DeleteMulteRows(ByVal ItemID As String, ByVal ExtID As String)
         For i As Integer = DGVINVOICE.Rows.Count - 1 To 0 Step -1
-            If Not DGVINVOICE.Rows(i).IsNewRow AndAlso DGVINVOICE.Rows(i).Cells("OfferItem").Value.ToString = ItemID Then CType(DGVINVOICE.Rows(i).DataBoundItem, DataRowView).Delete()
+            If Not DGVINVOICE.Rows(i).IsNewRow AndAlso DGVINVOICE.Rows(i).Cells("OfferItem").Value.ToString = ItemID Then Clsmain.DeleteGridRow(DGVINVOICE, i)
         Next
     End Sub
 
