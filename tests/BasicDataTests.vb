@@ -80,10 +80,6 @@ Public Class BasicDataTests
         Return Main.MdiChildren.OfType(Of T).Single
     End Function
 
-    Private Shared Sub Raise(ByVal Target As Object, ByVal OnEvent As String, ByVal e As EventArgs)
-        Target.GetType.GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {e})
-    End Sub
-
     ''' <summary>True when the box takes the key.</summary>
     Private Shared Function Takes(ByVal Box As TextBox, ByVal Key As Char) As Boolean
         Dim e As New KeyPressEventArgs(Key)

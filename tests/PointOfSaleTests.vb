@@ -248,11 +248,6 @@ Public Class PointOfSaleTests
         End Try
     End Sub
 
-    Private Shared Sub Raise(ByVal Target As Object, ByVal Method As String, ByVal Args As Object)
-        Target.GetType.GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
-        Pump()
-    End Sub
-
     <Fact>
     Public Sub AddsByTheQuantityKeypadByBarcodeAndByName()
         Dim Pos As FrmSalesInvoicesPos = OpenScreen()

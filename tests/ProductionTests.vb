@@ -53,10 +53,6 @@ Public Class ProductionTests
     ''' <summary>
     ''' Raises a control's event as the user's action would (e.g. "OnLeave").
     ''' </summary>
-    Private Shared Sub Raise(ByVal Ctl As Control, ByVal Name As String)
-        Ctl.GetType.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(Ctl, {EventArgs.Empty})
-    End Sub
-
     Private Function Count(ByVal Sql As String) As Integer
         Return CInt(Scalar(Con, Sql))
     End Function
@@ -76,7 +72,7 @@ Public Class ProductionTests
     Private Shared Sub AddProduct(ByVal Frm As FrmOrderProduction, ByVal Qty As Integer, Optional ByVal Product As String = "101")
         Frm.TabControl1.SelectedIndex = 0
         Frm.CmbItemNo.Text = Product
-        Raise(Frm.CmbItemNo, "OnLeave")
+        Raise(Frm.CmbItemNo, "OnLeave", EventArgs.Empty)
         Frm.TxtQty.Text = Qty.ToString
         Frm.BtnAddItem.PerformClick()
     End Sub
@@ -89,7 +85,7 @@ Public Class ProductionTests
         AddProduct(Frm, Qty)
         Frm.TabControl1.SelectedIndex = 2
         Frm.CmbSubAcc.SelectedValue = 1
-        Raise(Frm.CmbSubAcc, "OnSelectionChangeCommitted")
+        Raise(Frm.CmbSubAcc, "OnSelectionChangeCommitted", EventArgs.Empty)
         Frm.BtnAddAcc.PerformClick()
         Frm.BtnSave.PerformClick()
         Return Count("SELECT MAX(InvoiceCode) FROM AllInvoices WHERE FrmValue=23")
@@ -111,7 +107,7 @@ Public Class ProductionTests
             Assert.Equal({"201|8|100|40", "202|12|100|48"}, Materials.Select(Function(R) R.Cells("ItemIDR").Value & "|" & R.Cells("QuantityR").Value & "|" & R.Cells("QtyAv").Value & "|" & R.Cells("TotalDetailsR").Value))
             Frm.TabControl1.SelectedIndex = 2
             Frm.CmbSubAcc.SelectedValue = 1
-            Raise(Frm.CmbSubAcc, "OnSelectionChangeCommitted")
+            Raise(Frm.CmbSubAcc, "OnSelectionChangeCommitted", EventArgs.Empty)
             Assert.Equal("8.8", Frm.TxtAmount.Text)
             Frm.BtnAddAcc.PerformClick()
             Frm.BtnSave.PerformClick()
@@ -231,7 +227,7 @@ Public Class ProductionTests
             Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
             Frm.BtnNew.PerformClick()
             Frm.TxtBooking.Text = "9"
-            Raise(Frm.TxtBooking, "OnLeave")
+            Raise(Frm.TxtBooking, "OnLeave", EventArgs.Empty)
             Assert.Equal("101", Frm.DGVINVOICE.Rows(0).Cells("ItemID").Value)
             Assert.Equal(3, CInt(Frm.DGVINVOICE.Rows(0).Cells("Quantity").Value))
             Frm.BtnSave.PerformClick()
@@ -307,7 +303,7 @@ Public Class ProductionTests
     Private Shared Sub NewSort(ByVal Frm As FrmOrderProductionSort, ByVal M1 As Integer, ByVal M2 As Integer)
         Frm.BtnNew.PerformClick()
         Frm.CmbItemNo.Text = "101"
-        Raise(Frm.CmbItemNo, "OnLeave")
+        Raise(Frm.CmbItemNo, "OnLeave", EventArgs.Empty)
         Frm.TxtQty.Text = "10"
         Frm.TxtPrice.Text = "9"
         Frm.BtnAddItem.PerformClick()

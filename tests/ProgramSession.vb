@@ -104,6 +104,15 @@ Public MustInherit Class ProgramSession
     End Sub
 
     ''' <summary>
+    ''' Raises a control's event through its protected On… method, as the user's action does, and
+    ''' lets the program answer.
+    ''' </summary>
+    Protected Shared Sub Raise(ByVal Target As Object, ByVal OnEvent As String, ByVal e As EventArgs)
+        Target.GetType.GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType}, Nothing).Invoke(Target, {e})
+        Pump()
+    End Sub
+
+    ''' <summary>
     ''' Clicks a cell of a grid, as a touch on it does.
     ''' </summary>
     Protected Shared Sub ClickCell(ByVal Grid As DataGridView, ByVal RowIndex As Integer, ByVal Column As String)

@@ -273,7 +273,7 @@ Public Class ReturnPosTests
             ClickCell(Grid, 0, "Delete")
             Dim Code As ComboBox = Ctl(Of ComboBox)(Frm, "CmbItemNo")
             Code.Text = "10101500"
-            GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Code, {EventArgs.Empty})
+            Raise(Code, "OnLeave", EventArgs.Empty)
             Assert.Equal(1, Grid.Rows.Count)
             Assert.Equal(1.5, Val(Grid.Rows(0).Cells("Quantity").Value))
             Assert.Equal(12.0, Val(Grid.Rows(0).Cells("Price").Value))
@@ -344,8 +344,7 @@ Public Class ReturnPosTests
             ClickCell(Grid, 0, "Delete")
             Dim Code As ComboBox = Ctl(Of ComboBox)(Frm, "CmbItemNo")
             Code.Text = "62811"
-            GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Code, {EventArgs.Empty})
-            Application.DoEvents()
+            Raise(Code, "OnLeave", EventArgs.Empty)
             Assert.Equal(1, Grid.Rows.Count)
             Assert.Equal("11", Grid.Rows(0).Cells("UnitID").Value.ToString)
             Assert.Equal(110.0, Val(Grid.Rows(0).Cells("Price").Value))

@@ -238,7 +238,7 @@ Public Class SettingsTests
             AddSales()
             Dim Frm = Statistics(Main)
             Answer.Start()
-            GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Frm.CmbCarName, {New KeyEventArgs(Keys.ControlKey)})
+            Raise(Frm.CmbCarName, "OnKeyUp", New KeyEventArgs(Keys.ControlKey))
             Answer.Stop()
             Assert.Contains("FrmSearchData", Shown)
             Assert.Equal(7, CInt(Frm.CmbCarName.SelectedValue))

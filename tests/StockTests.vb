@@ -131,7 +131,7 @@ Public Class StockTests
             Dim Frm As FrmOrderProduction = Main.MdiChildren.OfType(Of FrmOrderProduction).Single
             Frm.BtnNew.PerformClick()
             Frm.CmbItemNo.Text = "P1"
-            GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Frm.CmbItemNo, {EventArgs.Empty})
+            Raise(Frm.CmbItemNo, "OnLeave", EventArgs.Empty)
             Frm.TxtQty.Text = "4"
             Frm.BtnAddItem.PerformClick()
             Frm.BtnSave.PerformClick()
