@@ -52,6 +52,7 @@ Public Class MainWindowTests
             Main.TsBranchName.DropDownItems.Cast(Of ToolStripItem).Single(Function(B) CStr(B.Tag) = "3").PerformClick()
             Assert.Equal("3", ModInventory_Account.BranchID)
             Assert.Equal("فرع الشمال", Main.TsBranchNameR.Text)
+            Assert.Equal("admin", Reports.ModReports.UserName)
             Assert.Equal("7", ModInventory_Account.WarehousePosID)
             Assert.True(Main.FrmItems.Enabled)
             Assert.False(Main.FrmCustomer.Enabled)

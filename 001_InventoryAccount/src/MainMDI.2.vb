@@ -22,18 +22,18 @@ Partial Public Class MainMDI
         Clsmain.Setvalues(Sqlconstring, UserLoginID, BranchID, FinicailID, FYear, currentLanguage, BeginDateYearG, EndDateYearG)
         FileManager.Setvalues(Sqlconstring, UserLoginID, BranchID, FinicailID, FYear, currentLanguage, DBName, DbPath, AppTyp, UserIdRemote, UserPasswordRemote)
         BasicData.Setvalues(Sqlconstring, UserLoginID, BranchID, FYear, currentLanguage, FinicailID, WarehousePosID, Tdemo)
-        Report.Setvalues(Sqlconstring, UserLoginID, BranchID, FinicailID, FYear, TsBranchNameR.Text, TsUserName.Text)
+        Report.Setvalues(Sqlconstring, UserLoginID, BranchID, FinicailID, FYear, TsBranchNameR.Text, TsUserNameR.Text)
         Setting.Setvalues(Sqlconstring, UserLoginID, BranchID, FYear, currentLanguage, FinicailID, DBName, DbPath, AppTyp, UserIdRemote, UserPasswordRemote)
-        Account.Setvalues(Sqlconstring, UserLoginID, BranchID, FinicailID, FYear, currentLanguage, TsUserName.Text, SalesmanPosID, CostCenterPosID, WarehousePosID, CashierPosID, DBName, DbPath, AppTyp, UserIdRemote, UserPasswordRemote, Tdemo, PosSalesmanOneName)
+        Account.Setvalues(Sqlconstring, UserLoginID, BranchID, FinicailID, FYear, currentLanguage, TsUserNameR.Text, SalesmanPosID, CostCenterPosID, WarehousePosID, CashierPosID, DBName, DbPath, AppTyp, UserIdRemote, UserPasswordRemote, Tdemo, PosSalesmanOneName)
         SynData.Setvalues(Sqlconstring, UserLoginID, BranchID, FYear, currentLanguage, FinicailID, DBName)
         'stoks
-        Stocks.Setvalues(Sqlconstring, UserLoginID, BranchID, FinicailID, FYear, currentLanguage, TsUserName.Text, SalesmanPosID, CostCenterPosID, WarehousePosID, BranchFromPosID, WarehouseFromPosID, PosSalesmanOneName)
+        Stocks.Setvalues(Sqlconstring, UserLoginID, BranchID, FinicailID, FYear, currentLanguage, TsUserNameR.Text, SalesmanPosID, CostCenterPosID, WarehousePosID, BranchFromPosID, WarehouseFromPosID, PosSalesmanOneName)
 
         'sales
-        Sales.Setvalues(Sqlconstring, UserLoginID, BranchID, FinicailID, FYear, currentLanguage, TsUserName.Text, SalesmanPosID, CostCenterPosID, WarehousePosID, CashierPosID, Tdemo, PosSalesmanOneName)
+        Sales.Setvalues(Sqlconstring, UserLoginID, BranchID, FinicailID, FYear, currentLanguage, TsUserNameR.Text, SalesmanPosID, CostCenterPosID, WarehousePosID, CashierPosID, Tdemo, PosSalesmanOneName)
 
         'purchase
-        Purchases.Setvalues(Sqlconstring, UserLoginID, BranchID, FinicailID, FYear, currentLanguage, TsUserName.Text, SalesmanPosID, CostCenterPosID, WarehousePosID, CashierPosID, Tdemo, PosSalesmanOneName)
+        Purchases.Setvalues(Sqlconstring, UserLoginID, BranchID, FinicailID, FYear, currentLanguage, TsUserNameR.Text, SalesmanPosID, CostCenterPosID, WarehousePosID, CashierPosID, Tdemo, PosSalesmanOneName)
     End Sub
     Public Sub GetUserOthers()
         Dim cnCompanys As New SqlConnection
