@@ -325,11 +325,12 @@ Public Class ReturnPosTests
     End Sub
 
     ''' <summary>
-    ''' Invoice 3 sold a piece at 10 and a carton at 110: a carton scanned back by its barcode is
-    ''' a carton line at the carton's 110, not twelve pieces' 120.
+    ''' Invoice 3 sold a piece at 10 and a carton at 110: with its piece line on the grid, a piece
+    ''' scanned is refused, as the carton's pieces are not the piece's; a carton scanned back by
+    ''' its barcode is a carton line at the carton's 110, not twelve pieces' 120, and only one.
     ''' </summary>
     <Fact>
-    Public Sub ReturnsAUnitScannedAtThePriceItWasSold()
+    Public Sub ReturnsEachUnitScannedUpToWhatWasSoldOfItAtItsPrice()
         Dim ConString As String = Nothing
         Dim Details As String = "INSERT INTO AllInvoicesDetails (InvoiceCode,ItemID,UnitID,WarehouseID,BatchNo,Quantity,QuantityBouns,QuantityFull,Price,TotalDetails,DiscountDetails,TaxDetails,TaxPerItem,NetDetails,CostPrice,OtherPrice,OfferItem,ProductItem,NotesItem,ItemSpID,EmployeeID,SpecialNo,SpeciaQty,SpeciaPrice,SpeciaState) VALUES (3,'101',"
         Dim Main As MainMDI = Start(ConString, "UPDATE SettingSystem SET BarcodeInvoice='True'",
@@ -340,14 +341,21 @@ Public Class ReturnPosTests
             Dim Frm As FrmSalesInvoicesReturnPos = OpenReturn(Main)
             ChooseInvoice(Frm, "3")
             Dim Grid As DataGridView = Ctl(Of DataGridView)(Frm, "DGVINVOICE")
-            ClickCell(Grid, 0, "Delete")
-            ClickCell(Grid, 0, "Delete")
             Dim Code As ComboBox = Ctl(Of ComboBox)(Frm, "CmbItemNo")
-            Code.Text = "62811"
+            Code.Text = "62810"
             Raise(Code, "OnLeave", EventArgs.Empty)
-            Assert.Equal(1, Grid.Rows.Count)
-            Assert.Equal("11", Grid.Rows(0).Cells("UnitID").Value.ToString)
-            Assert.Equal(110.0, Val(Grid.Rows(0).Cells("Price").Value))
+            Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("QrtChekSales")) AndAlso S.Contains(Cls.GetMsg("AtualQtyN") & "0"))
+            Assert.Equal(2, Grid.Rows.Count)
+            Assert.Equal(1.0, Val(Grid.Rows(0).Cells("Quantity").Value))
+            ClickCell(Grid, If(Grid.Rows(0).Cells("UnitID").Value.ToString = "11", 0, 1), "Delete")
+            For Each Scan As Integer In {1, 2}
+                Code.Text = "62811"
+                Raise(Code, "OnLeave", EventArgs.Empty)
+            Next
+            Assert.Equal(2, Grid.Rows.Count)
+            Assert.Equal("11", Grid.Rows(1).Cells("UnitID").Value.ToString)
+            Assert.Equal(1.0, Val(Grid.Rows(1).Cells("Quantity").Value))
+            Assert.Equal(110.0, Val(Grid.Rows(1).Cells("Price").Value))
         Finally
             Answer.Stop()
             CloseAll()

@@ -411,12 +411,13 @@ Partial Public Class ClsClasses
         Return CStr(GetEnter4("Items", "TypeItems", "ItemID", ItemID))
     End Function
     ''' <summary>
-    ''' The base-unit quantity of an item on an invoice, which is what may be returned of it.
+    ''' The base-unit quantity of an item's lines of one UnitID on an invoice, which is what may be
+    ''' returned of it in that unit.
     ''' </summary>
     Public Function GetQuantityReturn(ByVal ItemID As String, ByVal UnitID As Object, ByVal WareID As Object, ByVal BraID As Object, ByVal InvoiceID As String, ByVal FinID As Object, ByVal FrmValue As Object, ByVal BatchNo As String)
-        Dim Sql As String = "SELECT SUM(Quantity*QuantityFull) FROM ViewAllInvoice_InvoiceDetails" & WhereText("ItemID", "WarehouseID", "BranchID", "InvoiceID", "FinancialID", "FrmValue")
-        If BatchNo <> "" Then Sql &= " and BatchNo=@V6"
-        Return Val(GetScalar(Sql, ItemID, WareID, BraID, InvoiceID, FinID, FrmValue, BatchNo))
+        Dim Sql As String = "SELECT SUM(Quantity*QuantityFull) FROM ViewAllInvoice_InvoiceDetails" & WhereText("ItemID", "WarehouseID", "BranchID", "InvoiceID", "FinancialID", "FrmValue", "UnitID")
+        If BatchNo <> "" Then Sql &= " and BatchNo=@V7"
+        Return Val(GetScalar(Sql, ItemID, WareID, BraID, InvoiceID, FinID, FrmValue, UnitID, BatchNo))
     End Function
     ''' <summary>
     ''' What the item's paid line on an invoice gives its return, the line of the same UnitID first:
