@@ -696,8 +696,8 @@ Public Class FrmCostProduction
                     Sundi.ShowDialog()
                     ' The chosen account number goes into both columns; the combo shows the name
                     ' for that AccID.
-                    DataGridView2.CurrentRow.Cells("AccountID").Value = Sundi.AccNoR
-                    DataGridView2.CurrentRow.Cells("CmbAccountName").Value = Sundi.AccNoR
+                    DataGridView2.Rows(e.RowIndex).Cells("AccountID").Value = Sundi.AccNoR
+                    DataGridView2.Rows(e.RowIndex).Cells("CmbAccountName").Value = Sundi.AccNoR
                 End If
             End If
         Catch ex As Exception
@@ -745,13 +745,17 @@ Public Class FrmCostProduction
             For Each row As DataGridViewRow In DataGridView2.Rows
                 If Not row.IsNewRow Then
                     If row.Cells("CmbAccountName").Value <> "" Then
-                        row.Cells("AccountID").Value = row.Cells("CmbAccountName").Value
+                        row.Cells("AccountID").Value = Clsmain.ComboValue(CmbAccountName, row.Cells("CmbAccountName").Value)
                     End If
                 End If
             Next row
         Catch ex As Exception
             Exit Sub
         End Try
+    End Sub
+
+    Private Sub DataGridView2_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DataGridView2.CellFormatting
+        Clsmain.ShowComboName(DataGridView2, e)
     End Sub
 
     Private Sub CmbActive_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbActive.SelectedIndexChanged

@@ -214,6 +214,24 @@ Partial Public Class ClsClasses
         If Bound Is Nothing OrElse Grid.Rows(Index).IsNewRow Then Grid.Rows.RemoveAt(Index) Else Bound.Delete()
     End Sub
     ''' <summary>
+    ''' Mono's combo cells show the value they hold: the name (DisplayMember) of that value is looked
+    ''' up in its column's list, for the grids' CellFormatting, as .NET's combo cell shows it.
+    ''' </summary>
+    Public Sub ShowComboName(ByVal Grid As DataGridView, ByVal e As DataGridViewCellFormattingEventArgs)
+        Dim Col As DataGridViewComboBoxColumn = TryCast(Grid.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
+        If Col Is Nothing OrElse Not TypeOf Col.DataSource Is DataTable OrElse Not IsNumeric(e.Value) Then Exit Sub
+        Dim Found() As DataRow = CType(Col.DataSource, DataTable).Select(Col.ValueMember & "=" & Val(e.Value.ToString))
+        If Found.Length > 0 Then e.Value = Found(0)(Col.DisplayMember).ToString
+    End Sub
+    ''' <summary>
+    ''' Mono's combo cell keeps a picked entry's shown text: the value (ValueMember) of the entry of
+    ''' the column's list that shows it, as .NET's combo cell gives; any other value is returned as it is.
+    ''' </summary>
+    Public Function ComboValue(ByVal Col As DataGridViewComboBoxColumn, ByVal Value As Object) As Object
+        Dim Found As DataRow = CType(Col.DataSource, DataTable).Rows.Cast(Of DataRow).FirstOrDefault(Function(R) R(Col.DisplayMember).ToString = Convert.ToString(Value))
+        Return If(Found Is Nothing, Value, Found(Col.ValueMember))
+    End Function
+    ''' <summary>
     ''' The batches of an item in a warehouse of the branch.
     ''' </summary>
     Public Sub GetBatchNo(ByVal ItemID As String, ByVal BraID As String, ByVal WareID As Object, ByVal COMBO As Object)

@@ -227,7 +227,7 @@ Partial Public Class FrmOrderProduction
     End Sub
 
     Private Sub DGVINVOICE_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles DGVINVOICE.CellFormatting
-        ShowComboName(DGVINVOICE, e)
+        Clsmain.ShowComboName(DGVINVOICE, e)
     End Sub
     Function IsValisWare(ByVal ItemNoR As String) As Boolean
         Try

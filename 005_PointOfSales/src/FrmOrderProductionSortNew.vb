@@ -87,7 +87,7 @@ Partial Public Class FrmOrderProductionSort
     End Sub
 
     Private Sub DGVINVOICE_CellFormatting(sender As Object, e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGVINVOICE.CellFormatting
-
+        Clsmain.ShowComboName(DGVINVOICE, e)
 
         Try
             ' When TxtPrice hides its text, the price and net columns are shown as asterisks of

@@ -213,7 +213,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
     End Sub
 
     Private Sub DGVINVOICE_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles DGVINVOICE.CellFormatting
-        ShowComboName(DGVINVOICE, e)
+        Clsmain.ShowComboName(DGVINVOICE, e)
     End Sub
 
     ''' <summary>

@@ -172,15 +172,4 @@ Friend Module ModPointOfSales
     Public Function CheckMobileCustomer(ByVal Mobile As String) As String
         Return New String(If(Mobile, "").Where(AddressOf Char.IsDigit).ToArray())
     End Function
-
-    ''' <summary>
-    ''' Mono's combo cells show the value they hold: the unit's (and warehouse's) name is looked up
-    ''' in its column's list, for the grids' CellFormatting.
-    ''' </summary>
-    Public Sub ShowComboName(ByVal Grid As DataGridView, ByVal e As DataGridViewCellFormattingEventArgs)
-        Dim Col As DataGridViewComboBoxColumn = TryCast(Grid.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
-        If Col Is Nothing OrElse Not TypeOf Col.DataSource Is DataTable OrElse e.Value Is Nothing Then Exit Sub
-        Dim Found() As DataRow = CType(Col.DataSource, DataTable).Select(Col.ValueMember & "=" & Val(e.Value.ToString))
-        If Found.Length > 0 Then e.Value = Found(0)(Col.DisplayMember).ToString
-    End Sub
 End Module
