@@ -120,6 +120,47 @@ Public Class BasicDataTests
         End Try
     End Sub
 
+    ''' <summary>Presses the mouse on a cell of the grid, as a user's click does.</summary>
+    Private Sub Press(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal Column As String)
+        Dim Cell As Rectangle = Grid.GetCellDisplayRectangle(Grid.Columns(Column).Index, Row, False)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, Cell.X + Cell.Width \ 2, Cell.Y + Cell.Height \ 2, 0)
+        Answering(Sub()
+                      Raise(Grid, "OnMouseDown", e)
+                      Raise(Grid, "OnMouseUp", e)
+                  End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Accounts clicked into the new row one after another, the first from the row's drop-down and
+    ''' the next two from the picker, stand in the rows clicked with their names; a drop-down
+    ''' entered and left adds none. Save writes their numbers, and the names show again.
+    ''' </summary>
+    <Fact>
+    Public Sub CostTypeTakesTheAccountsClickedIntoTheNewRow()
+        LogIn()
+        Try
+            Dim Frm As FrmCostProduction = Open(Of FrmCostProduction)(Main.FrmTypeCostProduction)
+            Dim Grid As DataGridView = Frm.DataGridView2
+            Frm.BtnNew.PerformClick()
+            Frm.TxtUnitArb.Text = "نقل"
+            Press(Grid, 0, "CmbAccountName")
+            Dim Names As ComboBox = CType(Grid.EditingControl, ComboBox)
+            Names.SelectedIndex = Names.FindStringExact("ماء")
+            Press(Grid, 1, "BtnAcc")
+            PickAccount = "23"
+            Press(Grid, 2, "BtnAcc")
+            Press(Grid, 3, "CmbAccountName")
+            Dim Shown As Func(Of String) = Function() String.Join(",", Grid.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells("CmbAccountName").FormattedValue))
+            Assert.Equal("ماء,كهرباء,الموظفون,,", Shown())
+            Answering(Sub() Frm.BtnSave.PerformClick())
+            Assert.Equal("5102,5101,23", CStr(Scalar(ConString, "SELECT group_concat(AccID) FROM CostProduction")))
+            Frm.LisBSearch.SelectedIndex = 0
+            Assert.Equal("ماء,كهرباء,الموظفون", Shown())
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CostTypesAreFoundByNumberAndName()
         LogIn()

@@ -291,8 +291,8 @@ Public Class FrmCostProduction
             ' No transaction is used: rows written before an exception stay written, and that
             ' exception skips BTNENABLEDTRUE, so the form stays in edit mode.
             For Each row As DataGridViewRow In DataGridView2.Rows
-                ' A row with no account is not saved: Mono's grid turns the new row into a blank
-                ' bound row beside the one the picker fills.
+                ' A row with no account is not saved: a click on the new row gives it a table row
+                ' before an account is chosen.
                 If Not row.IsNewRow AndAlso Convert.ToString(row.Cells("AccountID").Value) <> "" Then
                     Command.Parameters.Clear()
                     Command.CommandText = "Update  CostProduction set CostName=@CostName,CostStats=@CostStats,CostPercent=@CostPercent,AccID=@AccID,CostType=@CostType,CostNameEng=@CostNameEng Where  CostNo=@CostNo"
@@ -752,6 +752,15 @@ Public Class FrmCostProduction
         Catch ex As Exception
             Exit Sub
         End Try
+    End Sub
+
+    Private Sub DataGridView2_MouseDown(sender As Object, e As MouseEventArgs) Handles DataGridView2.MouseDown
+        Clsmain.AddClickedNewRow(DataGridView2, e)
+    End Sub
+
+    Private Sub DataGridView2_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles DataGridView2.EditingControlShowing
+        ' Mono's drop-down opens on its first account in a row without one, and saves it when left.
+        If TypeOf e.Control Is ComboBox AndAlso Convert.ToString(DataGridView2.CurrentCell.Value) = "" Then CType(e.Control, ComboBox).SelectedIndex = -1
     End Sub
 
     Private Sub DataGridView2_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DataGridView2.CellFormatting

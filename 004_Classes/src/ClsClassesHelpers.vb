@@ -214,6 +214,21 @@ Partial Public Class ClsClasses
         If Bound Is Nothing OrElse Grid.Rows(Index).IsNewRow Then Grid.Rows.RemoveAt(Index) Else Bound.Delete()
     End Sub
     ''' <summary>
+    ''' For a bound grid's MouseDown: a click on the new row first adds a row to the grid's table,
+    ''' which the grid shows where the click lands, so the click's row has a table row behind it
+    ''' as in .NET. Mono's own new row adds two rows per click and leaves the clicked grid row with
+    ''' none behind it.
+    ''' </summary>
+    Public Sub AddClickedNewRow(ByVal Grid As DataGridView, ByVal e As MouseEventArgs)
+        Dim Table As DataTable = TryCast(Grid.DataSource, DataTable)
+        Dim Row As Integer = Grid.HitTest(e.X, e.Y).RowIndex
+        If Table Is Nothing OrElse Row < 0 OrElse Not Grid.Rows(Row).IsNewRow Then Exit Sub
+        ' Without its new row meanwhile, the grid does not take the table's row for it.
+        Grid.AllowUserToAddRows = False
+        Table.Rows.Add(Table.NewRow)
+        Grid.AllowUserToAddRows = True
+    End Sub
+    ''' <summary>
     ''' Mono's combo cells show the value they hold: the name (DisplayMember) of that value is looked
     ''' up in its column's list, for the grids' CellFormatting, as .NET's combo cell shows it.
     ''' </summary>
