@@ -133,7 +133,8 @@ Public Class BasicDataTests
     ''' <summary>
     ''' Accounts clicked into the new row one after another, the first from the row's drop-down and
     ''' the next two from the picker, stand in the rows clicked with their names; a drop-down
-    ''' entered and left adds none. Save writes their numbers, and the names show again.
+    ''' entered and left changes no account and adds none. Save writes their numbers, and the
+    ''' names show again.
     ''' </summary>
     <Fact>
     Public Sub CostTypeTakesTheAccountsClickedIntoTheNewRow()
@@ -149,7 +150,9 @@ Public Class BasicDataTests
             Press(Grid, 1, "BtnAcc")
             PickAccount = "23"
             Press(Grid, 2, "BtnAcc")
+            Press(Grid, 1, "CmbAccountName")
             Press(Grid, 3, "CmbAccountName")
+            Press(Grid, 0, "AccountID")
             Dim Shown As Func(Of String) = Function() String.Join(",", Grid.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells("CmbAccountName").FormattedValue))
             Assert.Equal("ماء,كهرباء,الموظفون,,", Shown())
             Answering(Sub() Frm.BtnSave.PerformClick())

@@ -759,8 +759,17 @@ Public Class FrmCostProduction
     End Sub
 
     Private Sub DataGridView2_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles DataGridView2.EditingControlShowing
-        ' Mono's drop-down opens on its first account in a row without one, and saves it when left.
-        If TypeOf e.Control Is ComboBox AndAlso Convert.ToString(DataGridView2.CurrentCell.Value) = "" Then CType(e.Control, ComboBox).SelectedIndex = -1
+        ' Mono's drop-down opens on whichever account its list stands at and saves it when left; as
+        ' in .NET, it opens on the row's own account, or on none in a row without one.
+        Dim Box As ComboBox = CType(e.Control, ComboBox)
+        Dim AccID As Object = DataGridView2.CurrentRow.Cells("AccountID").Value
+        If Convert.ToString(AccID) <> "" Then
+            Box.SelectedValue = AccID
+        Else
+            Dim Names() As Object = Box.Items.Cast(Of DataRowView).Select(Function(R) R(Box.DisplayMember)).ToArray
+            Box.DataSource = Nothing
+            Box.Items.AddRange(Names)
+        End If
     End Sub
 
     Private Sub DataGridView2_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DataGridView2.CellFormatting
