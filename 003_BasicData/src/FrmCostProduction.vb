@@ -291,8 +291,8 @@ Public Class FrmCostProduction
             ' No transaction is used: rows written before an exception stay written, and that
             ' exception skips BTNENABLEDTRUE, so the form stays in edit mode.
             For Each row As DataGridViewRow In DataGridView2.Rows
-                ' A row with no account is not saved: Mono's grid turns the new row into a blank
-                ' bound row beside the one the picker fills.
+                ' A row with no account is not saved: a click on the new row gives it a table row
+                ' before an account is chosen.
                 If Not row.IsNewRow AndAlso Convert.ToString(row.Cells("AccountID").Value) <> "" Then
                     Command.Parameters.Clear()
                     Command.CommandText = "Update  CostProduction set CostName=@CostName,CostStats=@CostStats,CostPercent=@CostPercent,AccID=@AccID,CostType=@CostType,CostNameEng=@CostNameEng Where  CostNo=@CostNo"
@@ -696,8 +696,8 @@ Public Class FrmCostProduction
                     Sundi.ShowDialog()
                     ' The chosen account number goes into both columns; the combo shows the name
                     ' for that AccID.
-                    DataGridView2.CurrentRow.Cells("AccountID").Value = Sundi.AccNoR
-                    DataGridView2.CurrentRow.Cells("CmbAccountName").Value = Sundi.AccNoR
+                    DataGridView2.Rows(e.RowIndex).Cells("AccountID").Value = Sundi.AccNoR
+                    DataGridView2.Rows(e.RowIndex).Cells("CmbAccountName").Value = Sundi.AccNoR
                 End If
             End If
         Catch ex As Exception
@@ -745,13 +745,35 @@ Public Class FrmCostProduction
             For Each row As DataGridViewRow In DataGridView2.Rows
                 If Not row.IsNewRow Then
                     If row.Cells("CmbAccountName").Value <> "" Then
-                        row.Cells("AccountID").Value = row.Cells("CmbAccountName").Value
+                        row.Cells("AccountID").Value = Clsmain.ComboValue(CmbAccountName, row.Cells("CmbAccountName").Value)
                     End If
                 End If
             Next row
         Catch ex As Exception
             Exit Sub
         End Try
+    End Sub
+
+    Private Sub DataGridView2_MouseDown(sender As Object, e As MouseEventArgs) Handles DataGridView2.MouseDown
+        Clsmain.AddClickedNewRow(DataGridView2, e)
+    End Sub
+
+    Private Sub DataGridView2_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles DataGridView2.EditingControlShowing
+        ' Mono's drop-down opens on whichever account its list stands at and saves it when left; as
+        ' in .NET, it opens on the row's own account, or on none in a row without one.
+        Dim Box As ComboBox = CType(e.Control, ComboBox)
+        Dim AccID As Object = DataGridView2.CurrentRow.Cells("AccountID").Value
+        If Convert.ToString(AccID) <> "" Then
+            Box.SelectedValue = AccID
+        Else
+            Dim Names() As Object = Box.Items.Cast(Of DataRowView).Select(Function(R) R(Box.DisplayMember)).ToArray
+            Box.DataSource = Nothing
+            Box.Items.AddRange(Names)
+        End If
+    End Sub
+
+    Private Sub DataGridView2_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DataGridView2.CellFormatting
+        Clsmain.ShowComboName(DataGridView2, e)
     End Sub
 
     Private Sub CmbActive_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbActive.SelectedIndexChanged
