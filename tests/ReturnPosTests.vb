@@ -346,8 +346,9 @@ Public Class ReturnPosTests
             Raise(Code, "OnLeave", EventArgs.Empty)
             Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("QrtChekSales")) AndAlso S.Contains(Cls.GetMsg("AtualQtyN") & "0"))
             Assert.Equal(2, Grid.Rows.Count)
+            Assert.Equal("10", Grid.Rows(0).Cells("UnitID").Value.ToString)
             Assert.Equal(1.0, Val(Grid.Rows(0).Cells("Quantity").Value))
-            ClickCell(Grid, If(Grid.Rows(0).Cells("UnitID").Value.ToString = "11", 0, 1), "Delete")
+            ClickCell(Grid, 1, "Delete")
             For Each Scan As Integer In {1, 2}
                 Code.Text = "62811"
                 Raise(Code, "OnLeave", EventArgs.Empty)
