@@ -452,8 +452,8 @@ Partial Class FrmOrderProduction
     Private Sub DGVINVOICEE_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGVINVOICEE.CellClick
         Try
             ' A click in the DelE column removes the line from the grid and its bound table only.
-            ' ExpensesProduction changes when SaveRecordExpress runs. A header click (RowIndex -1) or a click on the new row
-            ' throws, and the catch leaves the grid unchanged.
+            ' ExpensesProduction changes when SaveRecordExpress runs. A header click (RowIndex -1)
+            ' or a click on the new row throws, and the catch leaves the grid unchanged.
             If e.ColumnIndex = DGVINVOICEE.Columns("DelE").Index Then
                 DeleteROW = e.RowIndex.ToString()
                 Clsmain.DeleteGridRow(DGVINVOICEE, CInt(DeleteROW))
