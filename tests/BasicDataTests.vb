@@ -124,6 +124,7 @@ Public Class BasicDataTests
     Private Sub Press(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal Column As String)
         Dim Cell As Rectangle = Grid.GetCellDisplayRectangle(Grid.Columns(Column).Index, Row, False)
         Dim e As New MouseEventArgs(MouseButtons.Left, 1, Cell.X + Cell.Width \ 2, Cell.Y + Cell.Height \ 2, 0)
+        Grid.Select()
         Answering(Sub()
                       Raise(Grid, "OnMouseDown", e)
                       Raise(Grid, "OnMouseUp", e)
@@ -131,6 +132,7 @@ Public Class BasicDataTests
     End Sub
 
     ''' <summary>
+    ''' A click into the new row that chooses no account leaves no row, so Save still asks for one.
     ''' Accounts clicked into the new row one after another, the first from the row's drop-down and
     ''' the next two from the picker, stand in the rows clicked with their names; a drop-down
     ''' entered and left changes no account and adds none. Save writes their numbers, and the
@@ -145,6 +147,12 @@ Public Class BasicDataTests
             Frm.BtnNew.PerformClick()
             Frm.TxtUnitArb.Text = "نقل"
             Press(Grid, 0, "CmbAccountName")
+            Frm.TxtValue.Select()
+            Answering(Sub() Frm.BtnSave.PerformClick())
+            Assert.Contains(Shown, Function(S) S.Contains(Cls.GetMsg("TxtAccountNoN")))
+            Assert.Equal(0, CInt(Scalar(ConString, "SELECT COUNT(*) FROM CostProduction")))
+            Assert.Equal("نقل", Frm.TxtUnitArb.Text)
+            Press(Grid, 0, "CmbAccountName")
             Dim Names As ComboBox = CType(Grid.EditingControl, ComboBox)
             Names.SelectedIndex = Names.FindStringExact("ماء")
             Press(Grid, 1, "BtnAcc")
@@ -153,12 +161,12 @@ Public Class BasicDataTests
             Press(Grid, 1, "CmbAccountName")
             Press(Grid, 3, "CmbAccountName")
             Press(Grid, 0, "AccountID")
-            Dim Shown As Func(Of String) = Function() String.Join(",", Grid.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells("CmbAccountName").FormattedValue))
-            Assert.Equal("ماء,كهرباء,الموظفون,,", Shown())
+            Dim Accounts As Func(Of String) = Function() String.Join(",", Grid.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells("CmbAccountName").FormattedValue))
+            Assert.Equal("ماء,كهرباء,الموظفون,", Accounts())
             Answering(Sub() Frm.BtnSave.PerformClick())
             Assert.Equal("5102,5101,23", CStr(Scalar(ConString, "SELECT group_concat(AccID) FROM CostProduction")))
             Frm.LisBSearch.SelectedIndex = 0
-            Assert.Equal("ماء,كهرباء,الموظفون", Shown())
+            Assert.Equal("ماء,كهرباء,الموظفون", Accounts())
         Finally
             CloseAll()
         End Try

@@ -291,8 +291,8 @@ Public Class FrmCostProduction
             ' No transaction is used: rows written before an exception stay written, and that
             ' exception skips BTNENABLEDTRUE, so the form stays in edit mode.
             For Each row As DataGridViewRow In DataGridView2.Rows
-                ' A row with no account is not saved: a click on the new row gives it a table row
-                ' before an account is chosen.
+                ' A row with no account is not saved: Mono's grid adds one when the new row is
+                ' entered from the keyboard.
                 If Not row.IsNewRow AndAlso Convert.ToString(row.Cells("AccountID").Value) <> "" Then
                     Command.Parameters.Clear()
                     Command.CommandText = "Update  CostProduction set CostName=@CostName,CostStats=@CostStats,CostPercent=@CostPercent,AccID=@AccID,CostType=@CostType,CostNameEng=@CostNameEng Where  CostNo=@CostNo"
@@ -755,7 +755,21 @@ Public Class FrmCostProduction
     End Sub
 
     Private Sub DataGridView2_MouseDown(sender As Object, e As MouseEventArgs) Handles DataGridView2.MouseDown
+        ' A click on another row leaves the current one, with the pick made in it.
+        DataGridView2.EndEdit()
+        If DataGridView2.HitTest(e.X, e.Y).RowIndex <> DataGridView2.CurrentCellAddress.Y Then DropBlankRow()
         Clsmain.AddClickedNewRow(DataGridView2, e)
+    End Sub
+
+    Private Sub DropBlankRow() Handles DataGridView2.Leave
+        ' A row that a click added and that is left with no account goes again, as .NET cancels an
+        ' untouched new row.
+        Dim Row As DataGridViewRow = DataGridView2.CurrentRow
+        If Row IsNot Nothing AndAlso Not Row.IsNewRow AndAlso Convert.ToString(Row.Cells("AccountID").Value) = "" Then
+            ' Mono keeps a deleted current row as current: the grid lets go of it first.
+            DataGridView2.CurrentCell = Nothing
+            Clsmain.DeleteGridRow(DataGridView2, Row.Index)
+        End If
     End Sub
 
     Private Sub DataGridView2_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles DataGridView2.EditingControlShowing
