@@ -36,9 +36,10 @@ Public Class FrmArams
         Dim SqlCommand As New SqlCommand
         SqlCommand.Connection = ConnectionString
         ConnectionString.Open()
+        Try
 
         SqlCommand.CommandText = "SELECT * FROM  SettingSystem"
-        Dim betasystem As SqlDataReader = SqlCommand.ExecuteReader()
+        Using betasystem As SqlDataReader = SqlCommand.ExecuteReader()
         ' Only the first SettingSystem row is read. Each setting is a number of days added to
         ' today.
         If betasystem.Read = True Then
@@ -56,7 +57,10 @@ Public Class FrmArams
         End If
         SqlCommand.Dispose()
         betasystem.Close()
+        End Using
+        Finally
         ConnectionString.Close()
+        End Try
 
 
         TxtItemOrderNo.Text = Clsmain.MaxAccount("SELECT Count(*) from ViewItems   where BranchID=" & BranchID & " and RequestQuantity>0 and QuantityAv<=RequestPoint")
@@ -97,6 +101,7 @@ Public Class FrmArams
         If keyData = Keys.Escape Then
             Me.Close()
         End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
     Private Sub TxtItemOrderNo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtItemOrderNo.Click
         If ClsPer.HasPermission(PermissionString, 61) = True Then
