@@ -17,7 +17,7 @@ Public Class FrmInformationSystem
     End Sub
     Function ShowYear()
         Try
-            Dim conn As New SqlClient.SqlConnection
+            Using conn As New SqlClient.SqlConnection
             conn.ConnectionString = Sqlconstring()
             Dim cmd As New SqlClient.SqlCommand
             cmd.Connection = conn
@@ -39,8 +39,12 @@ Public Class FrmInformationSystem
             End If
             Dr.Close()
             conn.Close()
+            End Using
         Catch ex As Exception
-
+            LBLYearName.Text = "-"
+            LblBeginYear.Text = "-"
+            LblEndYear.Text = "-"
+            LBLFileStatus.Text = "-"
         End Try
     End Function
     Function ShowFile()
