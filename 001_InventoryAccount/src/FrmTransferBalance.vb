@@ -206,6 +206,7 @@ Public Class FrmTransferBalance
         Dim SQLstring1 As String = ""
         Dim Cn1 As New SqlConnection
         Dim Cn2 As New SqlConnection
+        Try
         Dim strsql As String = ""
         Dim DsIts As New DataSet
         If AppTyp = 0 Then
@@ -229,8 +230,9 @@ Public Class FrmTransferBalance
         If BRNO <> "" Then Ad.SelectCommand.Parameters.AddWithValue("@BranchID", CmbBranchName.SelectedValue)
         DsIts.Clear()
         Ad.Fill(DsIts, "Balance")
-        ' Any error ends the loop without a message. Rows already written stay written, and the
-        ' finish message still appears.
+        Dim Tr As SqlTransaction = Cn2.BeginTransaction()
+        ' Any error undoes the rows already written, shows the error and skips the finish
+        ' message.
         Try
             For Each R As DataRow In DsIts.Tables("Balance").Rows
                 ' Only updates AccountBalance rows that already exist in the current database.
@@ -247,12 +249,19 @@ Public Class FrmTransferBalance
                 End If
                 cmd999.Parameters.AddWithValue("@AccID", R("AccID"))
                 cmd999.Parameters.AddWithValue("@BranchID", R("BranchID"))
+                cmd999.Transaction = Tr
                 cmd999.ExecuteNonQuery()
             Next
+            Tr.Commit()
         Catch ex As Exception
+            Tr.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            Exit Sub
         End Try
+        Finally
         Cn1.Close()
         Cn2.Close()
+        End Try
         MessageBox.Show(Clsmain.GetMsg("FinisedRotat"), Clsmain.GetMsg("HeaderRepN"))
     End Sub
     Private Sub TransferDataQuntity()
@@ -262,6 +271,7 @@ Public Class FrmTransferBalance
         Dim SQLstring1 As String = ""
         Dim Cn1 As New SqlConnection
         Dim Cn2 As New SqlConnection
+        Try
         Dim strsql As String = ""
         Dim DsIts As New DataSet
         If AppTyp = 0 Then
@@ -284,6 +294,7 @@ Public Class FrmTransferBalance
         If BRNO <> "" Then Ad.SelectCommand.Parameters.AddWithValue("@BranchID", CmbBranchName.SelectedValue)
         DsIts.Clear()
         Ad.Fill(DsIts, "Quantity")
+        Dim Tr As SqlTransaction = Cn2.BeginTransaction()
         Try
             For Each R As DataRow In DsIts.Tables("Quantity").Rows
                 ' The older database's available quantity becomes the opening QuantityIn. It is
@@ -295,15 +306,21 @@ Public Class FrmTransferBalance
                 cmd9.Parameters.AddWithValue("@WareHouseID", R("WareHouseID"))
                 cmd9.Parameters.AddWithValue("@BatchNo", R("BatchNo"))
                 cmd9.Parameters.AddWithValue("@BranchID", R("BranchID"))
+                cmd9.Transaction = Tr
                 cmd9.ExecuteNonQuery()
             Next
+            Tr.Commit()
         Catch ex As Exception
-
+            Tr.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            Exit Sub
         End Try
+        Finally
         Cn1.Close()
         Cn2.Close()
+        End Try
         ' Must run after the loop, because Diff is built from the QuantityIn values just written.
-        EditQtyStock()
+        If Not CBool(EditQtyStock()) Then Exit Sub
         MessageBox.Show(Clsmain.GetMsg("FinisedRotatQty"), Clsmain.GetMsg("HeaderRepN"))
     End Sub
     Private Sub TransferDataPrice()
@@ -313,6 +330,7 @@ Public Class FrmTransferBalance
         Dim SQLstring1 As String = ""
         Dim Cn1 As New SqlConnection
         Dim Cn2 As New SqlConnection
+        Try
         Dim strsql As String = ""
         Dim DsIts As New DataSet
         If AppTyp = 0 Then
@@ -335,6 +353,7 @@ Public Class FrmTransferBalance
         If BRNO <> "" Then Ad.SelectCommand.Parameters.AddWithValue("@BranchID", CmbBranchName.SelectedValue)
         DsIts.Clear()
         Ad.Fill(DsIts, "UnitsItems")
+        Dim Tr As SqlTransaction = Cn2.BeginTransaction()
         Try
             For Each R As DataRow In DsIts.Tables("UnitsItems").Rows
                 SQLstring = "UPDATE UnitsItems  SET UnitPriceCostOpen =@UnitPriceCostOpen  WHERE ItemID=@ItemID and UnitID=@UnitID  And BranchID=@BranchID"
@@ -345,14 +364,20 @@ Public Class FrmTransferBalance
                 cmd9.Parameters.AddWithValue("@ItemID", R("ItemID"))
                 cmd9.Parameters.AddWithValue("@UnitID", R("UnitID"))
                 cmd9.Parameters.AddWithValue("@BranchID", R("BranchID"))
+                cmd9.Transaction = Tr
                 cmd9.ExecuteNonQuery()
             Next
+            Tr.Commit()
         Catch ex As Exception
-
+            Tr.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            Exit Sub
         End Try
+        Finally
         Cn1.Close()
         Cn2.Close()
-        EditQtyStock()
+        End Try
+        If Not CBool(EditQtyStock()) Then Exit Sub
         MessageBox.Show(Clsmain.GetMsg("FinisedRotatPriceCost"), Clsmain.GetMsg("HeaderRepN"))
     End Sub
     Public Function GetSum(ByVal NoR As String)
@@ -392,7 +417,10 @@ Public Class FrmTransferBalance
                     Clsmain.UpdateBalanceQty(Val(Tb.Tables("OP").Rows(i)("Diff").ToString), Tb.Tables("OP").Rows(i)("WareHouseID").ToString, Tb.Tables("OP").Rows(i)("ItemID").ToString, Tb.Tables("OP").Rows(i)("BatchNo").ToString, Tb.Tables("OP").Rows(i)("BranchID").ToString)
                 End If
             Next
+            EditQtyStock = True
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+            EditQtyStock = False
         End Try
     End Function
 End Class
