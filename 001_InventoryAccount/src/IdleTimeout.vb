@@ -33,6 +33,7 @@ Public Class IdleTimeout : Implements IMessageFilter
     WithEvents tmr As System.Timers.Timer
 
     Dim TargetDateTime As DateTime
+    Private ReadOnly TargetLock As New Object
 
     ''' <summary>
     ''' Captured at construction, so create this on the screen thread; if Nothing, UserIsIdle is
@@ -62,7 +63,9 @@ Public Class IdleTimeout : Implements IMessageFilter
     Sub Reset()
         ' Example: with a 600 second timeout and input at second 0, the deadline is second 600 and
         ' the 5 second check raises the event between 600 and 605.
-        TargetDateTime = Date.Now.Add(IdleTimeoutDuration)
+        SyncLock TargetLock
+            TargetDateTime = Date.Now.Add(IdleTimeoutDuration)
+        End SyncLock
         tmr.Start()
     End Sub
 
@@ -75,7 +78,9 @@ Public Class IdleTimeout : Implements IMessageFilter
                 WM_LBUTTONDOWN, WM_LBUTTONUP, WM_LBUTTONDBLCLK, WM_RBUTTONDOWN, WM_RBUTTONUP, _
                 WM_RBUTTONDBLCLK, WM_MBUTTONDOWN, WM_MBUTTONUP, WM_MBUTTONDBLCLK, WM_MOUSEWHEEL
 
-                TargetDateTime = Date.Now.Add(IdleTimeoutDuration)
+                SyncLock TargetLock
+                    TargetDateTime = Date.Now.Add(IdleTimeoutDuration)
+                End SyncLock
 
         End Select
 
@@ -89,7 +94,10 @@ Public Class IdleTimeout : Implements IMessageFilter
     ''' </summary>
     Private Sub tmr_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles tmr.Elapsed
 
-        Dim RemainingIdleTime As TimeSpan = (TargetDateTime - DateTime.Now)
+        Dim RemainingIdleTime As TimeSpan
+        SyncLock TargetLock
+            RemainingIdleTime = (TargetDateTime - DateTime.Now)
+        End SyncLock
 
         If (RemainingIdleTime.TotalMilliseconds < 0) Then
 
