@@ -53,6 +53,7 @@ Partial Public Class MainMDI
         ' Must follow the BranchID update, since the permission row is looked up by user and
         ' branch.
         PermissionString = Clsmain.GetEnter6("UserDataPermission", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
+        PermissionStringHr = Clsmain.GetEnter6("UserDataPermissionHR", "PermssisonString", "UserID", UserLoginID, "BranchID", BranchID)
         SetThisFormPermissions()
         GetUserOthers()
         SetModuleValues()
