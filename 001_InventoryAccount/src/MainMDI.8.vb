@@ -14,9 +14,9 @@ Partial Public Class MainMDI
 
     Private Sub FrmReportQtyProduction_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmReportQtyProduction.Click
 
-        ' Every exception from constructing or showing the child is discarded by the empty Catch,
-        ' so a failed open gives the user no message. The same holds for every handler below that
-        ' uses Try.
+        ' Every exception from constructing or showing the child is shown to the user in a
+        ' message box. Other handlers below that use Try, apart from Help, discard theirs in an
+        ' empty Catch.
         Try
             ' There is no open-check, so each click adds another instance of this report. The same
             ' applies to every handler below that calls Show directly.
@@ -24,6 +24,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -344,10 +345,10 @@ Partial Public Class MainMDI
     Private Sub FrmHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FrmHelp.Click
         Try
             ' The path is built from the executable's folder, not the current directory. If
-            ' Help.chm is absent, Process.Start throws and the empty Catch hides it.
+            ' Help.chm is absent, Process.Start throws and the Catch shows the message.
             System.Diagnostics.Process.Start(Application.StartupPath & "\Help.chm")
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
