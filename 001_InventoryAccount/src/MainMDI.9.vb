@@ -45,14 +45,13 @@ Partial Public Class MainMDI
     End Sub
 
     Private Sub SalesmnComissionTotal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesmnComissionTotal.Click
-        ' Any exception from building or showing the report is discarded, so a failed open leaves
-        ' no message.
+        ' Any exception from building or showing the report is reported to the user in a message.
         Try
             Dim IC As New PointOfSales.FrmReportOfSalesInvoicesComission
             IC.MdiParent = Me
             IC.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -197,11 +196,11 @@ Partial Public Class MainMDI
             ' StartupPath has no trailing backslash, so the separator is written into the literal.
             ' The support program must sit in the same folder as the main executable.
             Dim ProName As String = Application.StartupPath + "\LANMEBEX-Support.exe"
-            ' If the file is missing, Process.Start throws, and the empty Catch drops the
-            ' exception, so the click shows nothing.
+            ' If the file is missing, Process.Start throws, and the Catch shows the exception
+            ' message to the user.
             System.Diagnostics.Process.Start(ProName)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -403,7 +402,7 @@ Partial Public Class MainMDI
 
             Fr.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
