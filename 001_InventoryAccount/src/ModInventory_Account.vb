@@ -76,7 +76,11 @@ Module ModInventory_Account
             End If
             ' The registry type follows the object's type, e.g. String becomes REG_SZ and Integer
             ' REG_DWORD.
-            s.SetValue(ValueName, Value)
+            Try
+                s.SetValue(ValueName, Value)
+            Finally
+                s.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
