@@ -352,6 +352,7 @@ Public Class FrmCostProduction
             BTNENABLEDTRUE()
             FillCom()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         Command.Dispose()
         Connection.Close()
@@ -468,12 +469,15 @@ Public Class FrmCostProduction
             Dim z As Integer = Command.ExecuteNonQuery()
             Clsmain.SaveAllTransfer("حذف حساب نوع تكاليف المنتج", 90, 2, IdNo, 0)
             If z > 0 Then
-                CLEARDATA()
+                Clsmain.DeleteGridRow(DataGridView2, DataGridView2.CurrentRow.Index)
                 FillCom()
             End If
         Catch ex As Exception
             MessageBox.Show(Clsmain.GetMsg("NotDeleteN"), Clsmain.GetMsg("HeaderRepN"))
             Exit Sub
+        Finally
+            Command.Dispose()
+            Connection.Close()
         End Try
     End Sub
     ''' <summary>
@@ -485,7 +489,7 @@ Public Class FrmCostProduction
             MessageBox.Show(Clsmain.GetMsg("SelectDeleteN"), Clsmain.GetMsg("HeaderRepN"))
             Exit Sub
         End If
-        Dim a As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        Dim a As String = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If a = MsgBoxResult.Yes Then
             Dim f As FrmConfimPasswordPIN
             If Not ClsPer.HasPermission(PermissionString, 581) Then
@@ -688,7 +692,11 @@ Public Class FrmCostProduction
                     Else
                         ' In edit mode the stored row is deleted from the database at once; Undo
                         ' does not bring it back.
-                        DELETEDRECORDONLY(DataGridView2.CurrentRow.Cells("CostNo").Value)
+                        If Convert.ToString(DataGridView2.CurrentRow.Cells("CostNo").Value) = "" Then
+                            Clsmain.DeleteGridRow(DataGridView2, e.RowIndex)
+                        Else
+                            DELETEDRECORDONLY(DataGridView2.CurrentRow.Cells("CostNo").Value)
+                        End If
                     End If
 
                 ElseIf e.ColumnIndex = DataGridView2.Columns("BtnAcc").Index.ToString Then
