@@ -102,12 +102,12 @@ Partial Public Class FrmEmployee
             ' Runs after the grid fill so the settings boxes are read for the same employee code.
             GetPeriodEmp()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Sub GetPeriodEmp()
+        Dim SqlConn As New SqlConnection
         Try
-            Dim SqlConn As New SqlConnection
             SqlConn.ConnectionString = SqlConstring
             Dim cmd As New SqlCommand()
             cmd.Connection = SqlConn
@@ -136,7 +136,9 @@ Partial Public Class FrmEmployee
             dr.Close()
             SqlConn.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            SqlConn.Close()
         End Try
     End Sub
 
@@ -206,6 +208,7 @@ Partial Public Class FrmEmployee
         ' The next ContractID is fetched on every call, even when the branch below updates an
         ' existing contract.
         Dim max As String = Clsmain.MaxRecord2("Contracts", "ContractID")
+        Dim oldConNo As String = TxtConNo.Text
         Dim SqlConn As New SqlConnection()
         SqlConn.ConnectionString = SqlConstring
         SqlConn.Open()
@@ -325,7 +328,8 @@ Partial Public Class FrmEmployee
 
 
         Catch ex As Exception
-
+            TxtConNo.Text = oldConNo
+            MessageBox.Show(ex.Message)
         End Try
         ' These run after the Try, whether or not the statement succeeded.
         cmd.Dispose()
