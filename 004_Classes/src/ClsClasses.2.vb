@@ -144,7 +144,8 @@ Partial Public Class ClsClasses
             RecSet.Close()
             MySQLConn.Close()
         Catch ex As Exception
-
+            If RecSet IsNot Nothing Then RecSet.Close()
+            If MySQLConn IsNot Nothing Then MySQLConn.Close()
         End Try
         Return MyRet
     End Function
@@ -612,9 +613,9 @@ Public Class ClsItems
     ''' When the item is not found, the fields keep their previous values.
     ''' </summary>
     Public Sub GetItemsData(ByVal ItemID As String)
+        Dim MySQLConn As New SqlConnection
         Try
 
-            Dim MySQLConn As New SqlConnection
             MySQLConn.ConnectionString = SqlConstring
             Dim MySQLCmd As New SqlCommand
             MySQLCmd.Connection = MySQLConn
@@ -634,6 +635,7 @@ Public Class ClsItems
             RecSet.Close()
             MySQLConn.Close()
         Catch ex As Exception
+            MySQLConn.Close()
         End Try
     End Sub
 
