@@ -40,8 +40,8 @@ Partial Public Class ClsClasses
     ''' Returns a one-element array, with "" when no invoice matches, or Nothing if any step throws.
     ''' </summary>
     Public Function GetQrCodeIn(ByVal ID As String)
+        Dim SqlCon As New SqlClient.SqlConnection
         Try
-            Dim SqlCon As New SqlClient.SqlConnection
             Dim cmd As SqlCommand
             Dim QrCode(0) As Object
             SqlCon.ConnectionString = SqlConstring
@@ -65,12 +65,14 @@ Partial Public Class ClsClasses
             SqlCon.Close()
             Return QrCode
         Catch ex As Exception
+        Finally
+            SqlCon.Close()
         End Try
     End Function
     Public Function GetEmailCompany()
+        Dim SqlCon As New SqlClient.SqlConnection
         Try
 
-            Dim SqlCon As New SqlClient.SqlConnection
             Dim cmd As SqlCommand
             Dim CompanyData(4) As Object
             SqlCon.ConnectionString = SqlConstring
@@ -107,6 +109,8 @@ Partial Public Class ClsClasses
             Return CompanyData
         Catch ex As Exception
 
+        Finally
+            SqlCon.Close()
         End Try
     End Function
     Public Function GetEmailTritle()
