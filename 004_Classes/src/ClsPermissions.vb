@@ -1021,7 +1021,7 @@ Public Class ClsPermissions
         'Bank Deposits
         BankDeposits = 769
         NewBankDeposits = 770
-        EditBankDeposits = 77
+        EditBankDeposits = 771
         DeleteBankDeposits = 772
         PrintBankDeposits = 773
 
