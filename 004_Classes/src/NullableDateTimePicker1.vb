@@ -280,10 +280,11 @@ Handles TxtDay.KeyPress, TxtYear.KeyPress, TxtMonth.KeyPress
             TxtMonth.SelectAll()
         ElseIf e.KeyCode = Keys.Down Then
 
+            If Not IsDate(TxtYear.Text & "/" & TxtMonth.Text & "/01") Then Exit Sub
             Dim fromDateT As Date
             fromDateT = CDate(TxtYear.Text & "/" & TxtMonth.Text & "/01")
 
-            If Val(TxtDay.Text) = 1 Then
+            If Val(TxtDay.Text) <= 1 Then
                 TxtDay.Text = Val(Cl.GetAnyDays(fromDateT, CalT))
 
                 TxtDay.SelectAll()
@@ -295,13 +296,14 @@ Handles TxtDay.KeyPress, TxtYear.KeyPress, TxtMonth.KeyPress
                 TxtDay.SelectAll()
             End If
         ElseIf e.KeyCode = Keys.Up Then
+            If Not IsDate(TxtYear.Text & "/" & TxtMonth.Text & "/01") Then Exit Sub
             Dim Dtf As Date
             Dtf = CDate(TxtYear.Text & "/" & TxtMonth.Text & "/01")
             If Val(TxtDay.Text) >= Val(Cl.GetAnyDays(Dtf, CalT)) Then
                 TxtDay.Text = "01"
                 TxtDay.SelectAll()
             Else
-                TxtDay.Text = TxtDay.Text + 1
+                TxtDay.Text = Val(TxtDay.Text) + 1
                 If Len(TxtDay.Text.Trim) = 1 Then
                     TxtDay.Text = "0" & TxtDay.Text
                 End If
@@ -352,7 +354,7 @@ Handles TxtDay.KeyPress, TxtYear.KeyPress, TxtMonth.KeyPress
 
             ' Stepping wraps: Down from 01 gives 12, Up from 12 gives 01. Single digits are padded
             ' so the box always shows two digits.
-            If Val(TxtMonth.Text) = 1 Then
+            If Val(TxtMonth.Text) <= 1 Then
                 TxtMonth.Text = "12"
             Else
                 TxtMonth.Text = TxtMonth.Text - 1
@@ -370,7 +372,7 @@ Handles TxtDay.KeyPress, TxtYear.KeyPress, TxtMonth.KeyPress
             If Val(TxtMonth.Text) = 12 Then
                 TxtMonth.Text = "01"
             Else
-                TxtMonth.Text = TxtMonth.Text + 1
+                TxtMonth.Text = Val(TxtMonth.Text) + 1
                 If Len(TxtMonth.Text.Trim) = 1 Then
                     TxtMonth.Text = "0" & TxtMonth.Text
                 End If
