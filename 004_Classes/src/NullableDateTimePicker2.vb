@@ -200,9 +200,9 @@ Public Class NullableDateTimePicker2
                         Dim MyMiladiD As Date
                         Try
                             MyD = TxtYear.Text & "/" & TxtMonth.Text & "/" & TxtDay.Text
-                            ' ParseExact needs a two-digit month and day, so "1445/3/05" fails and
-                            ' drops to the retries.
-                            MyMiladiD = Cl.GetDate(Date.ParseExact(MyD, "yyyy/MM/dd", CultureInfo.InvariantCulture))
+                            ' ParseExact takes a one- or two-digit month and day, so "1445/3/05"
+                            ' parses too.
+                            MyMiladiD = Cl.GetDate(Date.ParseExact(MyD, "yyyy/M/d", CultureInfo.InvariantCulture))
                         Catch ex As Exception
                             ' Retries with the day lowered by one, then by two, so a day the
                             ' Gregorian month lacks can still parse. For example, month 04 with
@@ -210,11 +210,11 @@ Public Class NullableDateTimePicker2
                             ' used.
                             Try
                                 MyD = TxtYear.Text & "/" & TxtMonth.Text & "/" & TxtDay.Text - 1
-                                MyMiladiD = Cl.GetDate(Date.ParseExact(MyD, "yyyy/MM/dd", CultureInfo.InvariantCulture))
+                                MyMiladiD = Cl.GetDate(Date.ParseExact(MyD, "yyyy/M/d", CultureInfo.InvariantCulture))
                             Catch exx As Exception
                                 Try
                                     MyD = TxtYear.Text & "/" & TxtMonth.Text & "/" & TxtDay.Text - 2
-                                    MyMiladiD = Cl.GetDate(Date.ParseExact(MyD, "yyyy/MM/dd", CultureInfo.InvariantCulture))
+                                    MyMiladiD = Cl.GetDate(Date.ParseExact(MyD, "yyyy/M/d", CultureInfo.InvariantCulture))
                                 Catch exx1 As Exception
                                     Dim d As Date = Date.Now
                                     MyMiladiD = d.ToString("yyyy/MM/dd", New CultureInfo("en-US"))
@@ -295,6 +295,7 @@ Public Class NullableDateTimePicker2
             TxtMonth.Focus()
             TxtMonth.SelectAll()
         ElseIf e.KeyCode = Keys.Down Then
+            Try
             Dim DAT As Date = CDate(TxtYear.Text & "/" & TxtMonth.Text & "/01")
             ' The code uses GetAnyDays(DAT, CalT) as the month's last day. Down from 1 wraps to
             ' it, and Up from it or beyond wraps to "01".
@@ -310,8 +311,11 @@ Public Class NullableDateTimePicker2
                 End If
                 TxtDay.SelectAll()
             End If
+            Catch ex As Exception
+            End Try
 
         ElseIf e.KeyCode = Keys.Up Then
+            Try
             Dim DAT As Date = CDate(TxtYear.Text & "/" & TxtMonth.Text & "/01")
             If Val(TxtDay.Text) >= Val(Cl.GetAnyDays(DAT, CalT)) Then
                 TxtDay.Text = "01"
@@ -323,6 +327,8 @@ Public Class NullableDateTimePicker2
                 End If
                 TxtDay.SelectAll()
             End If
+            Catch ex As Exception
+            End Try
 
         Else
             Try
@@ -370,10 +376,10 @@ Public Class NullableDateTimePicker2
             TxtYear.Focus()
             TxtYear.SelectAll()
         ElseIf e.KeyCode = Keys.Down Then
-            If Val(TxtMonth.Text) = 1 Then
+            If Val(TxtMonth.Text) <= 1 Then
                 TxtMonth.Text = "12"
             Else
-                TxtMonth.Text = TxtMonth.Text - 1
+                TxtMonth.Text = Val(TxtMonth.Text) - 1
                 If Len(TxtMonth.Text.Trim) = 1 Then
                     TxtMonth.Text = "0" & TxtMonth.Text
                 End If
@@ -385,7 +391,7 @@ Public Class NullableDateTimePicker2
             If Val(TxtMonth.Text) = 12 Then
                 TxtMonth.Text = "01"
             Else
-                TxtMonth.Text = TxtMonth.Text + 1
+                TxtMonth.Text = Val(TxtMonth.Text) + 1
                 If Len(TxtMonth.Text.Trim) = 1 Then
                     TxtMonth.Text = "0" & TxtMonth.Text
                 End If
@@ -406,9 +412,9 @@ Public Class NullableDateTimePicker2
     ''' </summary>
     Sub TransDay()
         Try
-            Dim DAT As Date = CDate(TxtYear.Text & "/" & TxtMonth.Text & "/01")
             If Len(TxtMonth.Text.ToString) = 2 Then
                 If Val(TxtMonth.Text) <= 12 And Val(TxtMonth.Text) >= 1 Then
+                    Dim DAT As Date = CDate(TxtYear.Text & "/" & TxtMonth.Text & "/01")
                     TxtYear.Text = GetDateN(DAT, "Y")
                     If Val(TxtDay.Text) <= Cl.GetAnyDays(DAT, CalT) Then
                     Else
