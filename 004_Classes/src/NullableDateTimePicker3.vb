@@ -7,6 +7,7 @@ Partial Public Class NullableDateTimePicker3
 
 
     Private Sub MaskedTextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaskedTextBox1.TextChanged
+        RaiseEvent TextChanged(Me, e)
         Try
             ' With no digits entered, the mask's literal colon remains, so a trimmed ":" counts as
             ' empty and is left as it is.
@@ -209,7 +210,7 @@ Partial Public Class NullableDateTimePicker3
         End Get
         Set(ByVal value As Nullable(Of Date))
             If IsDate(value) Then
-                MaskedTextBox1.Text = Convert.ToDateTime(value).ToString("yyyy/MM/dd")
+                MaskedTextBox1.Text = Convert.ToDateTime(value).ToString("HH:mm")
 
             Else
                 MaskedTextBox1.Text = ""
