@@ -147,9 +147,13 @@ Public Class NullableDateTimePicker4
         Set(ByVal value As DateTime?)
             ' Nothing or a non-date value clears the text, so HasDate then reads False.
             If IsDate(value) Then
-                Me.MaskedTextBox1.Text = Convert.ToDateTime(value).ToString("yyyy/MM/dd")
+                Me.MaskedTextBox1.Text = Convert.ToDateTime(value).ToString("HH:mm")
+                TxtHo.Text = Convert.ToDateTime(value).ToString("HH")
+                TxtMin.Text = Convert.ToDateTime(value).ToString("mm")
             Else
                 Me.MaskedTextBox1.Text = ""
+                TxtHo.Text = ""
+                TxtMin.Text = ""
                 Exit Property
             End If
           
