@@ -160,7 +160,7 @@ Partial Public Class NullableDateTimePicker5
         End Get
         Set(ByVal value As Nullable(Of DateTime))
             If IsDate(value) Then
-                MaskedTextBox1.Text = CDate(value).ToString("yyyy/MM/dd")
+                MaskedTextBox1.Text = CDate(value).ToString("HH:mm")
             Else
 
                 MaskedTextBox1.Text = ""
@@ -308,7 +308,7 @@ Partial Public Class NullableDateTimePicker5
             TxtHo.Focus()
             TxtHo.SelectAll()
         ElseIf e.KeyCode = Keys.Down Then
-            If Val(TxtMin.Text) = "1" Then
+            If Val(TxtMin.Text) = "0" Then
                 TxtMin.Text = "59"
             Else
                 TxtMin.Text = Val(TxtMin.Text) - 1
@@ -321,7 +321,7 @@ Partial Public Class NullableDateTimePicker5
             TxtMin.SelectAll()
         ElseIf e.KeyCode = Keys.Up Then
             If Val(TxtMin.Text) = "59" Then
-                TxtMin.Text = "01"
+                TxtMin.Text = "00"
             Else
                 TxtMin.Text = Val(TxtMin.Text) + 1
                 If Len(TxtMin.Text.Trim) = 1 Then
@@ -331,7 +331,7 @@ Partial Public Class NullableDateTimePicker5
             End If
             TxtMin.SelectAll()
         End If
-        If Len(TxtMin.Text) = 2 Then
+        If e.KeyCode <> Keys.Up AndAlso e.KeyCode <> Keys.Down AndAlso Len(TxtMin.Text) = 2 Then
 
             TxtHo.Focus()
             TxtHo.SelectAll()
