@@ -336,8 +336,12 @@ Public Class FrmNumbersPos
             If Val(LblDisPer.Text) > CInt(DisItem) Then
                 MessageBox.Show(Clsmain.GetMsg("DiscountNoN") & " (" & DisItem & ")%", Clsmain.GetMsg("HeaderRepN"))
             Else
-                BTNSAVEANDUPDATERECORD()
-                Me.Close()
+                Try
+                    BTNSAVEANDUPDATERECORD()
+                    Me.Close()
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
+                End Try
             End If
         Else
             ' Without the ID, nothing is written to the database. Quantity and discount are left
@@ -351,14 +355,14 @@ Public Class FrmNumbersPos
 #End Region
     ''' <summary>
     ''' Updates the single AllInvoicesDetails row whose ID is in TxtID. When no row matches, nothing
-    ''' changes. Any exception is dropped, and the form still closes afterwards.
+    ''' changes. Any exception is passed on to the caller, and the form stays open.
     ''' </summary>
     Private Sub BTNSAVEANDUPDATERECORD()
         Try
-            Dim cn As New SqlClient.SqlConnection
+            Using cn As New SqlClient.SqlConnection
             cn.ConnectionString = SqlConstring
             cn.Open()
-            Dim cmd As New SqlClient.SqlCommand
+            Using cmd As New SqlClient.SqlCommand
             cmd.Connection = cn
             cmd.CommandType = CommandType.Text
             cmd.CommandText = "Update AllInvoicesDetails set Price=@Price,TotalDetails=@TotalDetails,DiscountDetails=@DiscountDetails" & _
@@ -375,7 +379,10 @@ Public Class FrmNumbersPos
             Dim n As Integer = cmd.ExecuteNonQuery
             cmd.Dispose()
             cn.Close()
+            End Using
+            End Using
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 End Class
