@@ -130,6 +130,7 @@ Partial Public Class FrmOrderProduction
             BTNLASTRECORD()
             Beep()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         ' Runs after success or a caught failure, so the connection is closed either way.
         SqlCom.Dispose()
