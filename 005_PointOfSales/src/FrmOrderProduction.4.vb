@@ -188,6 +188,9 @@ L1:
                     If TxtInvoiceNo.ReadOnly = True Then
                         GoTo L1
                     Else
+                        SqlTran.Rollback()
+                        cmd.Dispose()
+                        ConnCmd.Close()
                         Exit Sub
                     End If
                 Else
@@ -352,7 +355,8 @@ L1:
         Catch ex As Exception
             ' Rolling back drops the delete and all inserts together, so a failed edit leaves the
             ' previous order as it was.
-            SqlTran.Rollback()
+            If SqlTran.Connection IsNot Nothing Then SqlTran.Rollback()
+            MsgBox(ex.Message)
         End Try
         cmd.Dispose()
         ConnCmd.Close()
