@@ -12,11 +12,12 @@ Partial Public Class FrmOrderProduction
         End If
         ' Users without permission 581 must pass the PIN dialog. A result of 0 cancels the edit.
         If (Not HasPermission(PermissionString, 581)) Then
-            Dim frm As New Classes.FrmConfimPasswordPIN
-            frm.ShowDialog()
-            If frm.P = 0 Then
-                Exit Sub
-            End If
+            Using frm As New Classes.FrmConfimPasswordPIN
+                frm.ShowDialog()
+                If frm.P = 0 Then
+                    Exit Sub
+                End If
+            End Using
         End If
         ' The before-edit snapshot below is taken after the grid is reloaded. It records the saved
         ' date, net amount and line count before the user changes anything.
