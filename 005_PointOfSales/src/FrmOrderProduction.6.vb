@@ -18,7 +18,7 @@ Partial Public Class FrmOrderProduction
             Using Sqlcon As New SqlConnection(SqlConstring)
                 Sqlcon.Open()
                 For Each row As DataGridViewRow In DGVINVOICER.Rows
-                    If row.Cells("ItemIDR").Value.ToString <> "" Then
+                    If Convert.ToString(row.Cells("ItemIDR").Value) <> "" Then
                         Using sqlcom As New SqlCommand("Select  Count(*) from Quantity where ItemID=@ItemID and WareHouseID=@WareHouseID and BranchID=@BranchID and BatchNo=@BatchNo", Sqlcon)
                             sqlcom.Parameters.AddWithValue("@ItemID", Convert.ToString(row.Cells("ItemIDR").Value))
                             sqlcom.Parameters.AddWithValue("@WareHouseID", row.Cells("WarehouseIDR").Value)
@@ -35,6 +35,7 @@ Partial Public Class FrmOrderProduction
                 Next
             End Using
         Catch ex As Exception
+            ValtionItemFound = False
 
         End Try
 
@@ -286,6 +287,8 @@ Partial Public Class FrmOrderProduction
             BtnPrint.Enabled = True
 
         Catch ex As Exception
+            BtnPrint.Enabled = True
+            MessageBox.Show(ex.Message)
 
         End Try
     End Function
