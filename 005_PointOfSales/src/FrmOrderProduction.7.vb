@@ -43,6 +43,7 @@ Partial Class FrmOrderProduction
                                 CmbUnitName.Focus()
                                 CmbBatchNo.SelectedValue = FrmSearch.BacthSearchNo
                             End If
+                            FrmSearch.Dispose()
                         End If
                     End If
                 Else
@@ -72,6 +73,7 @@ Partial Class FrmOrderProduction
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -430,9 +432,9 @@ Partial Class FrmOrderProduction
                     ' save rolls back.
                     If Val(Row.Cells("Amount").Value.ToString()) > 0 Then
                         Cmd.Parameters(0).Value = Row.Cells("CostNo").Value.ToString()
-                        Cmd.Parameters(1).Value = Val(Row.Cells("CostPercent").Value.ToString())
+                        Cmd.Parameters(1).Value = Val(Convert.ToString(Row.Cells("CostPercent").Value))
                         Cmd.Parameters(2).Value = Val(Row.Cells("Amount").Value.ToString())
-                        Cmd.Parameters(3).Value = Row.Cells("Notes").Value.ToString()
+                        Cmd.Parameters(3).Value = Convert.ToString(Row.Cells("Notes").Value)
                         Cmd.Parameters(4).Value = TxtID.Text
                         Cmd.Parameters(5).Value = ModPointOfSales.BranchID
                         Result = Cmd.ExecuteNonQuery()
@@ -444,6 +446,7 @@ Partial Class FrmOrderProduction
             Trans.Commit()
         Catch ex As Exception
             Trans.Rollback()
+            MessageBox.Show(ex.Message)
         End Try
         Cmd.Dispose()
         Con.Close()
