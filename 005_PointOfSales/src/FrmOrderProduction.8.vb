@@ -415,7 +415,7 @@ Partial Public Class FrmOrderProduction
 
     Private Sub LoadDispayInvoicesReturn()
         Try
-            Dim myConnection As New SqlConnection
+            Using myConnection As New SqlConnection
             myConnection.ConnectionString = SqlConstring
             Dim MyCommand As New SqlCommand
             MyCommand.Connection = myConnection
@@ -455,7 +455,9 @@ Partial Public Class FrmOrderProduction
             FillData()
             myReader.Close()
             myConnection.Close()
+            End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
 
