@@ -128,7 +128,7 @@ Partial Public Class FrmOrderProduction
                     ' prompt.
                     BID = Val(GetBookingPurduction)
                     If BID <> "0" Then
-                        YN = MessageBox.Show(Clsmain.GetMsg("ProdcutionTransfer") + BID + vbCrLf + Clsmain.GetMsg("ConN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3)
+                        YN = MessageBox.Show(Clsmain.GetMsg("ProdcutionTransfer") + BID + vbCrLf + Clsmain.GetMsg("ConN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                         ' Yes loads the booking even though a production transfer already exists.
                         ' Any other answer leaves the form unchanged.
                         If YN = vbYes Then
@@ -141,7 +141,7 @@ Partial Public Class FrmOrderProduction
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -282,7 +282,7 @@ Partial Public Class FrmOrderProduction
                     CmbItemNameMr.Text = FItem.ItemSearchName
                     WareID = FItem.WareSearchNo
                     CmbUnitNameMr.Focus()
-                    CmbItemNoMr.SelectedValue = FItem.BacthSearchNo
+                    CmbBatchNoR.SelectedValue = FItem.BacthSearchNo
                 End If
         End Select
     End Sub
