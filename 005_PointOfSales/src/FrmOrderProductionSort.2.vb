@@ -106,9 +106,10 @@ Partial Public Class FrmOrderProductionSort
     End Function
 
     Private Sub LoadDispayInvoices()
+        Dim SQLCon As New SqlConnection
+        Dim sdr As SqlDataReader = Nothing
         Try
             Dim GetDocNo As String = ""
-            Dim SQLCon As New SqlConnection
             SQLCon.ConnectionString = SqlConstring
             SQLCon.Open()
             Dim Sqlcom As New SqlCommand
@@ -122,7 +123,7 @@ Partial Public Class FrmOrderProductionSort
             Sqlcom.Parameters.AddWithValue("@BranchID", BranchID)
             Sqlcom.Parameters.AddWithValue("@FinancialID", FinancialID)
             Sqlcom.Parameters.AddWithValue("@InvoiceCode", TxtID.Text)
-            Dim sdr As SqlDataReader = Sqlcom.ExecuteReader()
+            sdr = Sqlcom.ExecuteReader()
 
             If sdr.Read Then
 
@@ -177,6 +178,9 @@ Partial Public Class FrmOrderProductionSort
             PostDone()
         Catch ex As Exception
 
+        Finally
+            If sdr IsNot Nothing Then sdr.Close()
+            SQLCon.Close()
         End Try
     End Sub
 
@@ -388,6 +392,8 @@ Partial Public Class FrmOrderProductionSort
     ''' exception stops reading, but rows already added stay in the table.
     ''' </summary>
     Sub GetMatrialsItems(ByVal ItemsID As String, ByVal Qty As String, ByVal QtyF As String, ByVal PriceIt As String)
+        Dim SQLCon As New SqlConnection
+        Dim sdr As SqlDataReader = Nothing
         Try
 
             Dim ItemNameTabel As String = ""
@@ -410,7 +416,6 @@ Partial Public Class FrmOrderProductionSort
             End If
 
             Dim TotalQTy As String = ""
-            Dim SQLCon As New SqlConnection
             SQLCon.ConnectionString = SqlConstring
             SQLCon.Open()
             Dim Sqlcom As New SqlCommand
@@ -418,7 +423,7 @@ Partial Public Class FrmOrderProductionSort
             Sqlcom.CommandText = "Select ItemID," & ItemNameTabel & " as ItemName,BranchID,UnitID," & MNameTabel & " as MName,Qty,WareHouseID," & WarehoureNameTabel & " as BWBrWaName,BatchNo,UnitPriceAverage from View_Complex where JoinItem=@JoinItem and BranchID=@BranchID "
             Sqlcom.Parameters.AddWithValue("@JoinItem", ItemsID)
             Sqlcom.Parameters.AddWithValue("@BranchID", BranchID)
-            Dim sdr As SqlDataReader = Sqlcom.ExecuteReader()
+            sdr = Sqlcom.ExecuteReader()
             While sdr.Read
                 ' When X is False, material quantities start at 0. Otherwise they are read back
                 ' from the saved invoice details.
@@ -506,6 +511,9 @@ Partial Public Class FrmOrderProductionSort
             SQLCon.Close()
         Catch ex As Exception
 
+        Finally
+            If sdr IsNot Nothing Then sdr.Close()
+            SQLCon.Close()
         End Try
     End Sub
 
@@ -514,9 +522,10 @@ Partial Public Class FrmOrderProductionSort
     ''' unit, warehouse and batch. It returns "0" when no row matches or the query fails.
     ''' </summary>
     Public Function GetEnter8(ByVal IR As String, ByVal IP As String, ByVal U As String, ByVal WareID As String, ByVal BatchNo As String)
+        Dim Sqlsm As New SqlConnection
+        Dim sdr As SqlDataReader = Nothing
         Try
             GetEnter8 = "0"
-            Dim Sqlsm As New SqlConnection
             Sqlsm.ConnectionString = SqlConstring
             Dim Sqlcm As New SqlCommand
             Sqlcm.Connection = Sqlsm
@@ -529,7 +538,7 @@ Partial Public Class FrmOrderProductionSort
             Sqlcm.Parameters.AddWithValue("@UnitID", U)
             Sqlcm.Parameters.AddWithValue("@WarehouseID", WareID)
             Sqlcm.Parameters.AddWithValue("@BatchNo", BatchNo)
-            Dim sdr As SqlDataReader = Sqlcm.ExecuteReader()
+            sdr = Sqlcm.ExecuteReader()
             If sdr.Read Then
                 GetEnter8 = Val(sdr("Quantity"))
             End If
@@ -539,6 +548,9 @@ Partial Public Class FrmOrderProductionSort
             Sqlsm.Close()
         Catch ex As Exception
 
+        Finally
+            If sdr IsNot Nothing Then sdr.Close()
+            Sqlsm.Close()
         End Try
     End Function
 
