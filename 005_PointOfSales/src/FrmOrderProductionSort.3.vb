@@ -160,7 +160,7 @@ Partial Public Class FrmOrderProductionSort
                 DeleteROW = ""
                 DeleteROW = e.RowIndex.ToString
                 If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index Then
-                    Result = MessageBox.Show(GetMsg("DeleteN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                    Result = MessageBox.Show(GetMsg("DeleteN"), GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                     ' A result of 6 is DialogResult.Yes.
                     If Result = 6 Then
                         ' The row is removed first, so the data, prices and totals rebuilt after
@@ -212,43 +212,44 @@ Partial Public Class FrmOrderProductionSort
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         If keyData = Keys.F8 Then
-            If BtnDelete.Enabled = True Then DELETERECORDmESSGE() Else
+            If BtnDelete.Enabled = True Then DELETERECORDmESSGE() : Return True Else
 
         End If
         If keyData = Keys.F2 Then
-            If BtnNew.Enabled = True Then NEWRECORD() Else
+            If BtnNew.Enabled = True Then NEWRECORD() : Return True Else
             End If
         If keyData = Keys.F6 Then
-            If BtnUndo.Enabled = True Then BTNUNDORECORD() Else
+            If BtnUndo.Enabled = True Then BTNUNDORECORD() : Return True Else
             End If
 
         If keyData = Keys.F7 Then
-            If BtnFind.Enabled = True Then BTNFINDRECORD() Else
+            If BtnFind.Enabled = True Then BTNFINDRECORD() : Return True Else
             End If
 
         If keyData = Keys.F3 Then
-            If BtnEdit.Enabled = True Then BTNEDITRECORD() Else
+            If BtnEdit.Enabled = True Then BTNEDITRECORD() : Return True Else
 
             End If
 
 
         If keyData = Keys.F4 Then
-            If BtnPrint.Enabled = True Then BTNPRINTED() Else
+            If BtnPrint.Enabled = True Then BTNPRINTED() : Return True Else
 
             End If
 
 
         If keyData = Keys.F5 Then
-            If BtnSave.Enabled = True Then BTNSAVEANDUPDATERECORD() Else
+            If BtnSave.Enabled = True Then BTNSAVEANDUPDATERECORD() : Return True Else
 
             End If
 
 
         If keyData = Keys.Escape Then
-            If BtnExit.Enabled = True Then Close() Else
+            If BtnExit.Enabled = True Then Close() : Return True Else
 
             End If
 
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
     ''' <summary>
@@ -419,6 +420,9 @@ Partial Public Class FrmOrderProductionSort
             CmbUpdatePrice.SelectedIndex = 0
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            BTNENABLEDTRUE()
+            BTNLASTRECORD()
         End Try
     End Sub
     Private Sub CLEARDATA()
