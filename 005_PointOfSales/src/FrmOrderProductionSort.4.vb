@@ -133,9 +133,9 @@ Partial Public Class FrmOrderProductionSort
             BTNLASTRECORD()
             Beep()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
-        ' These run whether or not the delete succeeded, because the Catch swallows every error.
+        ' These run whether or not the delete succeeded, because the Catch handles every error.
         cmd.Dispose()
         cn.Close()
     End Sub
