@@ -98,11 +98,11 @@ Partial Public Class FrmOrderProductionSort
                 DGVINVOICE.Rows(ROW).Cells("QuantityBouns").Value = Val(TxtBounQty.Text)
                 ' Totals are rounded to 3 decimals. For example, quantity 2.5 at price 4 gives a
                 ' total of 10.000, and with a discount of 1 the net is 9.000.
+                DGVINVOICE.Rows(ROW).Cells("Price").Value = System.Math.Round(Val(TxtPrice.Text), 3)
                 DGVINVOICE.Rows(ROW).Cells("TotalDetails").Value = System.Math.Round(Val(DGVINVOICE.Rows(ROW).Cells("Quantity").Value) * Val(DGVINVOICE.Rows(ROW).Cells("Price").Value), 3)
                 DGVINVOICE.Rows(ROW).Cells("NetDetails").Value = System.Math.Round(Val((Val(DGVINVOICE.Rows(ROW).Cells("Quantity").Value) * Val(DGVINVOICE.Rows(ROW).Cells("Price").Value)) - Val(DGVINVOICE.Rows(ROW).Cells("DiscountDetails").Value)), 3)
                 DGVINVOICE.Rows(ROW).Cells("QuantityFull").Value = Val(TxtQtyFill.Text)
                 DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = System.Math.Round(Val(TxtPriceCost.Text), 3)
-                DGVINVOICE.Rows(ROW).Cells("Price").Value = System.Math.Round(Val(TxtPrice.Text), 3)
 
                 ' On replace, OtherPrice is set to the new quantity. In the merge branch it
                 ' accumulates instead.
@@ -120,17 +120,17 @@ Partial Public Class FrmOrderProductionSort
                 DGVINVOICE.Rows(ROW).Cells("BatchNo").Value = CmbBatchNo.SelectedValue
                 DGVINVOICE.Rows(ROW).Cells("Quantity").Value = (DGVINVOICE.Rows(ROW).Cells("Quantity").Value) + Val(TxtQty.Text)
                 DGVINVOICE.Rows(ROW).Cells("QuantityBouns").Value = (DGVINVOICE.Rows(ROW).Cells("QuantityBouns").Value) + Val(TxtBounQty.Text)
+                DGVINVOICE.Rows(ROW).Cells("Price").Value = System.Math.Round(Val(TxtPrice.Text), 3)
                 DGVINVOICE.Rows(ROW).Cells("TotalDetails").Value = System.Math.Round(Val(DGVINVOICE.Rows(ROW).Cells("Quantity").Value) * Val(DGVINVOICE.Rows(ROW).Cells("Price").Value), 3)
                 DGVINVOICE.Rows(ROW).Cells("NetDetails").Value = System.Math.Round(Val((Val(DGVINVOICE.Rows(ROW).Cells("Quantity").Value) * Val(DGVINVOICE.Rows(ROW).Cells("Price").Value)) - Val(DGVINVOICE.Rows(ROW).Cells("DiscountDetails").Value)), 3)
                 DGVINVOICE.Rows(ROW).Cells("QuantityFull").Value = Val(TxtQtyFill.Text)
                 DGVINVOICE.Rows(ROW).Cells("CostPrice").Value = System.Math.Round(Val(TxtPriceCost.Text), 3)
-                DGVINVOICE.Rows(ROW).Cells("Price").Value = System.Math.Round(Val(TxtPrice.Text), 3)
                 DGVINVOICE.Rows(ROW).Cells("OtherPrice").Value += Val(TxtQty.Text)
 
             End If
             ClearText()
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Function
@@ -169,7 +169,7 @@ Partial Public Class FrmOrderProductionSort
         Try
             IsValis = ""
             For Each dr As DataGridViewRow In DGVINVOICE.Rows
-                If dr.Cells("ItemID").Value = i And dr.Cells("WareHouseID").Value = i2 And dr.Cells("BatchNo").Value = i3 Then
+                If dr.Cells("ItemID").Value = i And If(IsDBNull(dr.Cells("WareHouseID").Value), "", dr.Cells("WareHouseID").Value) = i2 And If(IsDBNull(dr.Cells("BatchNo").Value), "", dr.Cells("BatchNo").Value) = i3 Then
                     Dim inty As Int32 = dr.Cells("ItemID").RowIndex
                     IsValis = inty.ToString
                     Exit For
@@ -319,7 +319,7 @@ Partial Public Class FrmOrderProductionSort
             CmbBatchNo.Visible = False
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
     End Sub
