@@ -3,6 +3,7 @@ Partial Public Class FrmOrderProductionSort
     Inherits System.Windows.Forms.Form
 
     Public Function BTNPRINTED()
+        Dim ReportShown As Boolean = False
 
 
         Try
@@ -11,8 +12,8 @@ Partial Public Class FrmOrderProductionSort
             ' The copy counter goes up before the report is built, and the new value is passed as
             ' CopyNo at 57.
             LblCopyNo.Text = Val(LblCopyNo.Text) + 1
-            ' The button is re-enabled only at 78. An exception before that point leaves it
-            ' disabled.
+            ' The button is re-enabled at 78, or in the Catch if an exception occurs before that
+            ' point.
             BtnPrint.Enabled = False
 
             ' The summary report keeps only rows whose ProductItem is '0'. The work report at 88
@@ -55,11 +56,17 @@ Partial Public Class FrmOrderProductionSort
                 End If
             End If
             frmrpt.Show()
+            ReportShown = True
             ' This runs only after the report form is shown, and only if nothing earlier threw.
             Clsmain.UpdateCopayInNo(TxtInvoiceNo.Text, BranchID, "28")
 
             BtnPrint.Enabled = True
         Catch ex As Exception
+            If Not ReportShown Then
+                LblCopyNo.Text = Val(LblCopyNo.Text) - 1
+            End If
+            BtnPrint.Enabled = True
+            MessageBox.Show(ex.Message)
         End Try
 
     End Function
@@ -103,6 +110,7 @@ Partial Public Class FrmOrderProductionSort
 
             frmrpt.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Function
@@ -110,7 +118,7 @@ Partial Public Class FrmOrderProductionSort
         ' Parses TxtID as an invariant-culture decimal and writes it back the same way, so only a
         ' number is pasted into the SQL at 45 and 88. For example, "1e3" becomes "1000", "12.50"
         ' stays "12.50", and "1,000" or an empty box throws FormatException, which the callers'
-        ' Try swallows, so no report opens.
+        ' Try catches and shows as a message, so no report opens.
         Return Decimal.Parse(TxtID.Text, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
     End Function
     Private Sub TxtInvoiceNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtInvoiceNo.KeyDown
