@@ -106,6 +106,7 @@ Partial Public Class FrmOrderProductionSort
             frm.GetValue3(11, Enterd2, CashierFooter)
             frm.Show()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Function
@@ -183,13 +184,13 @@ Partial Public Class FrmOrderProductionSort
 
             For Each Row In DGVINVOICEE.Rows
                 If Row.IsNewRow = False Then
-                    ' Only rows with a positive Amount are stored. A cell whose Value is Nothing
+                    ' Only rows with a positive Amount are stored. An Amount whose Value is Nothing
                     ' throws on ToString, which rolls back the whole save.
                     If Val(Row.Cells("Amount").Value.ToString) > 0 Then
-                        Cm.Parameters(0).Value = Row.Cells("CostNo").Value.ToString
-                        Cm.Parameters(1).Value = Val(Row.Cells("CostPercent").Value.ToString)
+                        Cm.Parameters(0).Value = Convert.ToString(Row.Cells("CostNo").Value)
+                        Cm.Parameters(1).Value = Val(Convert.ToString(Row.Cells("CostPercent").Value))
                         Cm.Parameters(2).Value = Val(Row.Cells("Amount").Value.ToString)
-                        Cm.Parameters(3).Value = Row.Cells("Notes").Value.ToString
+                        Cm.Parameters(3).Value = Convert.ToString(Row.Cells("Notes").Value)
 
                         Cm.Parameters(4).Value = TxtID.Text
                         Cm.Parameters(5).Value = BranchID
@@ -203,6 +204,7 @@ Partial Public Class FrmOrderProductionSort
             End If
         Catch ex As Exception
             Tr.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         Cm.Dispose()
         Cn.Close()
@@ -278,7 +280,11 @@ Partial Public Class FrmOrderProductionSort
                 ' Unit cost over the whole quantity. Example: TotalDetails 80 plus OtherPrice 20
                 ' over PriceP 10 gives 10.000. This must run after TotalDetails and OtherPrice are
                 ' filled above.
-                Row.Cells("Price").Value = Math.Round(((Val(Row.Cells("TotalDetails").Value) + Val(Row.Cells("OtherPrice").Value)) / PriceP), 3)
+                If Val(PriceP) = 0 Then
+                    Row.Cells("Price").Value = 0
+                Else
+                    Row.Cells("Price").Value = Math.Round(((Val(Row.Cells("TotalDetails").Value) + Val(Row.Cells("OtherPrice").Value)) / PriceP), 3)
+                End If
             End If
         Next
     End Function
