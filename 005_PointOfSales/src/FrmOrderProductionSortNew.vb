@@ -2,6 +2,8 @@ Imports System.Data.SqlClient
 Partial Public Class FrmOrderProductionSort
     Inherits System.Windows.Forms.Form
 
+    Private PriceUpdateFailed As Boolean
+
     Private Sub TxtPrice_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TxtPrice.KeyUp
         On Error Resume Next
         Select Case e.KeyCode
@@ -185,9 +187,12 @@ Partial Public Class FrmOrderProductionSort
                 ' would raise sales, average and cost prices by that fraction, e.g. 0.1 for 10%.
                 Dim PricePercentageAmM As Double = 0
                 ' Sales, average and cost prices are written one after another, each with its own
-                ' connection. The invoice is flagged only after all three have run, even if one of
-                ' them stopped early on an error.
+                ' connection. A failure of the sales prices stops here, so that the invoice can be
+                ' repriced again; from the average on, which a second run would blend again, the
+                ' invoice is flagged after all three have run, and each failure is shown.
+                PriceUpdateFailed = False
                 UpdateAllPrice(PricePercentageAmM)
+                If PriceUpdateFailed Then Exit Sub
 
                 UpdatePriceAverAge(PricePercentageAmM)
                 UpdatePriceCostOnly(PricePercentageAmM)
@@ -278,7 +283,10 @@ Partial Public Class FrmOrderProductionSort
             End If
 
         Catch ex As Exception
-
+            PriceUpdateFailed = True
+            MessageBox.Show(ex.Message)
+        Finally
+            ConnectionInvoice.Close()
         End Try
 
     End Sub
@@ -332,7 +340,10 @@ Partial Public Class FrmOrderProductionSort
             End If
 
         Catch ex As Exception
-
+            PriceUpdateFailed = True
+            MessageBox.Show(ex.Message)
+        Finally
+            ConnectionInvoice.Close()
         End Try
 
     End Sub
@@ -374,7 +385,10 @@ Partial Public Class FrmOrderProductionSort
             If Row > 0 Then
             End If
         Catch ex As Exception
-
+            PriceUpdateFailed = True
+            MessageBox.Show(ex.Message)
+        Finally
+            ConnectionInvoice.Close()
         End Try
 
     End Sub
@@ -395,8 +409,8 @@ Partial Public Class FrmOrderProductionSort
     End Function
 
     Public Sub UpdatePriceInvoice()
+        Dim ConnectionInvoice As New SqlClient.SqlConnection
         Try
-            Dim ConnectionInvoice As New SqlClient.SqlConnection
             ConnectionInvoice.ConnectionString = SqlConstring
             If ConnectionInvoice.State = ConnectionState.Closed Then ConnectionInvoice.Open()
             Dim cmdToINVOICE As New SqlClient.SqlCommand
@@ -408,7 +422,10 @@ Partial Public Class FrmOrderProductionSort
             cmdToINVOICE.Parameters.AddWithValue("@InvoiceCode", TxtID.Text)
             Dim result As Integer = cmdToINVOICE.ExecuteNonQuery()
         Catch ex As Exception
-
+            PriceUpdateFailed = True
+            MessageBox.Show(ex.Message)
+        Finally
+            ConnectionInvoice.Close()
         End Try
     End Sub
 
