@@ -320,12 +320,14 @@ tryagain2:
     Private Sub TxtCash_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtAmountCash.TextChanged
         If Val(TxtAmountCash.Text) > Val(TxtNet.Text) Then
             ' Assigning Text re-enters this handler. The second pass finds the value in range and
-            ' already rounded, so it stops. Every change is rewritten, for example 12.345 becomes
-            ' 12.35.
+            ' already rounded, so it stops. A value with more than two decimals is rewritten, for
+            ' example 12.345 becomes 12.35.
             TxtAmountCash.Text = Math.Round(Val(TxtNet.Text), 2)
             TxtAmountCash.SelectAll()
         Else
-            TxtAmountCash.Text = Math.Round(Val(TxtAmountCash.Text), 2)
+            If Math.Round(Val(TxtAmountCash.Text), 2) <> Val(TxtAmountCash.Text) Then
+                TxtAmountCash.Text = Math.Round(Val(TxtAmountCash.Text), 2)
+            End If
         End If
         ' Any edit to the split clears the tendered amount, so the cashier enters it again against
         ' the new split.
@@ -337,7 +339,9 @@ tryagain2:
             TxtAmoutBank.Text = Math.Round(Val(TxtNet.Text), 2)
             TxtAmoutBank.SelectAll()
         Else
-            TxtAmoutBank.Text = Math.Round(Val(TxtAmoutBank.Text), 2)
+            If Math.Round(Val(TxtAmoutBank.Text), 2) <> Val(TxtAmoutBank.Text) Then
+                TxtAmoutBank.Text = Math.Round(Val(TxtAmoutBank.Text), 2)
+            End If
         End If
 
         ' Cash takes whatever bank and points leave: net 100, bank 30 and points 5 give cash 65.
