@@ -162,12 +162,15 @@ Partial Public Class FrmProductionExpenses
                 CmbTypeInvoice.SelectedIndex() = Rd("DisType").ToString
             End If
             Rd.Close()
+            CRP.Close()
             ' "S" reloads the saved amounts for this record, while "N" recomputes them from the
             ' trial balance.
             Call FillGridEx("S")
             Call RefreshAllData()
             Call SetThisFormPermissions()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Call SetThisFormPermissions()
 
         End Try
     End Sub
@@ -191,6 +194,7 @@ Partial Public Class FrmProductionExpenses
             Ad.Fill(TbR)
             DGVINVOICM.DataSource = TbR
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -214,6 +218,7 @@ Partial Public Class FrmProductionExpenses
             Ad.Fill(TbC)
             DGVINVOICEC.DataSource = TbC
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
