@@ -177,7 +177,7 @@ Partial Public Class FrmProductionExpenses
 #Region "Delete"
 
     ''' <summary>
-    ''' Unlike the save, this runs without a transaction. Any error is swallowed without a message,
+    ''' Unlike the save, this runs without a transaction. Any error is shown in a message,
     ''' and the connection is still closed below.
     ''' </summary>
     Sub DeleteExpress()
@@ -202,6 +202,7 @@ Partial Public Class FrmProductionExpenses
             BTNLASTRECORD()
             Beep()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
 
         oCmd.Dispose()
@@ -312,7 +313,8 @@ Partial Public Class FrmProductionExpenses
             End If
 
         Catch ex As Exception
-            Transactions.Rollback()
+            If Transactions.Connection IsNot Nothing Then Transactions.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
 
         End Try
         oCmd.Dispose()
