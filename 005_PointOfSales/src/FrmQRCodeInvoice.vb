@@ -28,20 +28,26 @@ Public Class FrmQRCodeInvoice
             Dim filter As String = "Select QrCode from AllInvoices Where InvoiceCode=@InvoiceCode"
             If CONN.State = ConnectionState.Open Then CONN.Close()
             CONN.Open()
-            Dim cmd As New SqlCommand(filter, CONN)
-            cmd.Parameters.AddWithValue("@InvoiceCode", ID)
-            Dim buffer As Byte()
-            Dim stream As MemoryStream
-            ' No matching row yields Nothing, which fails at the length check and is caught,
-            ' leaving the box empty.
-            buffer = DirectCast(cmd.ExecuteScalar(), Byte())
-            If buffer.Length > 0 Then
-                stream = New MemoryStream(buffer, True)
-                stream.Write(buffer, 0, buffer.Length)
-                PCItems.Image = New Bitmap(stream)
-                stream.Close()
-            End If
-            CONN.Close()
+            Try
+                Using cmd As New SqlCommand(filter, CONN)
+                    cmd.Parameters.AddWithValue("@InvoiceCode", ID)
+                    Dim buffer As Byte()
+                    Dim stream As MemoryStream
+                    ' No matching row yields Nothing, which fails at the length check and is caught,
+                    ' leaving the box empty.
+                    buffer = DirectCast(cmd.ExecuteScalar(), Byte())
+                    If buffer.Length > 0 Then
+                        stream = New MemoryStream(buffer, True)
+                        stream.Write(buffer, 0, buffer.Length)
+                        Using img As New Bitmap(stream)
+                            PCItems.Image = New Bitmap(img)
+                        End Using
+                        stream.Close()
+                    End If
+                End Using
+            Finally
+                CONN.Close()
+            End Try
         Catch ex As Exception
 
         End Try
