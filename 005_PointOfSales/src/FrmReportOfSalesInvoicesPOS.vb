@@ -178,11 +178,13 @@ Public Class FrmReportOfSalesInvoicesPOS
     End Sub
     Private Sub UpdateCloseInvoice()
         Try
-            Dim dbConection As New SqlConnection
+            Using dbConection As New SqlConnection
             dbConection.ConnectionString = SqlConstring
             dbConection.Open()
+            Dim Tr As SqlTransaction = dbConection.BeginTransaction()
             Dim cmd As New SqlCommand
             cmd.Connection = (dbConection)
+            cmd.Transaction = Tr
             cmd.CommandType = CommandType.Text
             cmd.Parameters.Clear()
             Dim RAffected As Integer
@@ -206,11 +208,15 @@ Public Class FrmReportOfSalesInvoicesPOS
                     End If
                 End If
             Next
+            Tr.Commit()
             cmd.Dispose()
             dbConection.Close()
+            End Using
             ' The refill makes closed invoices show their new BookMark state.
             Call FillGridSearch()
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Call FillGridSearch()
         End Try
     End Sub
 
