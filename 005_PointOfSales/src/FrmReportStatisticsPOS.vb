@@ -96,8 +96,8 @@ Public Class FrmReportStatisticsPOS
             FTime = ""
             TTime = ""
 
-            FTime = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            TTime = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            FTime = DTFrom.Text & " " & FromTime.Text
+            TTime = DTTo.Text & " " & ToTime.Text
 
             ' A picker whose trimmed text is "/  /" counts as empty. If either date is empty, no
             ' date or time range is applied. The bounds are compared as text against DateGr + ' '
@@ -464,8 +464,8 @@ Public Class FrmReportStatisticsPOS
 
             Dim RepTitle As String = ""
 
-            FTime = Format("yyyy/MM/dd HH:mm", DTFrom.Text & " " & FromTime.Text)
-            TTime = Format("yyyy/MM/dd HH:mm", DTTo.Text & " " & ToTime.Text)
+            FTime = DTFrom.Text & " " & FromTime.Text
+            TTime = DTTo.Text & " " & ToTime.Text
 
             ' Only "ar-Sa" and "en-Us" select a report file and a title.
             If currentLanguage = "ar-Sa" Then
