@@ -116,6 +116,7 @@ Partial Public Class FrmSalesInvoicesPos
         cmd.Connection = conn
         Dim reader As SqlDataReader
 
+        Try
         If conn.State = ConnectionState.Closed Then
             conn.Open()
         End If
@@ -141,10 +142,12 @@ Partial Public Class FrmSalesInvoicesPos
                 CurrCode = reader("CurrencyCodeEng")
             End If
         End If
+        Finally
         ' The command is disposed before the reader is closed, and the connection is closed last.
         cmd.Dispose()
-        reader.Close()
+        If reader IsNot Nothing Then reader.Close()
         conn.Close()
+        End Try
     End Sub
 
 End Class
