@@ -41,13 +41,14 @@ Partial Public Class FrmSalesInvoicesPos
     End Sub
 
     Private Sub DGVINVOICE_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGVINVOICE.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         Try
             If BtnSave.Enabled = True Then
                 DeleteROW = ""
                 DeleteROW = e.RowIndex.ToString
                 ' Without permission 346, the FrmDeleteItemCashier dialog must set DeleteDone or
                 ' nothing happens. It is reset so that each later delete asks again.
-                If ClsPer.HasPermission(PermissionString, 346) = False Then
+                If e.ColumnIndex = Me.DGVINVOICE.Columns("Delete").Index AndAlso ClsPer.HasPermission(PermissionString, 346) = False Then
                     Dim view As New FrmDeleteItemCashier
                     view.ShowDialog()
                     If DeleteDone = "" Then
@@ -79,6 +80,7 @@ Partial Public Class FrmSalesInvoicesPos
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         Finally
 
         End Try
@@ -217,6 +219,7 @@ Partial Public Class FrmSalesInvoicesPos
             ' The yyyy/MM/dd text compares in date order as a string.
             OfferItems = Clsmain.MaxAccount("Select count(*) from AllInvoices where BranchID=" & BranchID & " and FinancialID=" & FinancialID & " and FrmValue=21 and DateEnd>='" & DTInvoice.Text & "' and DateGr<='" & DTInvoice.Text & "'")
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         Finally
 
         End Try
