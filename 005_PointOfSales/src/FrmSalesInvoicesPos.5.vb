@@ -13,9 +13,8 @@ Partial Public Class FrmSalesInvoicesPos
             Dim Cmd As New SqlCommand
             Cmd.Connection = cn1
             Cmd.CommandType = CommandType.Text
-            ' Any error while building or running the insert is caught here, so the command is
-            ' still disposed and the connection closed. The caller gets no sign of whether the row
-            ' was written.
+            ' Any error while building or running the insert still disposes the command and closes
+            ' the connection, and is then shown to the user.
             Try
                 Cmd.Parameters.Clear()
                 Cmd.CommandText = "Insert Into AllInvoicesDetailsPayment ([BranchID],[FinancialID],[InvoiceCode] ,[InvoiceID],[NameSales] ,[MobileSales] ,[MobileCustomer],[AccCashID],[AccCheckID] ,[PaymentInv],[RemainInv] ,[AmountCash] ,[AmountVBank],[FrmValue],[CheckNo],[CheckDate],[AddressSales],[AddressCustomer],[CardNoCustomer],[PaymentAmount],[RemainAmount],[ChangeAmount],[AccChangeID],[PointAmount],[ComissCard],[AmountCashNote],[AmountVBankNote],[ChangeAmountNote],[AmountPointNote],[RetunChangeID],[RoundAmount],[BankCardTypeID],[BookingAmount],[BookNoID]) values (@BranchID,@FinancialID,@InvoiceCode,@InvoiceID,@NameSales,@MobileSales,@MobileCustomer,@AccCashID,@AccCheckID,@PaymentInv,@RemainInv ,@AmountCash,@AmountVBank,@FrmValue,@CheckNo,@CheckDate,@AddressSales,@AddressCustomer,@CardNoCustomer,@PaymentAmount,@RemainAmount,@ChangeAmount,@AccChangeID,@PointAmount,@ComissCard,@AmountCashNote,@AmountVBankNote,@ChangeAmountNote,@AmountPointNote,@RetunChangeID,@RoundAmount,@BankCardTypeID,@BookingAmount,@BookNoID)"
@@ -114,11 +113,12 @@ Partial Public Class FrmSalesInvoicesPos
                 Cmd.Parameters(33).Value = Val(ObIn(20))
 
                 Result = Cmd.ExecuteNonQuery
-            Catch ex As Exception
+            Finally
+                Cmd.Dispose()
+                cn1.Close()
             End Try
-            Cmd.Dispose()
-            cn1.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
     End Sub
     Function Validations() As Boolean
