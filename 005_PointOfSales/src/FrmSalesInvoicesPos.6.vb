@@ -87,7 +87,7 @@ Partial Public Class FrmSalesInvoicesPos
                 End If
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Function
@@ -199,7 +199,7 @@ Partial Public Class FrmSalesInvoicesPos
                 End If
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Function
 #End Region
