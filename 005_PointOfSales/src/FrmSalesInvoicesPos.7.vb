@@ -111,8 +111,8 @@ Partial Public Class FrmSalesInvoicesPos
             ' With neither set, the whole receipt prints once to printcashier1 using the second
             ' layout.
             If CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, "printcashier1")) <> "" Then
-                If CBool(CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, "CUPE1"))) Or CBool(CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, "CUPE2"))) Then
-                    If CBool(CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, "CUPE1"))) Then
+                If RegFlag("CUPE1") Or RegFlag("CUPE2") Then
+                    If RegFlag("CUPE1") Then
                         LoadDisplayPrinters("0")
                     Else
                         LoadDisplayPrinters("1")
@@ -132,11 +132,21 @@ Partial Public Class FrmSalesInvoicesPos
                 End If
             End If
             ' This runs in addition to the branch above, whatever the printcashier1 settings are.
-            If CBool(CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, "Sales"))) Then
+            If RegFlag("Sales") Then
                 LoadDisplayPrinters("0")
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
+    End Function
+
+    ''' <summary>
+    ''' Reads a True/False setting; an empty or missing value counts as False.
+    ''' </summary>
+    Private Function RegFlag(ByVal name As String) As Boolean
+        Dim v As String = CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, name))
+        If v = "" Then Return False
+        Return CBool(v)
     End Function
 
     ''' <summary>
@@ -328,7 +338,7 @@ Partial Public Class FrmSalesInvoicesPos
             SetKeyboardLanguage("en")
         End If
     End Sub
-    Private Sub TxtDiscountItems_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDiscountItems.TextChanged
+    Private Sub TxtDiscountItems_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDiscountItems.Leave
         Try
 
             PriceCustomer()
