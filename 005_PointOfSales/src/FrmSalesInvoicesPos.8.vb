@@ -39,7 +39,8 @@ Partial Public Class FrmSalesInvoicesPos
 
     Private Sub CmbUnitName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbUnitName.KeyUp
 
-        ' This handler runs on every key release, not only Enter, and each run adds the item.
+        ' This handler runs on every key release, but only Enter adds the item.
+        If e.KeyCode <> Keys.Enter Then Exit Sub
         If Val(TxtQtyNo.Text) = 0 Then
             TxtQty.Text = 1
         Else
@@ -261,9 +262,9 @@ Partial Public Class FrmSalesInvoicesPos
     End Sub
     Private Sub UpdateCloseInvoiceOnly()
 
+        Dim Conn As New SqlConnection
         Try
 
-            Dim Conn As New SqlConnection
             Conn.ConnectionString = SqlConstring
             If Conn.State = ConnectionState.Closed Then Conn.Open()
             Dim Cmd As New SqlCommand
@@ -306,7 +307,9 @@ Partial Public Class FrmSalesInvoicesPos
             Cmd.Dispose()
             Conn.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            Conn.Close()
         End Try
 
     End Sub
@@ -335,17 +338,17 @@ Partial Public Class FrmSalesInvoicesPos
 
         End If
 
-        ' This runs after the order is loaded, so the permission replaces whatever Save state
-        ' BookMark set.
-        BtnSave.Enabled = HasPermission(PermissionString, 172)
+        ' This runs after the order is loaded, so the permission can only keep or remove the Save
+        ' state BookMark set.
+        BtnSave.Enabled = BtnSave.Enabled AndAlso HasPermission(PermissionString, 172)
 
     End Sub
     Private Sub LoadDispayInvoices()
 
+        Dim ConnAl As New SqlConnection
         Try
             Dim ItemNo As String = ""
 
-            Dim ConnAl As New SqlConnection
             ConnAl.ConnectionString = SqlConstring
             If ConnAl.State = ConnectionState.Closed Then ConnAl.Open()
             Dim cmdAl As New SqlCommand
@@ -407,7 +410,8 @@ Partial Public Class FrmSalesInvoicesPos
             SUMTotal()
 
         Catch ex As Exception
-
+            ConnAl.Close()
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -551,9 +555,10 @@ Partial Public Class FrmSalesInvoicesPos
     End Sub
 
     Private Sub DataGridView2_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Setting SelectedValue in code does not raise SelectionChangeCommitted, so the handler is
         ' called directly before the item is added.
-        CmbUnitName.SelectedValue = DataGridView2.CurrentRow.Cells("UnitIDU").Value
+        CmbUnitName.SelectedValue = DataGridView2.Rows(e.RowIndex).Cells("UnitIDU").Value
 
         Call CmbUnitName_SelectionChangeCommitted(sender, e)
         ' An empty or zero TxtQtyNo adds a quantity of 1.
