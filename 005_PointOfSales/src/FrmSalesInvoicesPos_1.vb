@@ -197,8 +197,8 @@ Partial Public Class FrmSalesInvoicesPos
     ''' read ObOffer read the result of the latest call.
     ''' </summary>
     Function GetOffer(ByVal ItemsID As String, ByVal UnitsID As String) As Object
+        Dim ConnectionSql As New SqlConnection
         Try
-            Dim ConnectionSql As New SqlConnection
             ConnectionSql.ConnectionString = ModPointOfSales.SqlConstring
             If ConnectionSql.State = ConnectionState.Closed Then ConnectionSql.Open()
 
@@ -212,7 +212,7 @@ Partial Public Class FrmSalesInvoicesPos
 
             ' Dates are embedded as yyyy/MM/dd text, so the date comparison depends on that exact
             ' format.
-            CommandSqlForm.CommandText = "Select Quantity,Price,InvoiceID,UpdatePrice from ViewAllInvoice_InvoiceDetails where BranchID=@BranchID and FinancialID=@FinancialID and FrmValue=21 and ItemID=@ItemID and UnitID=@UnitID and DateEnd>='" & Format(Now(), "yyyy/MM/dd") & "' and DateGr<='" & Format(Now(), "yyyy/MM/dd") & "' and PayType=2"
+            CommandSqlForm.CommandText = "Select Quantity,Price,InvoiceID,UpdatePrice from ViewAllInvoice_InvoiceDetails where BranchID=@BranchID and FinancialID=@FinancialID and FrmValue=21 and ItemID=@ItemID and UnitID=@UnitID and DateEnd>='" & Now().ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) & "' and DateGr<='" & Now().ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) & "' and PayType=2"
             CommandSqlForm.Parameters.AddWithValue("@BranchID", ModPointOfSales.BranchID)
             CommandSqlForm.Parameters.AddWithValue("@FinancialID", ModPointOfSales.FinancialID)
             CommandSqlForm.Parameters.AddWithValue("@ItemID", ItemsID)
@@ -242,6 +242,11 @@ Partial Public Class FrmSalesInvoicesPos
             ReadrSql.Close()
             Return ObOffer
         Catch ex As Exception
+            ObOffer(0) = 0
+            ObOffer(1) = 0
+            ObOffer(2) = 0
+        Finally
+            ConnectionSql.Close()
         End Try
     End Function
 
