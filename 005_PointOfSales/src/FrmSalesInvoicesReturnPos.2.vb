@@ -139,6 +139,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
 
             End If
         Catch ex As Exception
+            If Port IsNot Nothing Then Port.Dispose()
 
 
         End Try
@@ -241,9 +242,8 @@ Partial Public Class FrmSalesInvoicesReturnPos
                 DeleteROW = ""
                 DeleteROW = e.RowIndex.ToString
                 ' Without permission 346, the authorisation dialog must set DeleteDone, or the
-                ' click is ignored. This check runs for a click on any cell, not only the Delete
-                ' column.
-                If ClsPer.HasPermission(PermissionString, 346) = False Then
+                ' click is ignored. This check runs only for a click on the Delete column.
+                If e.ColumnIndex = DGVINVOICE.Columns("Delete").Index AndAlso ClsPer.HasPermission(PermissionString, 346) = False Then
                     Dim frm As New FrmDeleteItemCashier
                     frm.ShowDialog()
                     If DeleteDone = "" Then
@@ -379,6 +379,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
             PanelItem.Controls.Clear()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
