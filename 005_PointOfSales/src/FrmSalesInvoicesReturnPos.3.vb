@@ -96,7 +96,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
     End Function
 
     Private Sub BTNUNDORECORD()
-        Dim msgStr As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, _
+        Dim msgStr As String = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, _
                            MessageBoxOptions.RightAlign)
         ' 6 is DialogResult.Yes. Any other answer leaves the current record untouched.
         If msgStr = 6 Then
