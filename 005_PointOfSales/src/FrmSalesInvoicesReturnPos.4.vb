@@ -146,7 +146,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
             End If
 
         Catch ex As Exception
-
+            CheckQty = True
         End Try
     End Function
 
@@ -334,9 +334,10 @@ Partial Public Class FrmSalesInvoicesReturnPos
     ''' </summary>
     Public Function GetOffer()
         Dim reader As SqlClient.SqlDataReader
+        Dim connection As SqlClient.SqlConnection = Nothing
         Try
             If Val(TxtReturnNo.Text) <> 0 Then
-                Dim connection As New SqlClient.SqlConnection()
+                connection = New SqlClient.SqlConnection()
                 connection.ConnectionString = SqlConstring
                 connection.Open()
                 Dim command As New SqlClient.SqlCommand()
@@ -386,6 +387,8 @@ Partial Public Class FrmSalesInvoicesReturnPos
 
         Catch ex As Exception
 
+        Finally
+            If connection IsNot Nothing Then connection.Dispose()
         End Try
     End Function
 
