@@ -9,6 +9,8 @@ Partial Public Class FrmSalesInvoicesReturnPos
     Friend WithEvents TxtID As System.Windows.Forms.TextBox
 
     Sub GetOffer(ByVal QtySNo As String, ByVal SNo As String, ByVal Off As String, ByVal Pr As String)
+        Dim cn As New SqlClient.SqlConnection
+        Dim dr As SqlClient.SqlDataReader = Nothing
         Try
             Dim DbQty As String = ""
             Dim QtyOffer As String = ""
@@ -16,8 +18,6 @@ Partial Public Class FrmSalesInvoicesReturnPos
             Dim ij As Integer = 0
             Dim i As Integer = 0
             Dim ITP As String = ""
-            Dim cn As New SqlClient.SqlConnection
-            Dim dr As SqlClient.SqlDataReader
             cn.ConnectionString = SqlConstring
             cn.Open()
             Dim cmd As New SqlClient.SqlCommand
@@ -38,7 +38,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
                 DbQty = Math.Round(Val(SumQtyOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, "")), 2)
                 ' The \ operator divides whole numbers, so only complete sets earn a reward. For
                 ' example, DbQty 7 with QtySNo 3 and SpeciaQty 1 gives 7 \ 3 = 2, times 1, so
-                ' QtyItem is 2. A QtySNo of "0" throws here, and the empty handler then leaves the
+                ' QtyItem is 2. A QtySNo of "0" throws here, and the handler then reports it and leaves the
                 ' grid unchanged.
                 QtyItem = Math.Round(Val(DbQty) \ CType(QtySNo, Long), 0) * Val(dr("SpeciaQty").ToString)
                 ' ITP is set only when the reward is the same item, in the same unit, with no
@@ -133,10 +133,14 @@ Partial Public Class FrmSalesInvoicesReturnPos
                     ClearText()
                 End If
             End If
-            ' Any exception above is swallowed. Cell writes made before the failure stay in the
-            ' grid.
+            ' Any exception above is reported to the user. Cell writes made before the failure stay
+            ' in the grid.
             dr.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            cn.Close()
         End Try
     End Sub
     Private Sub MoveRow(ByVal i As Integer)
@@ -191,12 +195,11 @@ Partial Public Class FrmSalesInvoicesReturnPos
             da.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID)
             da.Fill(Ds, "ViewAllInvoice_InvoiceDetails")
             ' Branch values take priority over company values. The image falls back when the
-            ' branch image is NULL. The VAT number falls back only when it equals ''. A NULL
-            ' BWVatNo makes the comparison unknown, so the result is NULL. Under the default NULL
-            ' concatenation, a NULL branch phone or fax blanks the whole field.
+            ' branch image is NULL. The VAT number falls back when it is NULL or ''. Under the
+            ' default NULL concatenation, a NULL branch phone or fax blanks the whole field.
             SQLSELECT = "SELECT CompanyCode,CountryID,CityID,Phone +' - '+ (Select BWPhone from BranchsAndWarehouse where BWCode=@BranchID) as Phone,Fax +' - ' +(Select BWFax from BranchsAndWarehouse where BWCode=@BranchID) as Fax," & _
                     "Emails,PBox,Case when (Select BWImage from BranchsAndWarehouse where BWCode=@BranchID) IS NOT Null then (Select BWImage from BranchsAndWarehouse where BWCode=@BranchID) else CIImage End  as CIImage,CityNameArb,CityNameEng,CINameArb,CINameEng as CINameEng,CIAddressEng,CConNameEng,CConNameArb,CIAddressArb," & _
-                    "Case When (Select BWVatNo from BranchsAndWarehouse where BWCode=@BranchID)='' then CIVATNo else (Select BWVatNo from BranchsAndWarehouse where BWCode=@BranchID) End as CIVATNo" & _
+                    "Case When ISNULL((Select BWVatNo from BranchsAndWarehouse where BWCode=@BranchID),'')='' then CIVATNo else (Select BWVatNo from BranchsAndWarehouse where BWCode=@BranchID) End as CIVATNo" & _
                     " FROM ViewCompanyData"
             Dim Da2 As New SqlClient.SqlDataAdapter(SQLSELECT, cn)
             Da2.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID)
@@ -272,11 +275,11 @@ Partial Public Class FrmSalesInvoicesReturnPos
         End Try
     End Function
     Function LoadDisplayPrinters(ByVal T As String)
+        Dim cn As New SqlClient.SqlConnection
+        Dim dr As SqlClient.SqlDataReader = Nothing
         Try
             Dim PrintFooter As String = ""
             PrintFooter = CType(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CashierFooter"), String)
-            Dim cn As New SqlClient.SqlConnection
-            Dim dr As SqlClient.SqlDataReader
             cn.ConnectionString = SqlConstring
             cn.Open()
             Dim cmd As New SqlClient.SqlCommand
@@ -308,6 +311,9 @@ Partial Public Class FrmSalesInvoicesReturnPos
             dr.Close()
         Catch ex As Exception
 
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            cn.Close()
         End Try
     End Function
 End Class
