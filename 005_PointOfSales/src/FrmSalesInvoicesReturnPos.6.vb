@@ -89,7 +89,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -190,7 +190,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
         End If
     End Sub
 
-    Private Sub TxtDiscountItems_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDiscountItems.TextChanged
+    Private Sub TxtDiscountItems_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDiscountItems.Leave
         Try
             PriceCustomer()
         Catch ex As Exception
@@ -211,8 +211,8 @@ Partial Public Class FrmSalesInvoicesReturnPos
     End Sub
 
     ''' <summary>
-    ''' Runs on every discount text change. Writing TxtDiscountItems.Text from here raises
-    ''' TextChanged again, so these handlers run once more with the new value.
+    ''' Runs when the discount box is left. Writing TxtDiscountItems.Text from here raises
+    ''' TextChanged, so the line's totals follow the new value.
     ''' </summary>
     Sub PriceCustomer()
         ' Percent text is turned into an amount before the cap check, so the cap is always
@@ -470,6 +470,8 @@ Partial Public Class FrmSalesInvoicesReturnPos
                 ' If a return already exists, the form fields keep their old values and the grid
                 ' and totals are not refreshed.
                 If ReturnInvoice(MyReader("InvoiceID").ToString) = False Then
+                    MyReader.Close()
+                    MyConnection.Close()
                     Exit Sub
                 Else
                     TxtReturnNo.Text = MyReader("InvoiceID").ToString
@@ -491,6 +493,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
             End If
 
             MyReader.Close()
+            MyConnection.Close()
             FillGridAdju()
             SUMTotal()
         Catch ex As Exception
