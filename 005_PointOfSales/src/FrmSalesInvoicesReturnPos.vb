@@ -175,9 +175,8 @@ Partial Public Class FrmSalesInvoicesReturnPos
     End Sub
 
     Sub GetOptions()
-
+        Dim ConnectionSql As New SqlClient.SqlConnection
         Try
-            Dim ConnectionSql As New SqlClient.SqlConnection
             ConnectionSql.ConnectionString = SqlConstring
             Dim Command As SqlClient.SqlCommand
             Command = New SqlClient.SqlCommand
@@ -211,7 +210,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
             DGVINVOICE.Columns("NetDetails").DefaultCellStyle.Format = "N" & Price3D
 
         Catch ex As Exception
-
+            ConnectionSql.Close()
         End Try
     End Sub
 
@@ -293,6 +292,9 @@ Partial Public Class FrmSalesInvoicesReturnPos
         ' The group panel stays disabled until every item button for this group has been added.
         Me.PanelGroup.Enabled = False
         Me.DataGridView2.Visible = False
+        While Me.PanelItem.Controls.Count > 0
+            Me.PanelItem.Controls(0).Dispose()
+        End While
         Me.PanelItem.Controls.Clear()
         Dim Row As Integer = 1
         Dim Col As Integer = 1
