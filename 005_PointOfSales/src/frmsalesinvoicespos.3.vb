@@ -201,6 +201,11 @@ Partial Public Class FrmSalesInvoicesPos
             ' parallel rebuild. Both the normal path and the Catch re-enable it.
             PanelGroup.Enabled = False
             DataGridView2.Visible = False
+            For k As Integer = PanelItem.Controls.Count - 1 To 0 Step -1
+                Dim oldBtn As Button = TryCast(PanelItem.Controls(k), Button)
+                If oldBtn IsNot Nothing AndAlso oldBtn.Image IsNot Nothing Then oldBtn.Image.Dispose()
+                PanelItem.Controls(k).Dispose()
+            Next
             PanelItem.Controls.Clear()
             X = 1
             Y = 1
