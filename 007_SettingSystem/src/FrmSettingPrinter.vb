@@ -22,7 +22,7 @@ Public Class FrmSettingPrinter
         If keyData = Keys.Escape Then
             Me.Close()
         End If
-        If keyData = Keys.F5 Then
+        If keyData = Keys.F5 AndAlso ClsPer.HasPermission(PermissionString, 614) Then
             SAVERECORDPRINTERS()
         End If
 
@@ -143,14 +143,14 @@ Public Class FrmSettingPrinter
     End Sub
 
     Private Sub SAVERECORDPRINTERS()
+        Dim Scon1 As SqlClient.SqlConnection = Nothing
+        Dim Scom1 As SqlClient.SqlCommand = Nothing
         Try
-            Dim Scon1 As SqlClient.SqlConnection
             Scon1 = New SqlClient.SqlConnection
             Scon1.ConnectionString = SqlConstring
             If Scon1.State = ConnectionState.Closed Then Scon1.Open()
             Dim ath As Integer
             ath = 0
-            Dim Scom1 As SqlClient.SqlCommand
             Scom1 = New SqlClient.SqlCommand
             Scom1.Connection = Scon1
             Scom1.CommandType = CommandType.Text
@@ -207,6 +207,10 @@ Public Class FrmSettingPrinter
             Scom1.Dispose()
             Scon1.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            If Scom1 IsNot Nothing Then Scom1.Dispose()
+            If Scon1 IsNot Nothing Then Scon1.Dispose()
         End Try
     End Sub
 
