@@ -310,7 +310,7 @@ Partial Public Class FrmOrderProduction
                     CmbItemNoMr.Focus()
                     WareID = FItem.WareSearchNo
                     CmbUnitNameMr.Focus()
-                    CmbItemNoMr.SelectedValue = FItem.BacthSearchNo
+                    CmbBatchNoR.SelectedValue = FItem.BacthSearchNo
                 Else
                     CmbItemNameMr.Text = pID
                     If currentLanguage = "ar-Sa" Then
@@ -366,7 +366,7 @@ Partial Public Class FrmOrderProduction
                     CmbItemNameMr.Text = FItem.ItemSearchName
                     WareID = FItem.WareSearchNo
                     CmbUnitNameMr.Focus()
-                    CmbItemNoMr.SelectedValue = FItem.BacthSearchNo
+                    CmbBatchNoR.SelectedValue = FItem.BacthSearchNo
                 End If
         End Select
     End Sub
@@ -395,7 +395,7 @@ Partial Public Class FrmOrderProduction
                     CmbItemNoMr.Focus()
                     WareID = FItem.WareSearchNo
                     CmbUnitNameMr.Focus()
-                    CmbItemNoMr.SelectedValue = FItem.BacthSearchNo
+                    CmbBatchNoR.SelectedValue = FItem.BacthSearchNo
                 Else
                     CmbItemNoMr.Text = pID
                     If currentLanguage = "ar-Sa" Then
