@@ -1086,7 +1086,7 @@ Public Class FrmLogin
     Public Sub ScriptUpdate()
         Dim OrederYN As String
         If CmbBranchName.SelectedValue <> 0 Then
-            OrederYN = MessageBox.Show(Clsmain.GetMsg("MantanDataBase"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3)
+            OrederYN = MessageBox.Show(Clsmain.GetMsg("MantanDataBase"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
 
             If OrederYN = vbYes Then
                 Dim Pr As New FilesManager.FrmProgressBackup

@@ -123,7 +123,7 @@ Partial Public Class MainMDI
     End Sub
 
     Public Sub ScriptUpdateFile()
-        Dim res As String = MessageBox.Show(Clsmain.GetMsg("MantanDataBase"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3)
+        Dim res As String = MessageBox.Show(Clsmain.GetMsg("MantanDataBase"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         If res = vbYes Then
             Dim Setting1 As New FrmProgressBackup
             Setting1.TR = "M"

@@ -50,7 +50,7 @@ Partial Public Class FrmOrderProduction
         If BtnDelete.Enabled = True Then
             If TxtID.Text <> "" Then
                 Dim MSGSave As String
-                MSGSave = CInt(MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign))
+                MSGSave = CInt(MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign))
                 If MSGSave = Windows.Forms.DialogResult.Yes Then
                     ' Users with permission 581 skip the PIN; otherwise a P of 0 from the PIN
                     ' dialog cancels the deletion.

@@ -17,7 +17,7 @@ Partial Public Class FrmOrderProduction
                     DeleteROW = e.RowIndex.ToString
                     If e.ColumnIndex = Me.DGVINVOICER.Columns("DeleteMr").Index Then
                         FlagDel = MessageBox.Show(Clsmain.GetMsg("DeleteN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
-                            MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                            MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                         If FlagDel = vbYes Then
                             ' DeleteROW holds the row index as text and is converted to an integer
                             ' here. FillData runs after the removal, so it sees the grid without

@@ -64,7 +64,7 @@ Partial Public Class FrmOrderProductionSort
     Private Sub DELETERECORDmESSGE()
         If BtnDelete.Enabled = True Then
             If TxtID.Text <> "" Then
-                Dim dr2 As String = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                Dim dr2 As String = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                 If dr2 = vbYes Then
                     ' Users without permission 581 must confirm with a PIN. A dialog result of P =
                     ' 0 cancels the delete.

@@ -59,7 +59,7 @@ Partial Public Class FrmOrderProductionSort
     Private Sub BTNUNDORECORD()
         Dim YesORNo As String
         YesORNo = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, _
-       MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+       MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         ' A return of 6 is DialogResult.Yes. Any other answer leaves the document as it is.
         If YesORNo = 6 Then
             X = False

@@ -181,7 +181,7 @@ Partial Public Class FrmOrderProductionSort
     Public Sub UpdatePriceItems()
         If CmbUpdatePrice.SelectedIndex = 0 Then
             Dim AnswerResult As String
-            AnswerResult = MessageBox.Show(Clsmain.GetMsg("UpdatePriceItems"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            AnswerResult = MessageBox.Show(Clsmain.GetMsg("UpdatePriceItems"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If AnswerResult = MsgBoxResult.Yes Then
                 ' Always 0 here, so every "x + x * AmPrice" below reduces to x. A non-zero value
                 ' would raise sales, average and cost prices by that fraction, e.g. 0.1 for 10%.

@@ -73,7 +73,7 @@ Partial Public Class FrmProductionExpenses
     Private Sub FrmProductionExpenses_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' An enabled Save button is treated as unsaved work. Answering No cancels the close.
         If BtnSave.Enabled = True Then
-            Dim iResult As String = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+            Dim iResult As String = MessageBox.Show(Clsmain.GetMsg("CloseFormN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If iResult = DialogResult.Yes Then
                 Exit Sub
             Else

@@ -509,7 +509,7 @@ Partial Public Class FrmProductionExpenses
         If BtnDelete.Enabled = True Then
             Dim Response As String
             If Not TxtInvoiceNo.Text = "" Then
-                Response = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+                Response = MessageBox.Show(Clsmain.GetMsg("DeleteDocN"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
                 ' 6 is DialogResult.Yes.
                 If Response = 6 Then
                     DeleteExpress()

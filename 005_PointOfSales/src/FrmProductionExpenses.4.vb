@@ -62,7 +62,7 @@ Partial Public Class FrmProductionExpenses
 #Region "Undo"
     Private Sub BTNUNDORECORD()
         Dim A As String
-        A = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+        A = MessageBox.Show(Clsmain.GetMsg("UndoDocNo"), Clsmain.GetMsg("HeaderRepN"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If A = vbYes Then
             ' Clearing X makes the next save log as an add.
             X = False

@@ -138,7 +138,7 @@ Partial Public Class FrmSalesInvoicesPos
     End Function
     Private Sub BTNUNDORECORD()
         Dim ST As String = MessageBox.Show(GetMsg("UndoDocNo"), GetMsg("HeaderRepN"), _
-    MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.RightAlign)
+    MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         ' Only a Yes answer resets the form through NEWRECORD. Any other answer leaves the current
         ' invoice untouched.
         If (ST) = vbYes Then
