@@ -90,12 +90,14 @@ Public Class FrmInformationSystem
         End If
     End Function
     ''' <summary>
-    ''' MyBase.ProcessCmdKey is never called, and the result is always the default False.
+    ''' Escape closes the window. Every key then goes on to the base, so the main window's
+    ''' shortcuts work here too.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         If keyData = Keys.Escape Then
             Me.Close()
         End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
 End Class

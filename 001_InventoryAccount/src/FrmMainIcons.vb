@@ -240,6 +240,7 @@ Partial Public Class FrmMainIcons
         If keyData = Keys.Escape Then
             Me.Close()
         End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
     Private Sub BtnOrderGroup_Click(sender As Object, e As EventArgs) Handles BtnOrderGroup.Click

@@ -16,7 +16,7 @@ Public Class FrmTransferBalance
     End Sub
     ''' <summary>
     ''' Enter moves to the next control, F5 saves and Escape closes, each only while its button is
-    ''' enabled. The function returns False, so the key still reaches normal processing.
+    ''' enabled. Every key then goes on to the base, so the main window's shortcuts work here too.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
         If keyData = Keys.Enter Then
@@ -34,6 +34,7 @@ Public Class FrmTransferBalance
                 Me.Close()
             End If
         End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
     ''' <summary>
     ''' Only choices 1 to 3 do anything, each after its own Yes/No confirmation. Choice 1 writes
