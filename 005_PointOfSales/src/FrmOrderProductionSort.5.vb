@@ -205,6 +205,9 @@ Check:
                     If TxtInvoiceNo.ReadOnly = True Then
                         GoTo Check
                     Else
+                        SqlTrans.Rollback()
+                        SqlSave.Dispose()
+                        CnSave.Close()
                         Exit Sub
                     End If
                 End If
@@ -370,9 +373,9 @@ Check:
                 Undo = ""
             End If
         Catch ex As Exception
-            ' The exception is neither shown nor rethrown, so the form gives no sign that the save
-            ' failed.
-            SqlTrans.Rollback()
+            ' A failure after the commit has nothing left to roll back.
+            If SqlTrans.Connection IsNot Nothing Then SqlTrans.Rollback()
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         ' Disposal and close run after both a commit and a caught failure.
         SqlSave.Dispose()
