@@ -81,10 +81,10 @@ Partial Public Class ClsClasses
             If SqlCon.State = ConnectionState.Closed Then
                 SqlCon.Open()
             End If
-            ' If the branch VAT number is empty, the company's Arabic name and VAT are used;
+            ' If the branch VAT number is NULL or empty, the company's Arabic name and VAT are used;
             ' otherwise the branch's name and VAT are used. The branch image wins whenever it is
             ' not NULL. Only the first CompanyInformation row is read.
-            cmd.CommandText = "SELECT CINameArb,CINameEng,Case When (Select BWVatNo from BranchsAndWarehouse where BWCode=@BranchID)='' then CINameArb else (Select BWBrWaName from BranchsAndWarehouse where BWCode=@BranchID) End as CompanyName,Case When (Select BWVatNo from BranchsAndWarehouse where BWCode=@BranchID)='' then CIVATNo else (Select BWVatNo from BranchsAndWarehouse where BWCode=@BranchID) End as CIVATNo,Case when (Select BWImage from BranchsAndWarehouse where BWCode=@BranchID) IS NOT Null then (Select BWImage from BranchsAndWarehouse where BWCode=@BranchID) else CIImage End  as CIImage FROM CompanyInformation"
+            cmd.CommandText = "SELECT CINameArb,CINameEng,Case When ISNULL((Select BWVatNo from BranchsAndWarehouse where BWCode=@BranchID),'')='' then CINameArb else (Select BWBrWaName from BranchsAndWarehouse where BWCode=@BranchID) End as CompanyName,Case When ISNULL((Select BWVatNo from BranchsAndWarehouse where BWCode=@BranchID),'')='' then CIVATNo else (Select BWVatNo from BranchsAndWarehouse where BWCode=@BranchID) End as CIVATNo,Case when (Select BWImage from BranchsAndWarehouse where BWCode=@BranchID) IS NOT Null then (Select BWImage from BranchsAndWarehouse where BWCode=@BranchID) else CIImage End  as CIImage FROM CompanyInformation"
             ' BranchID is the shared module value, not a parameter of this function.
             cmd.Parameters.AddWithValue("@BranchID", BranchID)
             Dim Rd As SqlDataReader = cmd.ExecuteReader
