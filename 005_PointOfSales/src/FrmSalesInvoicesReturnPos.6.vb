@@ -342,6 +342,8 @@ Partial Public Class FrmSalesInvoicesReturnPos
     ''' when that is empty or zero.
     ''' </summary>
     Private Sub CmbUnitName_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles CmbUnitName.KeyUp
+        ' Only Enter adds the item.
+        If e.KeyCode <> Keys.Enter Then Exit Sub
         If Val(TxtQtyNo.Text) = 0 Then
             TxtQty.Text = 1
         Else
@@ -544,8 +546,9 @@ Partial Public Class FrmSalesInvoicesReturnPos
     End Sub
 
     Private Sub DataGridView2_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Applies the clicked unit the same way a combo selection would, then adds the line.
-        CmbUnitName.SelectedValue = DataGridView2.CurrentRow.Cells("UnitIDU").Value
+        CmbUnitName.SelectedValue = DataGridView2.Rows(e.RowIndex).Cells("UnitIDU").Value
         CmbUnitName_SelectionChangeCommitted(sender, e)
         If Val(TxtQtyNo.Text) = 0 Then
             TxtQty.Text = 1
