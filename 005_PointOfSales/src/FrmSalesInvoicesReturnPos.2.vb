@@ -92,6 +92,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
 
             End If
         Catch ex As Exception
+            If Port IsNot Nothing Then Port.Dispose()
 
 
         End Try
@@ -182,6 +183,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
 
             End If
         Catch ex As Exception
+            If Port IsNot Nothing Then Port.Dispose()
 
 
         End Try
