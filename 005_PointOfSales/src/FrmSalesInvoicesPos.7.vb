@@ -141,15 +141,6 @@ Partial Public Class FrmSalesInvoicesPos
     End Function
 
     ''' <summary>
-    ''' Reads a True/False setting; an empty or missing value counts as False.
-    ''' </summary>
-    Private Function RegFlag(ByVal name As String) As Boolean
-        Dim v As String = CStr(Clsmain.GetRegValue(Clsmain.GetApplicationName, name))
-        If v = "" Then Return False
-        Return CBool(v)
-    End Function
-
-    ''' <summary>
     ''' With P "0", T is a printer name: rows are filtered by PrintName and sent to printer T. With
     ''' P "1", T is a group code: rows are filtered by MDCodeGroup and sent to printcashier1, and
     ''' only if that setting is set.

@@ -239,11 +239,9 @@ Partial Public Class FrmSalesInvoicesReturnPos
 
             End Try
             If CType(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "printcashier1"), String) <> "" Then
-                ' CUPE1 takes priority over CUPE2. If a flag is not a Boolean string, CBool
-                ' throws, and the outer handler skips all the printing that follows, including the
-                ' Return step.
-                If CBool(CType(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CUPE1"), String)) Or CBool(CType(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CUPE2"), String)) Then
-                    If CBool(CType(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "CUPE1"), String)) Then
+                ' CUPE1 takes priority over CUPE2. An empty flag counts as False.
+                If RegFlag("CUPE1") Or RegFlag("CUPE2") Then
+                    If RegFlag("CUPE1") Then
                         LoadDisplayPrinters("0")
                     Else
                         LoadDisplayPrinters("1")
@@ -267,7 +265,7 @@ Partial Public Class FrmSalesInvoicesReturnPos
             End If
             ' This runs no matter what the CUPE flags are set to, so it can follow the call at
             ' 234.
-            If CBool(CType(Clsmain.GetRegValue(Clsmain.GetApplicationName(), "Return"), String)) Then
+            If RegFlag("Return") Then
                 LoadDisplayPrinters("0")
             End If
         Catch ex As Exception

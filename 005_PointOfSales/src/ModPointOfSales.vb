@@ -172,4 +172,12 @@ Friend Module ModPointOfSales
     Public Function CheckMobileCustomer(ByVal Mobile As String) As String
         Return New String(If(Mobile, "").Where(AddressOf Char.IsDigit).ToArray())
     End Function
+    ''' <summary>
+    ''' Reads a True/False setting; an empty or missing value counts as False.
+    ''' </summary>
+    Public Function RegFlag(ByVal name As String) As Boolean
+        Dim v As String = CStr(Cls.GetRegValue(Cls.GetApplicationName, name))
+        If v = "" Then Return False
+        Return CBool(v)
+    End Function
 End Module
