@@ -218,50 +218,59 @@ Partial Public Class FrmOrderProduction
 
     ''' <summary>
     ''' Each shortcut runs only when its button is enabled, so the keys follow the same mode as the
-    ''' toolbar. Nothing is returned, so the result is False and the key still reaches the focused
-    ''' control.
+    ''' toolbar. A key that runs one is handled; any other goes on to the base, so the main
+    ''' window's shortcuts work here too.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         If keyData = Keys.F8 Then
             If BtnDelete.Enabled = True Then
                 Call DELETERECORDmESSGE()
+                Return True
             End If
         End If
         If keyData = Keys.F2 Then
             If BtnNew.Enabled = True Then
                 Call NEWRECORD()
+                Return True
             End If
         End If
         If keyData = Keys.F6 Then
             If BtnUndo.Enabled Then
                 Call BTNUNDORECORD()
+                Return True
             End If
         End If
         If keyData = Keys.F7 Then
             If BtnFind.Enabled = True Then
                 Call BTNFINDRECORD()
+                Return True
             End If
         End If
         If keyData = Keys.F3 Then
             If BtnEdit.Enabled = True Then
                 Call BTNEDITRECORD()
+                Return True
             End If
         End If
         If keyData = Keys.F4 Then
             If BtnPrint.Enabled = True Then
                 Call BTNPRINTED()
+                Return True
             End If
         End If
         If keyData = Keys.F5 Then
             If BtnSave.Enabled = True Then
                 Call BTNSAVEANDUPDATERECORD()
+                Return True
             End If
         End If
         If keyData = Keys.Escape Then
             If BtnExit.Enabled = True Then
                 Me.Close()
+                Return True
             End If
         End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
 

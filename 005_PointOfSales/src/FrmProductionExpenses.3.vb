@@ -258,7 +258,8 @@ Partial Public Class FrmProductionExpenses
 
     ''' <summary>
     ''' A shortcut acts only when its button is enabled, so keys follow the same mode rules as the
-    ''' buttons. The function returns False, so the key is still passed on.
+    ''' buttons. A key that runs one is handled; any other goes on to the base, so the main
+    ''' window's shortcuts work here too.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
 
@@ -266,6 +267,7 @@ Partial Public Class FrmProductionExpenses
         If keyData = Keys.F8 Then
             If BtnDelete.Enabled = True Then
                 DELETERECORDmESSGE()
+                Return True
             Else
             End If
         End If
@@ -274,6 +276,7 @@ Partial Public Class FrmProductionExpenses
         If keyData = Keys.F2 Then
             If BtnNew.Enabled = True Then
                 NEWRECORD()
+                Return True
             Else
 
             End If
@@ -282,6 +285,7 @@ Partial Public Class FrmProductionExpenses
         If keyData = Keys.F6 Then
             If BtnUndo.Enabled = True Then
                 BTNUNDORECORD()
+                Return True
             Else
 
             End If
@@ -289,6 +293,7 @@ Partial Public Class FrmProductionExpenses
         If keyData = Keys.F7 Then
             If BtnFind.Enabled = True Then
                 BTNFINDRECORD()
+                Return True
             Else
 
             End If
@@ -298,6 +303,7 @@ Partial Public Class FrmProductionExpenses
         If keyData = Keys.F3 Then
             If BtnEdit.Enabled = True Then
                 BTNEDITRECORD()
+                Return True
             Else
 
             End If
@@ -306,6 +312,7 @@ Partial Public Class FrmProductionExpenses
         If keyData = Keys.F4 Then
             If BtnPrint.Enabled = True Then
                 BTNPRINTED()
+                Return True
             Else
             End If
         End If
@@ -313,6 +320,7 @@ Partial Public Class FrmProductionExpenses
         If keyData = Keys.F5 Then
             If BtnSave.Enabled = True Then
                 BTNSAVEANDUPDATERECORD()
+                Return True
             Else
 
             End If
@@ -321,9 +329,11 @@ Partial Public Class FrmProductionExpenses
         If keyData = Keys.Escape Then
             If BtnExit.Enabled = True Then
                 Me.Close()
+                Return True
             Else
             End If
         End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
     Private Sub BTNENABLEDTRUE()
 
