@@ -133,6 +133,7 @@ Partial Class FrmOrderProduction
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

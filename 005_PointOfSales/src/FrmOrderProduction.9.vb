@@ -340,6 +340,7 @@ Partial Public Class FrmOrderProduction
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -419,6 +420,7 @@ Partial Public Class FrmOrderProduction
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
