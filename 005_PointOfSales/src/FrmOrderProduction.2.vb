@@ -414,6 +414,9 @@ Partial Public Class FrmOrderProduction
             CmbMainAcc.SelectedValue = 0
             TypeProduction()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            BTNENABLEDTRUE()
+            BTNLASTRECORD()
         End Try
     End Sub
 
@@ -445,6 +448,9 @@ Partial Public Class FrmOrderProduction
             CmbBranchName.SelectedValue = CInt(BranchID)
             TypeProduction()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            BTNENABLEDTRUE()
+            BTNLASTRECORD()
         End Try
     End Sub
 

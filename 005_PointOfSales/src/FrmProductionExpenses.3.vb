@@ -443,7 +443,9 @@ Partial Public Class FrmProductionExpenses
             CmbTypeInvoice.SelectedIndex = 0
             TxtInvoiceNo.SelectAll()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            BTNENABLEDTRUE()
+            BTNLASTRECORD()
         End Try
 
     End Sub
