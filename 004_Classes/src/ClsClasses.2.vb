@@ -250,7 +250,7 @@ Partial Public Class ClsClasses
             RecSet.Close()
             MySQLConn.Close()
         Catch ex As Exception
-
+            If MySQLConn IsNot Nothing Then MySQLConn.Close()
         End Try
         Return MyRet
     End Function
@@ -282,7 +282,7 @@ Partial Public Class ClsClasses
             RecSet.Close()
             MySQLConn.Close()
         Catch ex As Exception
-
+            If MySQLConn IsNot Nothing Then MySQLConn.Close()
         End Try
         Return MyRet
     End Function
@@ -314,7 +314,7 @@ Partial Public Class ClsClasses
             RecSet.Close()
             MySQLConn.Close()
         Catch ex As Exception
-
+            If MySQLConn IsNot Nothing Then MySQLConn.Close()
         End Try
         Return MyRet
     End Function

@@ -114,8 +114,8 @@ Partial Public Class ClsClasses
         End Try
     End Function
     Public Function GetEmailTritle()
+        Dim SqlCon As New SqlClient.SqlConnection
         Try
-            Dim SqlCon As New SqlClient.SqlConnection
             Dim cmd As SqlCommand
             Dim EmailTitle(2) As Object
             SqlCon.ConnectionString = SqlConstring
@@ -141,7 +141,7 @@ Partial Public Class ClsClasses
             SqlCon.Close()
             Return EmailTitle
         Catch ex As Exception
-
+            SqlCon.Close()
         End Try
     End Function
     Public Function GetInvoiceRef(ByVal InvoiceNO As String)
@@ -275,9 +275,9 @@ Partial Public Class ClsClasses
         Next
     End Sub
     Public Function GetEmailData()
+        Dim SqlCon As New SqlClient.SqlConnection
         Try
 
-            Dim SqlCon As New SqlClient.SqlConnection
             Dim cmd As SqlCommand
             Dim EmailData(2) As Object
             SqlCon.ConnectionString = SqlConstring
@@ -303,6 +303,7 @@ Partial Public Class ClsClasses
             SqlCon.Close()
             Return EmailData
         Catch ex As Exception
+            SqlCon.Close()
         End Try
     End Function
 
