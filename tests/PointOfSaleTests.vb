@@ -230,6 +230,23 @@ Public Class PointOfSaleTests
     End Sub
 
     <Fact>
+    Public Sub ThePaymentTakesAnAmountTypedWithFractions()
+        OpenScreen()
+        Answer.Stop()
+        Dim Pay As New FrmPaymentInvoicePosSub With {.NetInv = "100"}
+        Try
+            Pay.Show() : Pump()
+            ' Each key typed is a change of its own, so "30." must stay for "30.5" to follow.
+            Pay.TxtAmoutBank.Text = "30."
+            Assert.Equal("30.", Pay.TxtAmoutBank.Text)
+            Pay.TxtAmoutBank.Text = "30.5"
+            Assert.Equal("69.5", Pay.TxtAmountCash.Text)
+        Finally
+            Pay.Close() : CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ALoyaltyCustomerPaysWithPointsByTheCodeSentToHisMobile()
         PayBy = "points"
         Dim Pos As FrmSalesInvoicesPos = OpenScreen("UPDATE SettingSystem SET TypeCardNo=1,TypePayPoint=1,DisPercent=10,DisPoint=1",

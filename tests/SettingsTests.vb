@@ -261,7 +261,12 @@ Public Class SettingsTests
             Dim Frm = Statistics(Main)
             Assert.False(Frm.CmbUserName.Enabled)
             Assert.Equal("1|= بدون =|1|0|2|100", Rows(Frm)(0))
-            Assert.False(Printers(Main).BtnSave.Enabled)
+            Execute(ConString, "INSERT INTO MainData (MDCode,MName,MNameEng,MFrmValue,MBranchID,PerNo,PrintName,PrintName1) VALUES (10,N'مشروبات','Drinks',2,0,0,'Bar','')")
+            Dim Print = Printers(Main)
+            Assert.False(Print.BtnSave.Enabled)
+            ' Nor does its F5 save, which would close the window.
+            GetType(SettingSystem.FrmSettingPrinter).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Print, {New Message, Keys.F5})
+            Assert.False(Print.IsDisposed)
         Finally
             CloseAll()
         End Try
