@@ -31,35 +31,35 @@ Public Class FrmArams
         Dim WarningDays As String = ""
         Dim BookingDueDate As String = ""
         Dim DayNoInstallement As String = ""
-        Dim ConnectionString As New SqlConnection
-        ConnectionString.ConnectionString = Sqlconstring()
-        Dim SqlCommand As New SqlCommand
-        SqlCommand.Connection = ConnectionString
-        ConnectionString.Open()
+        Dim Connection As New SqlConnection
+        Connection.ConnectionString = Sqlconstring()
+        Dim Command As New SqlCommand
+        Command.Connection = Connection
+        Connection.Open()
         Try
 
-        SqlCommand.CommandText = "SELECT * FROM  SettingSystem"
-        Using betasystem As SqlDataReader = SqlCommand.ExecuteReader()
+        Command.CommandText = "SELECT * FROM  SettingSystem"
+        Using Reader As SqlDataReader = Command.ExecuteReader()
         ' Only the first SettingSystem row is read. Each setting is a number of days added to
         ' today.
-        If betasystem.Read = True Then
+        If Reader.Read = True Then
             DateEx = Format(Now, "yyyy/MM/dd")
-            WarningDays = Val(betasystem!WarningDays)
+            WarningDays = Val(Reader!WarningDays)
             ' Val turns a non-numeric setting into 0, which makes the cutoff today. With
             ' WarningDays = 7, invoices due within the next 7 days are counted, along with all
             ' overdue ones.
             WarningDays = Format(DateAdd("d", Val(WarningDays), Format(Now, "yyyy/MM/dd")), "yyyy/MM/dd")
-            BookingDueDate = Val(betasystem!BookingDay)
+            BookingDueDate = Val(Reader!BookingDay)
             BookingDueDate = Format(DateAdd("d", Val(BookingDueDate), Format(Now, "yyyy/MM/dd")), "yyyy/MM/dd")
 
-            DayNoInstallement = Val(betasystem!DayNoInstallement)
+            DayNoInstallement = Val(Reader!DayNoInstallement)
             DayNoInstallement = Format(DateAdd("d", Val(DayNoInstallement), Format(Now, "yyyy/MM/dd")), "yyyy/MM/dd")
         End If
-        SqlCommand.Dispose()
-        betasystem.Close()
+        Command.Dispose()
+        Reader.Close()
         End Using
         Finally
-        ConnectionString.Close()
+        Connection.Close()
         End Try
 
 
