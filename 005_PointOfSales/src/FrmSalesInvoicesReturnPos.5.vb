@@ -38,8 +38,8 @@ Partial Public Class FrmSalesInvoicesReturnPos
                 DbQty = Math.Round(Val(SumQtyOffer(CmbItemNo.Text, CmbUnitName.SelectedValue, CmbWarehoseName.SelectedValue, "")), 2)
                 ' The \ operator divides whole numbers, so only complete sets earn a reward. For
                 ' example, DbQty 7 with QtySNo 3 and SpeciaQty 1 gives 7 \ 3 = 2, times 1, so
-                ' QtyItem is 2. A QtySNo of "0" throws here, and the handler then reports it and leaves the
-                ' grid unchanged.
+                ' QtyItem is 2. A QtySNo of "0" throws here, and the handler then reports it and
+                ' leaves the grid unchanged.
                 QtyItem = Math.Round(Val(DbQty) \ CType(QtySNo, Long), 0) * Val(dr("SpeciaQty").ToString)
                 ' ITP is set only when the reward is the same item, in the same unit, with no
                 ' batch. In that case the paid line keeps DbQty minus the free part. With 7 and 2
