@@ -6,8 +6,7 @@ Partial Public Class MainMDI
 
 #Region "BasicData"
     Private Sub FrmSalesman_Click(sender As Object, e As EventArgs) Handles FrmSalesman.Click
-        ' Any exception while creating or showing the form is swallowed, so a failed open gives
-        ' the user no feedback.
+        ' Any exception while creating or showing the form is shown in a message.
         Try
             Dim Frm As New BasicData.FrmSalesman
             ' Single-instance pattern. A new instance is built first so that its Name can be read.
@@ -17,7 +16,7 @@ Partial Public Class MainMDI
             If NOtOpen(Frm.Name) = False Then
                 ' MdiParent is set before Show so the window opens inside this form and not as a
                 ' separate top-level window. Setting it throws ArgumentException if this form is
-                ' not an MDI container, and the Catch swallows that.
+                ' not an MDI container, and the Catch shows that.
                 Frm.MdiParent = Me
                 ' The main window is maximized only on the branch that opens a new instance, not
                 ' when an already open window is reused.
@@ -28,6 +27,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmCustomerG_Click(sender As Object, e As EventArgs) Handles FrmCustomerG.Click
@@ -65,6 +65,7 @@ Partial Public Class MainMDI
             Frm.MdiParent = Me
             Frm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -104,6 +105,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmGroup_Click(sender As Object, e As EventArgs) Handles FrmGroup.Click
@@ -118,6 +120,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmCompany_Click(sender As Object, e As EventArgs) Handles FrmCompany.Click
@@ -132,6 +135,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -166,7 +170,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmFunds_Click(sender As Object, e As EventArgs) Handles FrmFunds.Click
@@ -181,6 +185,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Sub Employess()
@@ -219,6 +224,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmCurrency_Click(sender As Object, e As EventArgs) Handles FrmCurrency.Click
@@ -234,6 +240,7 @@ Partial Public Class MainMDI
             t.MdiParent = Me
             t.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmColor_Click(sender As Object, e As EventArgs) Handles FrmColor.Click
@@ -242,6 +249,7 @@ Partial Public Class MainMDI
             t.MdiParent = Me
             t.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmModels_Click(sender As Object, e As EventArgs) Handles FrmModels.Click
@@ -250,6 +258,7 @@ Partial Public Class MainMDI
             t.MdiParent = Me
             t.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmSearchBarcodeNo_Click(sender As Object, e As EventArgs) Handles FrmSearchBarcodeNo.Click
@@ -277,6 +286,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmBarcodeStock_Click(sender As Object, e As EventArgs) Handles FrmBarcodeStock.Click
@@ -288,6 +298,7 @@ Partial Public Class MainMDI
             Me.WindowState = FormWindowState.Maximized
             FrmBarcode.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmInventoryStock_Click(sender As Object, e As EventArgs) Handles FrmInventoryStock.Click
@@ -299,8 +310,8 @@ Partial Public Class MainMDI
             Dim frmInventory As New Inventory_Stocks.FrmInventoryStocks
             ' GetSizeWForm returns text, and "0" means no stored width, so the designer width
             ' stays. Any other value is converted to Integer when it is assigned to Width. Text
-            ' that does not convert throws before MdiParent or Show, so the empty Catch leaves the
-            ' window unopened and shows no message.
+            ' that does not convert throws before MdiParent or Show, so the window stays unopened
+            ' and the Catch shows the error.
             If Clsmain.GetSizeWForm("Dif") <> "0" Then
                 ' GetSizeWForm is called a second time here; the value from the test above is not
                 ' reused.
@@ -324,7 +335,7 @@ Partial Public Class MainMDI
             End If
             FrmBarcode.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmEditAddQty_Click(sender As Object, e As EventArgs) Handles FrmEditAddQty.Click
@@ -342,6 +353,7 @@ Partial Public Class MainMDI
             FrmBarcode.GetTypeAddj("0", "")
             FrmBarcode.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmEditSubQty_Click(sender As Object, e As EventArgs) Handles FrmEditSubQty.Click
@@ -356,6 +368,7 @@ Partial Public Class MainMDI
             FrmBarcode.GetTypeAddj("1", "")
             FrmBarcode.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmOutQty_Click(sender As Object, e As EventArgs) Handles FrmOutQty.Click
@@ -400,6 +413,7 @@ Partial Public Class MainMDI
             FrmBarcode.GetTypeAddj("0", "")
             FrmBarcode.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReceiveQty_Click(sender As Object, e As EventArgs) Handles FrmReceiveQty.Click
@@ -412,6 +426,7 @@ Partial Public Class MainMDI
             FrmBarcode.GetTypeAddj("0", "")
             FrmBarcode.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmMainQty_Click(sender As Object, e As EventArgs) Handles FrmMainQty.Click
@@ -421,6 +436,7 @@ Partial Public Class MainMDI
             ' return, and the main window takes no input, until that window closes.
             FrmBarcode.ShowDialog()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmExportItems_Click(sender As Object, e As EventArgs) Handles FrmExportItems.Click
@@ -435,6 +451,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmStockPeriod_Click(sender As Object, e As EventArgs) Handles FrmStockPeriod.Click
@@ -444,6 +461,7 @@ Partial Public Class MainMDI
             Frm.MdiParent = Me
             Frm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmExpiredItems_Click(sender As Object, e As EventArgs) Handles FrmExpiredItems.Click
@@ -452,6 +470,7 @@ Partial Public Class MainMDI
             Frm.MdiParent = Me
             Frm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmStagnantItems_Click(sender As Object, e As EventArgs) Handles FrmStagnantItems.Click
@@ -460,6 +479,7 @@ Partial Public Class MainMDI
             Frm.MdiParent = Me
             Frm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmIndexTotal_Click(sender As Object, e As EventArgs) Handles FrmIndexTotal.Click
@@ -474,6 +494,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmIndexDetalis_Click(sender As Object, e As EventArgs) Handles FrmIndexDetalis.Click
@@ -488,6 +509,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmRqustedQty_Click(sender As Object, e As EventArgs) Handles FrmRqustedQty.Click
@@ -499,6 +521,7 @@ Partial Public Class MainMDI
             Frm.MdiParent = Me
             Frm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #Region "Report"
@@ -514,6 +537,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportTransferQty_Click(sender As Object, e As EventArgs) Handles FrmReportTransferQty.Click
@@ -528,6 +552,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportIncomQty_Click(sender As Object, e As EventArgs) Handles FrmReportIncomQty.Click
@@ -542,6 +567,7 @@ Partial Public Class MainMDI
             End If
             Frm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region

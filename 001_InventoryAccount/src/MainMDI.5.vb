@@ -12,8 +12,8 @@ Partial Public Class MainMDI
     ''' This follows the pattern used by the other report handlers. When NOtOpen returns False, the
     ''' new form is attached to this window and shown, and the main window is maximized first.
     ''' Otherwise the new instance is never shown and ISMDIChiled is called instead. BringToFront
-    ''' runs in both branches. Any exception ends the click with no window and no message, because
-    ''' every Catch here is empty.
+    ''' runs in both branches. Any exception ends the click with no window, and its Catch shows the
+    ''' error.
     ''' </summary>
     Private Sub FrmReportEditStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FrmReportEditStock.Click
         Try
@@ -30,7 +30,7 @@ Partial Public Class MainMDI
             End If
             frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -47,7 +47,7 @@ Partial Public Class MainMDI
             End If
             frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -66,7 +66,7 @@ Partial Public Class MainMDI
             frm.BringToFront()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -81,7 +81,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -98,7 +98,7 @@ Partial Public Class MainMDI
             End If
             frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -115,7 +115,7 @@ Partial Public Class MainMDI
             End If
             frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -126,7 +126,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -137,7 +137,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -208,7 +208,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -224,7 +224,7 @@ Partial Public Class MainMDI
             End If
             frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -234,7 +234,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -254,7 +254,7 @@ Partial Public Class MainMDI
             End If
             frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -270,7 +270,7 @@ Partial Public Class MainMDI
             End If
             frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -286,7 +286,7 @@ Partial Public Class MainMDI
             End If
             frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -296,7 +296,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -306,7 +306,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -318,7 +318,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -331,7 +331,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -361,7 +361,7 @@ Partial Public Class MainMDI
             frm.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -376,7 +376,7 @@ Partial Public Class MainMDI
             frm.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -387,7 +387,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -447,7 +447,7 @@ Partial Public Class MainMDI
             Dim frm As New FrmSalesInvoicesCashierDisplay
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReturnSalesInvoiceCashier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FrmReturnSalesInvoiceCashier.Click
@@ -464,7 +464,7 @@ Partial Public Class MainMDI
             End If
             frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -474,7 +474,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -484,7 +484,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -494,7 +494,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -510,7 +510,7 @@ Partial Public Class MainMDI
             End If
             frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -520,7 +520,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -541,7 +541,7 @@ Partial Public Class MainMDI
             End If
             frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportInventoryCashier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FrmReportInventoryCashier.Click
@@ -550,7 +550,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -568,7 +568,7 @@ Partial Public Class MainMDI
             End If
             frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -578,7 +578,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -589,7 +589,7 @@ Partial Public Class MainMDI
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -607,7 +607,7 @@ Partial Public Class MainMDI
             End If
             frm.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

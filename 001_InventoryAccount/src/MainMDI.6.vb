@@ -19,8 +19,7 @@ Partial Public Class MainMDI
     ''' NOtOpen returns False. Otherwise ISMDIChiled is called and this new instance is never shown.
     ''' </summary>
     Private Sub FrmMovementSalesman_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmMovementSalesman.Click
-        ' Any exception while building or showing the form falls into the empty Catch, so the menu
-        ' click simply has no visible effect.
+        ' Any exception while building or showing the form is shown in a message.
         Try
             Dim f As New FrmReportOfSalesmanDetails
 
@@ -42,6 +41,7 @@ Partial Public Class MainMDI
             ' Runs in both branches, including the one where this instance was never shown.
             f.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -60,6 +60,7 @@ Partial Public Class MainMDI
             End If
             f.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -78,6 +79,7 @@ Partial Public Class MainMDI
             End If
             f.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -96,6 +98,7 @@ Partial Public Class MainMDI
             End If
             f.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -114,6 +117,7 @@ Partial Public Class MainMDI
             End If
             f.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -132,6 +136,7 @@ Partial Public Class MainMDI
             End If
             f.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportReturnJobOrder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmReportReturnJobOrder.Click
@@ -149,6 +154,7 @@ Partial Public Class MainMDI
             End If
             f.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -162,6 +168,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -171,6 +178,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -181,6 +189,7 @@ Partial Public Class MainMDI
 
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -199,6 +208,7 @@ Partial Public Class MainMDI
             End If
             f.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -208,6 +218,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -217,6 +228,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -226,6 +238,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmCashierSalesTotal_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmCashierSalesTotal.Click
@@ -234,6 +247,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -243,6 +257,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -255,6 +270,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -267,6 +283,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -276,6 +293,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -285,6 +303,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -321,6 +340,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -338,6 +358,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -394,6 +415,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -421,6 +443,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -459,6 +482,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -477,6 +501,7 @@ Partial Public Class MainMDI
             End If
             f.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -495,6 +520,7 @@ Partial Public Class MainMDI
             End If
             f.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -508,6 +534,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -520,6 +547,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -529,6 +557,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -538,6 +567,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -559,6 +589,7 @@ Partial Public Class MainMDI
             End If
             f.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -568,6 +599,7 @@ Partial Public Class MainMDI
             f.MdiParent = Me
             f.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -590,6 +622,7 @@ Partial Public Class MainMDI
             End If
             f.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -608,6 +641,7 @@ Partial Public Class MainMDI
             End If
             f.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region

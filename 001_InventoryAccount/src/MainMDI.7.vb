@@ -13,8 +13,7 @@ Partial Public Class MainMDI
     ''' <summary>
     ''' Single-instance pattern shared by several screens. A new form is always constructed first.
     ''' Only when NOtOpen returns False does it become an MDI child and get shown. Any exception
-    ''' from construction or display falls into the empty Catch, so a failing screen simply does not
-    ''' appear and no message is given.
+    ''' from construction or display is shown in a message, and the screen does not appear.
     ''' </summary>
     Private Sub FrmLoessAccount_Click(ByVal sender As System.Object, _
 ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
@@ -36,7 +35,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             ' that instance was never shown.
             FrmLose.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmTradingAccount_Click(ByVal sender As System.Object, _
@@ -55,7 +54,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             End If
             FrmTrad.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -70,7 +69,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             FrmLedgerAcc.MdiParent = Me
             FrmLedgerAcc.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -87,7 +86,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             End If
             FrmLedgerAcc.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportDebit_Click(ByVal sender As System.Object, _
@@ -97,7 +96,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             FrmLedgerReport.MdiParent = Me
             FrmLedgerReport.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportCredit_Click(ByVal sender As System.Object, _
@@ -107,7 +106,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             FrmLedgerReport.MdiParent = Me
             FrmLedgerReport.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportDebitCredit_Click(ByVal sender As System.Object, _
@@ -117,7 +116,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             FrmLedgerReport.MdiParent = Me
             FrmLedgerReport.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportGaidDetials_Click(ByVal sender As System.Object, _
@@ -136,7 +135,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             End If
             FrmStatBook.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -147,7 +146,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -165,7 +164,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             End If
             FrmStatBook.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -183,7 +182,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             End If
             FrmStatBook.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -198,7 +197,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             Me.WindowState = FormWindowState.Maximized
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmFundBalance_Click(ByVal sender As System.Object, _
@@ -208,7 +207,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmEmployeeBalance_Click(ByVal sender As System.Object, _
@@ -225,7 +224,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             End If
             FrmStatBook.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmMoveFundCash_Click(ByVal sender As System.Object, _
@@ -237,7 +236,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             FrmStatBook.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportFiexidData_Click(ByVal sender As System.Object, _
@@ -247,7 +246,7 @@ ByVal e As System.EventArgs) Handles FrmLoessAccount.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportDeprtion_Click(ByVal sender As System.Object, _
@@ -257,7 +256,7 @@ ByVal e As System.EventArgs) Handles FrmReportDeprtion.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmRemoveFiexid_Click(ByVal sender As System.Object, _
@@ -267,7 +266,7 @@ ByVal e As System.EventArgs) Handles FrmReportDeprtion.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmCostCenterBalance_Click(ByVal sender As System.Object, _
@@ -278,7 +277,7 @@ ByVal e As System.EventArgs) Handles FrmCostCenterBalance.Click
             Me.WindowState = FormWindowState.Maximized
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportDisVochTotal_Click(ByVal sender As System.Object, _
@@ -295,7 +294,7 @@ ByVal e As System.EventArgs) Handles FrmCostCenterBalance.Click
             End If
             FrmStatBook.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportPayVochTotal_Click(ByVal sender As System.Object, _
@@ -305,7 +304,7 @@ ByVal e As System.EventArgs) Handles FrmCostCenterBalance.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportPayVochDetails_Click(ByVal sender As System.Object, _
@@ -315,7 +314,7 @@ ByVal e As System.EventArgs) Handles FrmCostCenterBalance.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportRecVochTotal_Click(ByVal sender As System.Object, _
@@ -325,7 +324,7 @@ ByVal e As System.EventArgs) Handles FrmCostCenterBalance.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportRecVochDetails_Click(ByVal sender As System.Object, _
@@ -335,7 +334,7 @@ ByVal e As System.EventArgs) Handles FrmCostCenterBalance.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmStatAccDetails_Click(ByVal sender As System.Object, _
@@ -345,7 +344,7 @@ ByVal e As System.EventArgs) Handles FrmCostCenterBalance.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmMultiAcc_Click(ByVal sender As System.Object, _
@@ -355,7 +354,7 @@ ByVal e As System.EventArgs) Handles FrmCostCenterBalance.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmYearAcc_Click(ByVal sender As System.Object, _
@@ -365,7 +364,7 @@ ByVal e As System.EventArgs) Handles FrmCostCenterBalance.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportChart_Click(ByVal sender As System.Object, _
@@ -375,7 +374,7 @@ ByVal e As System.EventArgs) Handles FrmCostCenterBalance.Click
             Frm.MdiParent = Me
             Frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmComponentsItems_Click(ByVal sender As System.Object, _
@@ -406,7 +405,7 @@ ByVal e As System.EventArgs) Handles FrmTypeCostProduction.Click
             Me.WindowState = FormWindowState.Maximized
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmTypeStatsProduction_Click(ByVal sender As System.Object, _
@@ -417,7 +416,7 @@ ByVal e As System.EventArgs) Handles FrmTypeStatsProduction.Click
             Me.WindowState = FormWindowState.Maximized
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -429,7 +428,7 @@ ByVal e As System.EventArgs) Handles FrmCompliexOrder.Click
             ComplexOrder.MdiParent = Me
             ComplexOrder.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReturnCompliexOrder_Click(ByVal sender As System.Object, _
@@ -439,7 +438,7 @@ ByVal e As System.EventArgs) Handles FrmReturnCompliexOrder.Click
             ComplexOrder.MdiParent = Me
             ComplexOrder.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmSortedOrder_Click(ByVal sender As System.Object, _
@@ -448,7 +447,7 @@ ByVal e As System.EventArgs) Handles FrmReturnCompliexOrder.Click
             Dim FrmSort As New FrmOrderProductionSort
             ' The stored width for this screen is read under the key "SoEd". When the result
             ' equals "0", the designer width is kept. Otherwise the result is assigned to Width,
-            ' an Integer. A value that cannot convert throws, the Catch swallows it, and the form
+            ' an Integer. A value that cannot convert throws, the Catch shows it, and the form
             ' is never shown. The lookup runs twice, once for the test and once for the
             ' assignment. Clsmain has to be assigned before this runs. If it is Nothing, the call
             ' throws inside the Try and the screen stays closed.
@@ -458,7 +457,7 @@ ByVal e As System.EventArgs) Handles FrmReturnCompliexOrder.Click
             FrmSort.MdiParent = Me
             FrmSort.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmPlanProduction_Click(ByVal sender As System.Object, _
@@ -532,7 +531,7 @@ ByVal e As System.EventArgs) Handles FrmReturnCompliexOrder.Click
             FrmCost.MdiParent = Me
             FrmCost.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -546,7 +545,7 @@ ByVal e As System.EventArgs) Handles FrmReturnCompliexOrder.Click
             Me.WindowState = FormWindowState.Maximized
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -561,7 +560,7 @@ ByVal e As System.EventArgs) Handles FrmReturnCompliexOrder.Click
             Me.WindowState = FormWindowState.Maximized
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportReceiptProductionOrder_Click(ByVal sender As System.Object, _
@@ -572,7 +571,7 @@ ByVal e As System.EventArgs) Handles FrmReturnCompliexOrder.Click
             Me.WindowState = FormWindowState.Maximized
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportPlanProduction_Click(ByVal sender As System.Object, _
@@ -582,7 +581,7 @@ ByVal e As System.EventArgs) Handles FrmReturnCompliexOrder.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportExpenssDis_Click(ByVal sender As System.Object, _
@@ -592,7 +591,7 @@ ByVal e As System.EventArgs) Handles FrmReturnCompliexOrder.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportComplexItems_Click(ByVal sender As System.Object, _
@@ -602,7 +601,7 @@ ByVal e As System.EventArgs) Handles FrmReturnCompliexOrder.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportStatProduction_Click(ByVal sender As System.Object, _
@@ -613,7 +612,7 @@ ByVal e As System.EventArgs) Handles FrmReturnCompliexOrder.Click
             Me.WindowState = FormWindowState.Maximized
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmReportLossProduction_Click(ByVal sender As System.Object, _
@@ -623,7 +622,7 @@ ByVal e As System.EventArgs) Handles FrmReturnCompliexOrder.Click
             FrmStatBook.MdiParent = Me
             FrmStatBook.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     '=========== End For Production CP ===========

@@ -15,8 +15,7 @@ Partial Public Class MainMDI
     Private Sub FrmReportQtyProduction_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmReportQtyProduction.Click
 
         ' Every exception from constructing or showing the child is shown to the user in a
-        ' message box. Other handlers below that use Try, apart from Help, discard theirs in an
-        ' empty Catch.
+        ' message box, as in every handler below that uses Try.
         Try
             ' There is no open-check, so each click adds another instance of this report. The same
             ' applies to every handler below that calls Show directly.
@@ -35,6 +34,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -45,6 +45,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -56,6 +57,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -78,6 +80,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmRqustedQtySales_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmRqustedQtySales.Click
@@ -93,6 +96,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -114,6 +118,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -151,6 +156,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -172,6 +178,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -191,6 +198,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmLeaveOrder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmLeaveOrder.Click
@@ -205,6 +213,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmLoansOrder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmLoansOrder.Click
@@ -219,6 +228,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -234,6 +244,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -245,14 +256,14 @@ Partial Public Class MainMDI
         Try
             Dim MyChildForm As New FrmBankDeposits
             ' GetSizeWForm returns text, and "0" keeps the designer width. A value CInt cannot
-            ' convert throws, and the empty Catch then leaves the deposit window unopened with no
-            ' message.
+            ' convert throws, and the deposit window stays unopened; the Catch shows the error.
             If Clsmain.GetSizeWForm("Vou") <> "0" Then
                 MyChildForm.Width = CInt(Clsmain.GetSizeWForm("Vou"))
             End If
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -262,6 +273,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -271,6 +283,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -286,6 +299,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -301,6 +315,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -316,6 +331,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -335,6 +351,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -367,6 +384,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -379,6 +397,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -390,6 +409,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -433,6 +453,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -447,6 +468,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -460,6 +482,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -470,6 +493,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -480,6 +504,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -493,6 +518,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -503,6 +529,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -531,6 +558,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -544,6 +572,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -557,6 +586,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -570,6 +600,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -582,6 +613,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -593,6 +625,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -621,6 +654,7 @@ Partial Public Class MainMDI
             MyChildForm.MdiParent = Me
             MyChildForm.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -638,6 +672,7 @@ Partial Public Class MainMDI
             End If
             MyChildForm.BringToFront()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -653,6 +688,7 @@ Partial Public Class MainMDI
             FormChild.TyM = "0"
             FormChild.ShowDialog()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FrmMantanChartS_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrmMantanChartS.Click
@@ -661,6 +697,7 @@ Partial Public Class MainMDI
             FormChild.TyM = "1"
             FormChild.ShowDialog()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -669,7 +706,7 @@ Partial Public Class MainMDI
     Private Sub FrmImportItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FrmImportItems.Click
         ' Global is needed because BasicData here means the field, and FrmImportItems is also the
         ' menu item's name. This handler has no Try, so any exception from constructing or showing
-        ' the window leaves the Click handler instead of being discarded.
+        ' the window leaves the Click handler instead of being shown in a message.
         Dim MyChildForm As New Global.BasicData.FrmImportItems
         MyChildForm.MdiParent = Me
         MyChildForm.Show()

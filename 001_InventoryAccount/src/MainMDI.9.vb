@@ -61,7 +61,7 @@ Partial Public Class MainMDI
             IC.MdiParent = Me
             IC.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -72,7 +72,7 @@ Partial Public Class MainMDI
             Sb.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -83,7 +83,7 @@ Partial Public Class MainMDI
             Sb.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -94,7 +94,7 @@ Partial Public Class MainMDI
             Sb.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -105,7 +105,7 @@ Partial Public Class MainMDI
             Sb.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -116,7 +116,7 @@ Partial Public Class MainMDI
             Sb.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -127,7 +127,7 @@ Partial Public Class MainMDI
             Sb.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -141,7 +141,7 @@ Partial Public Class MainMDI
             Sb.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -153,7 +153,7 @@ Partial Public Class MainMDI
             Sb.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -165,7 +165,7 @@ Partial Public Class MainMDI
             Sb.Show()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -228,10 +228,10 @@ Partial Public Class MainMDI
     Private Sub THelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles THelp.Click
         Try
             ' The help file is opened through its shell file association rather than run directly.
-            ' A missing file or missing association ends silently in the Catch.
+            ' A missing file or missing association is shown by the Catch.
             System.Diagnostics.Process.Start(Application.StartupPath + "\Help.chm")
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -431,7 +431,7 @@ Partial Public Class MainMDI
 
             Fr.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -448,7 +448,7 @@ Partial Public Class MainMDI
 
             Fr.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -465,7 +465,7 @@ Partial Public Class MainMDI
             End If
             Fr.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -480,7 +480,7 @@ Partial Public Class MainMDI
             SalIn.TR = 0
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -496,7 +496,7 @@ Partial Public Class MainMDI
             End If
             Fr.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -507,7 +507,7 @@ Partial Public Class MainMDI
             SalIn.TR = 1
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -518,7 +518,7 @@ Partial Public Class MainMDI
             SalIn.TR = 2
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -529,7 +529,7 @@ Partial Public Class MainMDI
             SalIn.TR = 3
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -540,7 +540,7 @@ Partial Public Class MainMDI
             SalIn.TR = 4
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -556,7 +556,7 @@ Partial Public Class MainMDI
             End If
             Fr.BringToFront()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -569,7 +569,7 @@ Partial Public Class MainMDI
             SalIn.TR = 0
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -580,7 +580,7 @@ Partial Public Class MainMDI
             SalIn.TR = 1
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -591,7 +591,7 @@ Partial Public Class MainMDI
             SalIn.TR = 2
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -602,7 +602,7 @@ Partial Public Class MainMDI
             SalIn.TR = 3
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -613,7 +613,7 @@ Partial Public Class MainMDI
             SalIn.TR = 4
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -623,7 +623,7 @@ Partial Public Class MainMDI
             SalIn.MdiParent = Me
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub TsReportOfLoans_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TsReportOfLoans.Click
@@ -632,7 +632,7 @@ Partial Public Class MainMDI
             SalIn.MdiParent = Me
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub TSSalesTypeCustomers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSSalesTypeCustomers.Click
@@ -642,7 +642,7 @@ Partial Public Class MainMDI
             SalIn.TR = 5
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -653,7 +653,7 @@ Partial Public Class MainMDI
             SalIn.TR = 5
             SalIn.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -678,20 +678,21 @@ Partial Public Class MainMDI
     Private Sub Sup_Tm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Sup_Tm.Click
         Try
             ' The path has no extension and is resolved against StartupPath. A failed start is
-            ' swallowed by the empty Catch.
+            ' shown by the Catch.
             Dim ProName As String = Application.StartupPath + "\TeamViewer-Support"
             System.Diagnostics.Process.Start(ProName)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
     Private Sub Sup_Ad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Sup_Ad.Click
         Try
-            ' As above, a missing file or a failed start ends silently in the Catch, with no
-            ' message to the user.
+            ' As above, a missing file or a failed start is shown by the Catch.
             Dim ProName As String = Application.StartupPath + "\AnyDesk-Support"
             System.Diagnostics.Process.Start(ProName)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
