@@ -199,18 +199,18 @@ Public Class NullableDateTimePicker1
                         Dim ST As String
                         Try
                             ST = TxtYear.Text & "/" & TxtMonth.Text & "/" & TxtDay.Text
-                            Dt = Cl.GetDate(DateTime.ParseExact(ST, "yyyy/MM/dd", System.Globalization.DateTimeFormatInfo.InvariantInfo))
+                            Dt = Cl.GetDate(DateTime.ParseExact(ST, "yyyy/M/d", System.Globalization.DateTimeFormatInfo.InvariantInfo))
                         Catch ex As Exception
                             ' If the day is past the end of the month, it is stepped back by one
                             ' and then by two before giving up. For example, 02/30 is tried as
                             ' 02/29 and then as 02/28; only after that does it fall back to today.
                             Try
                                 ST = TxtYear.Text & "/" & TxtMonth.Text & "/" & TxtDay.Text - 1
-                                Dt = Cl.GetDate(DateTime.ParseExact(ST, "yyyy/MM/dd", System.Globalization.DateTimeFormatInfo.InvariantInfo))
+                                Dt = Cl.GetDate(DateTime.ParseExact(ST, "yyyy/M/d", System.Globalization.DateTimeFormatInfo.InvariantInfo))
                             Catch ex1 As Exception
                                 Try
                                     ST = TxtYear.Text & "/" & TxtMonth.Text & "/" & TxtDay.Text - 2
-                                    Dt = Cl.GetDate(DateTime.ParseExact(ST, "yyyy/MM/dd", System.Globalization.DateTimeFormatInfo.InvariantInfo))
+                                    Dt = Cl.GetDate(DateTime.ParseExact(ST, "yyyy/M/d", System.Globalization.DateTimeFormatInfo.InvariantInfo))
                                 Catch ex2 As Exception
                                     Dim Dt1 As Date = Now
                                     Dim provider As New System.Globalization.CultureInfo("en-US")
@@ -392,10 +392,9 @@ Handles TxtDay.KeyPress, TxtYear.KeyPress, TxtMonth.KeyPress
     ''' </summary>
     Public Sub TransDay()
         Try
-            Dim fromDateT As Date
-            fromDateT = CDate(TxtYear.Text & "/" & TxtMonth.Text & "/01")
             If Len(TxtMonth.Text.ToString) = 2 Then
                 If Val(TxtMonth.Text) <= 12 And Val(TxtMonth.Text) >= 1 Then
+                    Dim fromDateT As Date = CDate(TxtYear.Text & "/" & TxtMonth.Text & "/01")
 
                     TxtYear.Text = GetDateN(fromDateT, "Y")
                     If Val(TxtDay.Text) <= Cl.GetAnyDays(fromDateT, CalT) Then
