@@ -839,19 +839,15 @@ tryagain2:
     Private Sub C0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C0.Click
         If INK = "1" Then
             TxtAmountCash.Text = TxtAmountCash.Text & C0.Text
-            TxtAmountCash.Text = Math.Round(Val(TxtAmountCash.Text), 2)
             TxtAmountCash.Focus()
         ElseIf INK = "2" Then
             TxtAmoutBank.Text = TxtAmoutBank.Text & C0.Text
-            TxtAmoutBank.Text = Math.Round(Val(TxtAmoutBank.Text), 2)
             TxtAmoutBank.Focus()
         ElseIf INK = "3" Then
             TxtAmountPoint.Text = TxtAmountPoint.Text & C0.Text
-            TxtAmountPoint.Text = Math.Round(Val(TxtAmountPoint.Text), 2)
             TxtAmountPoint.Focus()
         ElseIf INK = "4" Then
             TxtPayment.Text = TxtPayment.Text & C0.Text
-            TxtPayment.Text = Val(TxtPayment.Text)
             TxtPayment.Focus()
         End If
         Beep()
