@@ -120,9 +120,10 @@ Partial Public Class FrmSalesInvoicesReturnPos
         Dim Command As SqlClient.SqlCommand
         Command = New SqlClient.SqlCommand
         Command.Connection = ConnectionSql
+        Dim Reader As SqlClient.SqlDataReader
+        Try
         ConnectionSql.Open()
         Command.CommandText = "SELECT * FROM  Currency where LocalOrForiegn=0"
-        Dim Reader As SqlClient.SqlDataReader
         Reader = Command.ExecuteReader
         ' Only the first local currency row is used. If there is no such row, or the language is
         ' neither of the two, the currency globals keep their earlier values.
@@ -139,9 +140,11 @@ Partial Public Class FrmSalesInvoicesReturnPos
 
             End If
         End If
+        Finally
         Command.Dispose()
-        Reader.Close()
+        If Reader IsNot Nothing Then Reader.Close()
         ConnectionSql.Close()
+        End Try
     End Sub
 
     Public Sub DisplayDiscount()
