@@ -283,7 +283,6 @@ Partial Public Class FrmOrderProductionSort
             End If
 
         Catch ex As Exception
-            PriceUpdateFailed = True
             MessageBox.Show(ex.Message)
         Finally
             ConnectionInvoice.Close()
@@ -385,7 +384,6 @@ Partial Public Class FrmOrderProductionSort
             If Row > 0 Then
             End If
         Catch ex As Exception
-            PriceUpdateFailed = True
             MessageBox.Show(ex.Message)
         Finally
             ConnectionInvoice.Close()
@@ -422,7 +420,6 @@ Partial Public Class FrmOrderProductionSort
             cmdToINVOICE.Parameters.AddWithValue("@InvoiceCode", TxtID.Text)
             Dim result As Integer = cmdToINVOICE.ExecuteNonQuery()
         Catch ex As Exception
-            PriceUpdateFailed = True
             MessageBox.Show(ex.Message)
         Finally
             ConnectionInvoice.Close()
