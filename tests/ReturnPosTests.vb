@@ -85,7 +85,8 @@ Public Class ReturnPosTests
     <Fact>
     Public Sub ChoosesTheSoldInvoice()
         Dim ConString As String = Nothing
-        Dim Main As MainMDI = Start(ConString)
+        ' A user without right 283 (selling beyond the stock).
+        Dim Main As MainMDI = Start(ConString, "UPDATE UserDataPermission SET PermssisonString='" & New String("1"c, 820).Remove(282, 1).Insert(282, "0") & "'")
         Try
             Dim Frm As FrmSalesInvoicesReturnPos = OpenReturn(Main)
             ' No width is stored for the POS windows: the window keeps its layout's.
@@ -99,6 +100,9 @@ Public Class ReturnPosTests
             Assert.Equal(5.0, Val(Grid.Rows(0).Cells("Quantity").Value))
             Assert.Equal(51.75, Cls.GetDisNo(Ctl(Of TextBox)(Frm, "TxtNet").Text))
             Assert.True(Ctl(Of Button)(Frm, "BtnSave").Enabled)
+            ' The invoice's item, in stock, can be touched.
+            Ctl(Of Button)(Frm, "20").PerformClick()
+            Assert.True(Ctl(Of Button)(Frm, "101").Enabled)
         Finally
             Answer.Stop()
             CloseAll()

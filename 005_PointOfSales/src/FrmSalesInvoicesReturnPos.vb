@@ -312,13 +312,14 @@ Partial Public Class FrmSalesInvoicesReturnPos
             ' With a return number given, only items that appear on that invoice are listed,
             ' limited to FrmValue 9, this branch, and ProductItem '0'. The name column comes from
             ' txt, and all values are passed as parameters.
-            AdI = New SqlDataAdapter("Select Images,ItemID," & txt & " As ItemName  From Items  where  MDCodeGroup=@MDCodeGroup and StatsItems=0 and ItemID in (Select ItemID from ViewAllInvoice_InvoiceDetails where InvoiceID=@InvoiceID and FrmValue=9 and BranchID=@BranchID and ProductItem='0')", SqlConstring)
+            AdI = New SqlDataAdapter("Select Images,ItemID," & txt & " As ItemName, isnull((Select sum(QuantityAv) from Quantity where Quantity.ItemID=Items.ItemID and Quantity.BranchID=@BranchID and QuantityAv>=0),0) as Qty  From Items  where  MDCodeGroup=@MDCodeGroup and StatsItems=0 and ItemID in (Select ItemID from ViewAllInvoice_InvoiceDetails where InvoiceID=@InvoiceID and FrmValue=9 and BranchID=@BranchID and ProductItem='0')", SqlConstring)
             AdI.SelectCommand.Parameters.AddWithValue("@MDCodeGroup", names)
             AdI.SelectCommand.Parameters.AddWithValue("@InvoiceID", TxtReturnNo.Text)
             AdI.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID)
         Else
-            AdI = New SqlDataAdapter("Select Images,ItemID," & txt & " As ItemName  From Items  where  MDCodeGroup=@MDCodeGroup and StatsItems=0 ", SqlConstring)
+            AdI = New SqlDataAdapter("Select Images,ItemID," & txt & " As ItemName, isnull((Select sum(QuantityAv) from Quantity where Quantity.ItemID=Items.ItemID and Quantity.BranchID=@BranchID and QuantityAv>=0),0) as Qty  From Items  where  MDCodeGroup=@MDCodeGroup and StatsItems=0 ", SqlConstring)
             AdI.SelectCommand.Parameters.AddWithValue("@MDCodeGroup", names)
+            AdI.SelectCommand.Parameters.AddWithValue("@BranchID", BranchID)
         End If
 
         cmdI = New SqlCommandBuilder(AdI)
@@ -347,7 +348,8 @@ Partial Public Class FrmSalesInvoicesReturnPos
             btnAddItems.AutoSize = False
             btnAddItems.Size = New Point(104, 60)
             btnAddItems.TextAlign = ContentAlignment.BottomCenter
-            ' Holders of permission 283 get their item buttons left enabled with no further check.
+            ' Holders of permission 283 get their item buttons left enabled with no further check;
+            ' for others Qty, the item's stock in this branch as on the POS invoice, must be above 0.
             If ClsPer.HasPermission(PermissionString, 283) = True Then
 
             Else
