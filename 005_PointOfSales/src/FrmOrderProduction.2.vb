@@ -387,7 +387,7 @@ Partial Public Class FrmOrderProduction
 
     ''' <summary>
     ''' This differs from NEWRECORD: it does not call CLEARDATA or FillGridAdju, and it also resets
-    ''' the cost center and main account to 0.
+    ''' the cost center (to the user's fixed one, if any) and main account to 0.
     ''' </summary>
     Private Sub NEWRECORD1()
         Try
@@ -409,7 +409,7 @@ Partial Public Class FrmOrderProduction
             TxtInvoiceNo.SelectAll()
             Call PostGaid(UserLoginID)
             CmbTypeInvoice.SelectedIndex = 0
-            CmbCostCenter.SelectedValue = 0
+            CmbCostCenter.SelectedValue = CInt(CostCenterPosID)
             CmbBranchName.SelectedValue = CInt(BranchID)
             CmbMainAcc.SelectedValue = 0
             TypeProduction()
