@@ -18,7 +18,7 @@ Public Class ProductionTests
     ''' A product 101 made of 2 of 201 and 3 of 202 (unit 10, cost 5 and 4), both in stock in the
     ''' main warehouse, and a cost type of 10 percent on account 5.
     ''' </summary>
-    Private Sub Start(Optional ByVal Archived As Boolean = False)
+    Private Sub Start(Optional ByVal Archived As Boolean = False, Optional ByVal CostCenter As Integer = 0)
         ClearTrial()
         StartProgram()
         Con = NewCompanyFile()
@@ -34,6 +34,11 @@ Public Class ProductionTests
         Execute(Con, "INSERT INTO TreeAccount (AccID,AccName,AccNameEng,MainAccountNo,MainOrSub,LevelAccount) VALUES ('5',N'مصروفات التشغيل','Running costs','0',1,1)")
         Execute(Con, "INSERT INTO CostProduction (CostNo,CostValue,CostName,CostNameEng,CostStats,CostType,CostPercent,AccID) VALUES (1,1,N'كهرباء','Power',1,0,10,'5')")
         If Archived Then Execute(Con, "UPDATE FinancialYear SET Archive=1")
+        If CostCenter <> 0 Then
+            ' The user's fixed cost center.
+            Execute(Con, "INSERT INTO MainData (MDCode,MName,MNameEng,MFrmValue) VALUES (" & CostCenter & ",N'الورشة','Workshop',15)")
+            Execute(Con, "UPDATE UserDataPermission SET CostCenterID=" & CostCenter)
+        End If
         Main = LogInAs(FrmProgressBackup.SeedPassword)
         ' Message boxes and questions the windows ask on the way are answered too.
         Answer.Start()
@@ -97,7 +102,7 @@ Public Class ProductionTests
 
     <Fact>
     Public Sub WorkOrderIsSavedWithItsMaterialsAndCosts()
-        Start()
+        Start(CostCenter:=30)
         Try
             Dim Frm As FrmOrderProduction = Open(Of FrmOrderProduction)(Main.FrmProductionOrder)
             Frm.BtnNew.PerformClick()
@@ -120,6 +125,9 @@ Public Class ProductionTests
             Assert.Equal(1, Count("SELECT COUNT(*) FROM AllTransfer WHERE FrmValue=92 AND OperationType=0"))
             Assert.Equal("1", Frm.TxtInvoiceNo.Text)
             Assert.False(Frm.BtnSave.Enabled)
+            ' A repeat keeps the user's fixed cost center.
+            Frm.BtnRepetInvoice.PerformClick()
+            Assert.Equal(30, CInt(Frm.CmbCostCenter.SelectedValue))
         Finally
             Finish()
         End Try
@@ -395,8 +403,14 @@ Public Class ProductionTests
             Order.Close()
             Execute(Con, "INSERT INTO MoveGaid (MoveID,DateGr,BranchID,FinancialID) VALUES (3,'2026/06/01',1,1)")
             Execute(Con, "INSERT INTO MoveGaidDetail (MoveID,AccID,Debit,Credit,DocNo,GaneralType,BranchID,FinancialID) VALUES (3,'5',120,0,1,1,1,1)")
+            ' Without the rights 756 and 757 the number and date are locked, whatever the
+            ' discount's 696 and 697 grant.
+            Dim Per As String = CStr(Scalar(Con, "SELECT PermssisonString FROM UserDataPermission WHERE UserID=1"))
+            Execute(Con, "UPDATE UserDataPermission SET PermssisonString='" & Per.Remove(755, 2).Insert(755, "00") & "'")
             Dim Frm As FrmProductionExpenses = Open(Of FrmProductionExpenses)(Main.FrmExpenessDistribution)
             Frm.BtnNew.PerformClick()
+            Assert.True(Frm.TxtInvoiceNo.ReadOnly)
+            Assert.False(Frm.DTInvoice.Enabled)
             Frm.DTFrom.Text = "2026/01/01"
             Frm.DTTo.Text = "2026/12/31"
             Frm.BtnAddCostPrice.PerformClick()

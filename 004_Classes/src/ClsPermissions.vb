@@ -837,8 +837,8 @@ Public Class ClsPermissions
         EditExpensesProduction = 536
         DeleteExpensesProduction = 537
         PrintExpensesProduction = 538
-        EditDocNoExpensesProduction = 696
-        EditDocDateExpensesProduction = 697
+        EditDocNoExpensesProduction = 756
+        EditDocDateExpensesProduction = 757
 
         ReportExpensesProduction = 539
 

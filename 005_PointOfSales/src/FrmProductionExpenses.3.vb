@@ -24,8 +24,8 @@ Partial Public Class FrmProductionExpenses
         com.Connection = con
         com.CommandType = CommandType.Text
 
-        ' Each statement commits as it runs, with no transaction. A failure ends the loop silently
-        ' and leaves the invoices already processed in their updated state.
+        ' Each statement commits as it runs, with no transaction. A failure ends the loop with a
+        ' message and leaves the invoices already processed in their updated state.
         Try
             For i = 0 To DGVINVOICM.Rows.Count - 1
                 '================================ Save Data=============================
@@ -98,7 +98,7 @@ Partial Public Class FrmProductionExpenses
 
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         com.Dispose()
         con.Close()
@@ -146,7 +146,7 @@ Partial Public Class FrmProductionExpenses
                 com.ExecuteNonQuery()
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Clsmain.GetMsg("HeaderRepN"))
         End Try
         com.Dispose()
         con.Close()
@@ -375,11 +375,11 @@ Partial Public Class FrmProductionExpenses
         BTNCONTRALFALSE()
         ' The permission result is compared as the string "False". NEWRECORD clears ReadOnly
         ' before this call, so this check has the last word.
-        If ClsPer.HasPermission(PermissionString, 696) = "False" Then
+        If ClsPer.HasPermission(PermissionString, 756) = "False" Then
             TxtInvoiceNo.ReadOnly = True
         End If
         'DateInvoce
-        DTInvoice.Enabled = ClsPer.HasPermission(PermissionString, 697)
+        DTInvoice.Enabled = ClsPer.HasPermission(PermissionString, 757)
 
         TxtTime.Enabled = False
         DGVINVOICEE.Columns("CostAmount").ReadOnly = False
