@@ -177,7 +177,7 @@ Partial Public Class FrmOrderProductionSort
             PerPrice()
             PostDone()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, GetMsg("HeaderRepN"))
         Finally
             If sdr IsNot Nothing Then sdr.Close()
             SQLCon.Close()

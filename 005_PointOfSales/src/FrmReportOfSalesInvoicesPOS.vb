@@ -94,6 +94,7 @@ Public Class FrmReportOfSalesInvoicesPOS
                 Me.BtnCloseInvoice.Enabled = False
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Protected Overloads Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean

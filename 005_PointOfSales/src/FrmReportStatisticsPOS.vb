@@ -191,8 +191,8 @@ Public Class FrmReportStatisticsPOS
                 PersonCount = "(Select sum(BonusPercent) from AllInvoices where AllInvoices.TablePosNo=MainData.MName And  BranchID=@BranchID And FinancialID= @FinancialID  And FrmValue=9 " & Where & ")"
                 QtyItemsCount = "(Select sum(Case When FrmValue=9 then (Quantity+QuantityBouns)*(QuantityFull) else -1*(Quantity+QuantityBouns)*(QuantityFull) end) from ViewAllInvoice_InvoiceDetails where BranchID=@BranchID And FinancialID= @FinancialID  And FrmValue in (9,10) " & Where & " And TablePosNo=MainData.MName)"
                 ' Order By Cast(MName as INT) needs every MName of these rows to convert to an
-                ' integer, or the query fails. The failure is swallowed by the Catch and the grid
-                ' keeps its old data.
+                ' integer, or the query fails. The Catch shows the failure and the grid keeps its
+                ' old data.
                 Ad = New SqlDataAdapter("Select case when MDCode<>0 then MName else N'0' end as MName,isnull(" & Count & ",0) as OrderNo,isnull(" & QtyItemsCount & ",0) as QtyNo,isnull(" & PersonCount & ",0) as PersonNo,isnull(" & Total & ",0) as OrderNet from MainData Where (MFrmValue=8 or MDCode=0) and MBranchID in (0,@BranchID) Order By Cast(MName as INT)", SqlConstring)
 
             ElseIf CmbTypeSatNo.SelectedIndex = 3 Then 'حسب الطلبات
@@ -277,7 +277,7 @@ Public Class FrmReportStatisticsPOS
             DGVINVOICE_RowsAdded(DGVINVOICE, Nothing)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
