@@ -86,7 +86,7 @@ Public Class ReturnPosTests
     Public Sub ChoosesTheSoldInvoice()
         Dim ConString As String = Nothing
         ' A user without right 283 (selling beyond the stock).
-        Dim Main As MainMDI = Start(ConString, "UPDATE UserDataPermission SET PermssisonString='" & New String("1"c, 820).Remove(282, 1).Insert(282, "0") & "'")
+        Dim Main As MainMDI = Start(ConString, "UPDATE UserDataPermission SET PermssisonString='" & New String("1"c, CInt(New ClsPermissions().PermissionStringLength)).Remove(282, 1).Insert(282, "0") & "'")
         Try
             Dim Frm As FrmSalesInvoicesReturnPos = OpenReturn(Main)
             ' No width is stored for the POS windows: the window keeps its layout's.

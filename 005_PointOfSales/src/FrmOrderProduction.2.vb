@@ -386,8 +386,8 @@ Partial Public Class FrmOrderProduction
     End Sub
 
     ''' <summary>
-    ''' This differs from NEWRECORD: it does not call CLEARDATA or FillGridAdju, and it also resets
-    ''' the cost center (to the user's fixed one, if any) and main account to 0.
+    ''' This differs from NEWRECORD: it does not call CLEARDATA or FillGridAdju, it sets the cost
+    ''' center to the user's fixed one (0 when none), and it resets the main account to 0.
     ''' </summary>
     Private Sub NEWRECORD1()
         Try
